@@ -1,0 +1,6 @@
+''' <summary>
+''' Declares no members, so an instance holds no state.
+''' </summary>
+Public Class Class1
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SerialPort_arduino As System.IO.Ports.SerialPort
+    Friend WithEvents btn_Fahrer As System.Windows.Forms.Button
+    Friend WithEvents btn_Fahrzeuge As System.Windows.Forms.Button
+    Friend WithEvents btn_Strecke As System.Windows.Forms.Button
+    Friend WithEvents btn_Einstellungen As System.Windows.Forms.Button
+    Friend WithEvents btn_Ende As System.Windows.Forms.Button
+    Friend WithEvents btn_Rennen As System.Windows.Forms.Button
+    Friend WithEvents ToolTip_Form1 As System.Windows.Forms.ToolTip
+    Friend WithEvents OpenFileDialog As OpenFileDialog
+    Friend WithEvents SaveFileDialog As SaveFileDialog
+    Friend WithEvents box_Strecke As GroupBox
+    Friend WithEvents box_Fahrzeuge As GroupBox
+    Friend WithEvents box_Fahrer As GroupBox
+    Friend WithEvents pic_Fahrerbild As PictureBox
+    Friend WithEvents btn_Fahrer_inAuswahlliste As Button
+    Friend WithEvents btn_Auswahl_löschen As Button
+    Friend WithEvents btn_Fahrer_tauschen As Button
+    Friend WithEvents lsV_FahrerGrundliste As ListView
+    Friend WithEvents col_FahrerGrundID As ColumnHeader
+    Friend WithEvents col_FahrerGrundName As ColumnHeader
+    Friend WithEvents col_FahrerGrundBild As ColumnHeader
+    Friend WithEvents btn_AuswahlRotierenRunter As Button
+    Friend WithEvents btn_AuswahlRotierenHoch As Button
+    Friend WithEvents btn_AuswahlRunter As Button
+    Friend WithEvents btn_AuswahlHoch As Button
+    Friend WithEvents btn_AuswahlMischen As Button
+    Friend WithEvents btn_Auswahl_Leeren As Button
+    Friend WithEvents btn_alle_Fahrer_auswählen As Button
+    Friend WithEvents txt_Fahrereingabe As TextBox
+    Friend WithEvents FahrergrundlisteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NeueListeAnlegenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents VorhandeneListeÖffnenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AktuelleListeSpeichernToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AktuelleListeLeerenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FahrerLöschenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AlphabetischSortierenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AuswahllisteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AuswahllisteMischenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AlphabetischSortierenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents AuswahlLeerenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AuswahllisteNeueGrundlisteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FahrerEntfernenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents FahrerbildZuordnenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FahrerbildZuordnenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents FahrerbildEntfernenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents lsV_FahrerAuswahlliste As ListView
+End Class

@@ -1,0 +1,53 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents col_FahrerAuswahlID As ColumnHeader
+    Friend WithEvents col_FahrerAuswahlName As ColumnHeader
+    Friend WithEvents col_FahrerAuswahlBild As ColumnHeader
+    Friend WithEvents lsV_FahrerZwischenliste As ListView
+    Friend WithEvents ZwischenID As ColumnHeader
+    Friend WithEvents ZwischenName As ColumnHeader
+    Friend WithEvents box_Einstellungen As GroupBox
+    Friend WithEvents MenuStripFahrzeuge As MenuStrip
+    Friend WithEvents FahrzeuglisteBearbeitenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DetailansichtToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ZuordnungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SpurToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FahrerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FahrzeugbildToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AuswahlMischenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AlphabetischSortierenToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents AuswahllisteLeerenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FahrzeugEntfernenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents chk_Spur3 As CheckBox
+    Friend WithEvents chk_Spur2 As CheckBox
+    Friend WithEvents chk_Spur1 As CheckBox
+    Friend WithEvents chk_Spur6 As CheckBox
+    Friend WithEvents chk_Spur5 As CheckBox
+    Friend WithEvents chk_Spur4 As CheckBox
+    Friend WithEvents ColorDialogSpur As ColorDialog
+    Friend WithEvents btn_Spurfarbe6 As Button
+    Friend WithEvents btn_Spurfarbe5 As Button
+    Friend WithEvents btn_Spurfarbe4 As Button
+    Friend WithEvents btn_Spurfarbe3 As Button
+    Friend WithEvents btn_Spurfarbe2 As Button
+    Friend WithEvents btn_Spurfarbe1 As Button
+    Friend WithEvents txt_Spurlänge6 As TextBox
+    Friend WithEvents txt_Spurlänge5 As TextBox
+    Friend WithEvents txt_Spurlänge4 As TextBox
+    Friend WithEvents txt_Spurlänge3 As TextBox
+    Friend WithEvents txt_Spurlänge2 As TextBox
+    Friend WithEvents txt_Spurlänge1 As TextBox
+    Friend WithEvents txt_SpurBestzeit1 As TextBox
+    Friend WithEvents grp_Sektoren As GroupBox
+    Friend WithEvents btn_BestzeitInfo6 As Button
+    Friend WithEvents btn_BestzeitInfo5 As Button
+    Friend WithEvents btn_BestzeitInfo4 As Button
+    Friend WithEvents btn_BestzeitInfo3 As Button
+    Friend WithEvents btn_BestzeitInfo2 As Button
+    Friend WithEvents btn_BestzeitInfo1 As Button
+    Friend WithEvents txt_SpurBestzeit6 As TextBox
+    Friend WithEvents txt_SpurBestzeit5 As TextBox
+    Friend WithEvents txt_SpurBestzeit4 As TextBox
+    Friend WithEvents txt_SpurBestzeit3 As TextBox
+End Class

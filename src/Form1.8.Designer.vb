@@ -1,0 +1,57 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbl_Fahrer1 As System.Windows.Forms.Label
+    Friend WithEvents pic_Fahrzeug1 As System.Windows.Forms.PictureBox
+    Friend WithEvents grp_Dauer_festlegen As System.Windows.Forms.GroupBox
+    Friend WithEvents txt_dauer_runden As System.Windows.Forms.TextBox
+    Friend WithEvents txt_dauer_std As System.Windows.Forms.TextBox
+    Friend WithEvents txt_dauer_min As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Timeout As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txt_Sensornachlauf As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pan_Buttonleiste As System.Windows.Forms.Panel
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents cbo_Rennauswertung_nach As System.Windows.Forms.ComboBox
+    Friend WithEvents box_Auswertung As System.Windows.Forms.GroupBox
+    Friend WithEvents lsv_Renneinteilung_Namen As System.Windows.Forms.ListView
+    Friend WithEvents dgv_Auswertung As System.Windows.Forms.DataGridView
+    Friend WithEvents dgv_lauf As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgv_spur1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgv_spur2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgv_spur3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgv_spur4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgv_spur5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgv_spur6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lsv_Renneinteilung_Fahrzeuge As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cbo_Laufende_Rundenrennen As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_Laufende_Zeitrennen As System.Windows.Forms.ComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cbo_Rennart As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Verhalten_nächster_Lauf As System.Windows.Forms.Label
+    Friend WithEvents cbo_Tanken_Strafe As System.Windows.Forms.ComboBox
+    Friend WithEvents txt_Tanken_durchschnitt_Rundenzeit As System.Windows.Forms.TextBox
+    Friend WithEvents chk_Tanken_ein_aus As System.Windows.Forms.CheckBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txt_Tanken_Strafdauer As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents cbo_Rennart2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txt_Frühstart_Strafdauer As System.Windows.Forms.TextBox
+    Friend WithEvents cbo_Frühstart_Strafe As System.Windows.Forms.ComboBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txt_Tanken_Füllrate As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,53 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txt_Chaosstrafzeit As System.Windows.Forms.TextBox
+    Friend WithEvents chk_Start_an_Ampel As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Rundenzählung_neu_beginnen As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Tank_für_jeden_Lauf_füllen As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_Tanken_Warnung As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Tankwarnung_Einheiten As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents MenuStripAuswertung As System.Windows.Forms.MenuStrip
+    Friend WithEvents ErgebnisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AuswertungRennenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_dortatec_taldenor As System.Windows.Forms.Label
+    Friend WithEvents ErgebnisanzeigenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ErgebnisladenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AuswertungRennenLadenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AuswertungRennenSpeichernToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_Copyright As System.Windows.Forms.Label
+    Friend WithEvents MenuStripFahrer As System.Windows.Forms.MenuStrip
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents lbl_nächstes_Rennen As System.Windows.Forms.Label
+    Friend WithEvents cbo_Programmstart As System.Windows.Forms.ComboBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents MenuStripEinstellungen As System.Windows.Forms.MenuStrip
+    Friend WithEvents BahntypToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SoundmenüToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SimulationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalogrennbahnMitAT2560ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DigitalrennbahnMitCarreraCUToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NochNichtVerfügbarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FarbmenüToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HardwareeinstellungenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SimulationseinstellungenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AT2560USBEinstellungenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CarreraControlUnitEinstellungenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txt_einstellungsdatei As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ProfildateiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProfilLadenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProfilSpeichernToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProfilLöschenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_aktuelle_Fahrerliste As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents lbl_aktuelle_Fahrzeugliste As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents btn_Fahrer_löschen As System.Windows.Forms.Button
+    Friend WithEvents tmr_Abfrage_analog As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Abfrage_digital As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Ampelstart_1 As System.Windows.Forms.Timer
+End Class

@@ -1,0 +1,50 @@
+Partial Class form_Rennbildschirm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pic_ampel1 As System.Windows.Forms.PictureBox
+    Friend WithEvents tmr_Ampel_R1 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Ampel_R2 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Ampel_R3 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Ampel_R4 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Ampel_R5 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Ampel_Grün As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Ampel_aus As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Chaospuffer As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Hardwareabfrage As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Chaosampel As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Frühstarterkennung As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankfüllen1 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankfüllen2 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankfüllen3 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankfüllen4 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankfüllen5 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankfüllen6 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankwarten1 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankwarten2 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankwarten3 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankwarten4 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankwarten5 As System.Windows.Forms.Timer
+    Friend WithEvents tmr_Tankwarten6 As System.Windows.Forms.Timer
+    Friend WithEvents btn_Lauf_beenden As System.Windows.Forms.Button
+    Friend WithEvents btn_Strafzeiten As Button
+    Friend WithEvents tmr_Nachlaufzeit As Timer
+    Friend WithEvents tmr_Ampelblinken_1 As Timer
+    Friend WithEvents tmr_Ampelblinken_2 As Timer
+    Friend WithEvents tmr_StromStrafe1 As Timer
+    Friend WithEvents tmr_StromStrafe2 As Timer
+    Friend WithEvents tmr_StromStrafe3 As Timer
+    Friend WithEvents tmr_StromStrafe4 As Timer
+    Friend WithEvents tmr_StromStrafe5 As Timer
+    Friend WithEvents tmr_StromStrafe6 As Timer
+    Friend WithEvents tmr_autostart_intervalltraining As Timer
+    Friend WithEvents tmr_Tanksound_abspielen As Timer
+    Friend WithEvents tmr_Abfrage_Zieldurchfahrt_CU As Timer
+    Friend WithEvents tmr_CU_Auswertung As Timer
+    Friend WithEvents tmr_CU_Starttaste_2 As Timer
+    Friend WithEvents pic_Fahrzeug1 As PictureBox
+    Friend WithEvents pic_Fahrzeug2 As PictureBox
+    Friend WithEvents pic_Fahrzeug3 As PictureBox
+    Friend WithEvents pic_Fahrzeug4 As PictureBox
+    Friend WithEvents pic_Fahrzeug5 As PictureBox
+    Friend WithEvents pic_Fahrzeug6 As PictureBox
+End Class
