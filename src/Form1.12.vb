@@ -153,7 +153,7 @@ Fehler:
 
             ' Pictures are packed: bildposition counts only active lanes, so the first active lane
             ' always uses pic 1 whatever its lane number.
-            For zähler = 0 To 5
+            For zähler As Integer = 0 To 5
                 If Strecke(1 + zähler).Aktiv Then
                     'richtige Bildnamen suchen und kopieren
                     If lsv_Renneinteilung_Namen.SelectedItems(0).SubItems(zähler).Text = "kein Fahrer" Then

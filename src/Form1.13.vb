@@ -129,6 +129,85 @@ Partial Public Class Form1
         End If
 
     End Sub
+    ''' <summary>
+    ''' Sets up heat lauf from Rennergebnis and opens the race screen.
+    ''' </summary>
+    Private Sub rennen_starten_Teil2()
+        Dim k As Integer = 0
+        ' A repeated heat starts from the state before its first run, an aborted one from the
+        ' state its abort left.
+        Dim vorher As List(Of kl_laufendes_Rennen) = Nothing
+        If Lauf_wiederholen Then vorher = Rennen_letzter_Lauf2
+        If rennstatus = "laufabbruch" Then vorher = Rennen_letzter_Lauf
+        If Rennfortsetzung_letzter_lauf_fahrer Is Nothing Then ReDim Rennfortsetzung_letzter_lauf_fahrer(intMaxFahrerAnzahl)
+
+        Rennen.Clear()
+        Rennen.Add(Nothing)
+        Instanz_Rennklasse_duplizieren(Rennen(0), Rennergebnis(lauf + 1, 0))
+        For i = 0 To 6
+            Spur_im_Lauf(i) = i > 0 AndAlso Rennergebnis(lauf + 1, i).Spur.Aktiv And Val(Rennergebnis(lauf + 1, i).Fahrer.ID) <> 0
+            zähler(i) = 0
+            If Spur_im_Lauf(i) Then
+                k = k + 1
+                Dim quelle As kl_laufendes_Rennen = Rennergebnis(lauf + 1, i)
+                Dim alt As kl_laufendes_Rennen = Nothing
+                If vorher IsNot Nothing Then
+                    For Each r As kl_laufendes_Rennen In vorher
+                        If r IsNot Nothing AndAlso r.Spur.ID = i AndAlso r.Fahrer.ID = quelle.Fahrer.ID Then alt = r
+                    Next
+                End If
+                Rennen.Add(Nothing)
+                If alt IsNot Nothing Then
+                    Instanz_Rennklasse_duplizieren(Rennen(k), alt)
+                    Rennen(k).Fahrzeug.Füllstand = alt.Füllstand_Beginn
+                    Rennen(k).Fahrer.Runden = alt.Runden_Beginn
+                Else
+                    Instanz_Rennklasse_duplizieren(Rennen(k), quelle)
+                    With Rennen(k)
+                        .Sensor = False
+                        .Timestamp.Clear()
+                        .Rundenzeit.Clear()
+                        .Korrekturzeit.Clear()
+                        .Sektorzeit1.Clear()
+                        .Sektorzeit2.Clear()
+                        .schnellste_Index = 0
+                        .schnellste_Zeit = Nullzeit
+                        .startzeit = Nullzeit
+                        .endezeit = Nullzeit
+                        .laufendezeit = Nullzeit
+                        .meter = 0
+                        .metereingabe = 0
+                        .Disqualifikation = False
+                        .Frühstart = False
+                        .Zeitstrafe = Nullzeit
+                        .Stromunterbrechung = Nullzeit
+                    End With
+                    ' Without a start at the lights a driver's laps go on from his last heat.
+                    Dim letzter As String = Rennfortsetzung_letzter_lauf_fahrer(Val(quelle.Fahrer.ID))
+                    If Start_an_Ampel = False And letzter <> "" Then
+                        Dim stelle() As String = Split(letzter, "||")
+                        Rennergebnisse_für_Rennfortsetzung_duplizieren(Rennen(k), Rennergebnis(Val(stelle(0)), Val(stelle(1))))
+                    End If
+                End If
+                Rennen(k).Sensor_ID = k
+                If Tank_für_jeden_Lauf_füllen Then Rennen(k).Fahrzeug.Füllstand = Rennen(k).Fahrzeug.Tankvolumen
+                Rennen(k).Füllstand_Beginn = Rennen(k).Fahrzeug.Füllstand
+                Rennen(k).Runden_Beginn = Rennen(k).Fahrer.Runden
+                If Rundenzählung_neu_beginnen = False Then zähler(k) = Rennen(k).Fahrer.Runden
+            End If
+        Next
+        aktuelles_Rennen.Anzahl_Spuren = k
+
+        ' Snapshot of the heat before it runs, for a repeat or an abort.
+        Rennen_letzter_Lauf2.Clear()
+        For i = 0 To Rennen.Count - 1
+            Rennen_letzter_Lauf2.Add(Nothing)
+            Instanz_Rennklasse_duplizieren(Rennen_letzter_Lauf2(i), Rennen(i))
+        Next
+
+        form_Rennbildschirm.Show()
+    End Sub
+
     Public Sub Rennergebnisse_für_Rennfortsetzung_duplizieren(ByVal Rennen2 As kl_laufendes_Rennen, ByRef Vorlauf As kl_laufendes_Rennen)
 
         Rennen2.Timestamp.Clear()

@@ -1,6 +1,7 @@
 Option Compare Text
 
 Imports System.Threading
+Imports System.Speech.Synthesis
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -10,6 +11,57 @@ Partial Public Class Form1
 #Region "Declarations"
 
 #End Region
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        chk_Spur = {chk_Spur1, chk_Spur2, chk_Spur3, chk_Spur4, chk_Spur5, chk_Spur6, chk_Spur7}
+        btn_Spurfarbe = {btn_Spurfarbe1, btn_Spurfarbe2, btn_Spurfarbe3, btn_Spurfarbe4, btn_Spurfarbe5, btn_Spurfarbe6, btn_Spurfarbe7}
+        btn_SchriftfarbeSpur = {btn_SchriftfarbeSpur1, btn_SchriftfarbeSpur2, btn_SchriftfarbeSpur3, btn_SchriftfarbeSpur4, btn_SchriftfarbeSpur5, btn_SchriftfarbeSpur6, btn_SchriftfarbeSpur7}
+        txt_Spurlänge = {txt_Spurlänge1, txt_Spurlänge2, txt_Spurlänge3, txt_Spurlänge4, txt_Spurlänge5, txt_Spurlänge6, txt_Spurlänge7}
+        txt_SpurBestzeit = {txt_SpurBestzeit1, txt_SpurBestzeit2, txt_SpurBestzeit3, txt_SpurBestzeit4, txt_SpurBestzeit5, txt_SpurBestzeit6, txt_SpurBestzeit7}
+
+        ' Both roots may be set beforehand (a second data folder); otherwise the standard places.
+        If strSystemPfad = "" Then strSystemPfad = Application.StartupPath
+        If strSystemDatenPfad = "" Then strSystemDatenPfad = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\LapTimer"
+        Stimmliste.Clear()
+        For Each v As InstalledVoice In syn.GetInstalledVoices()
+            If v.Enabled Then Stimmliste.Add(v.VoiceInfo.Name)
+        Next
+        lbl_Versionsinfo.Text = "Version " & Version
+        lbl_Copyright.Text = Copyright
+
+        Programmstart_abfangen = True
+        Strecke_vorbereiten()
+        If Not IO.File.Exists(strSystemDatenPfad & "\LapTimer.zms") Then
+            Datenpfad_erstellen_und_Dateien_kopieren()
+            ProgramData = True
+        End If
+        LapTimerResetzms_auswerten_und_Verzeichnisse_kopieren()
+        Pfad_und_Namen_für_Grunddateien_setzen(10)
+        Grundangaben_laden()
+        Fahrerliste_laden(lsV_FahrerGrundliste, strFahrerlistenPfad & "\" & strFahrerlistenName)
+        lbl_aktuelle_Fahrerliste.Text = strFahrerlistenName
+        Fahrzeugliste_laden(lsv_FahrzeugGrundliste2, strFahrzeuglistenPfad & "\" & strFahrzeuglistenName)
+        lbl_aktuelle_Fahrzeugliste.Text = strFahrzeuglistenName
+        lsv_FahrzeugGrundliste.Items.Clear()
+        For i As Integer = 0 To lsv_FahrzeugGrundliste2.Items.Count - 1
+            lsv_FahrzeugGrundliste.Items.Add(lsv_FahrzeugGrundliste2.Items(i).Clone)
+        Next
+        Streckendatei_laden(strStreckenPfad & "\" & strStreckenName)
+        Einstellungsdatei_laden(strEinstellungsdatei_Pfad & "\" & strEinstellungsdatei_Name)
+        sounddateien_laden(strSoundKurzPfad, sounddatei, "#0000")
+        Programmstart_abfangen = False
+
+        Bildschirm_einstellen()
+        If farben > 0 Then farben_einstellen()
+        Dim startknopf() As Button = {btn_Strecke, btn_Fahrer, btn_Fahrzeuge, btn_Rennen, btn_Auswertung, btn_Einstellungen}
+        If Programmstartfenster >= 0 And Programmstartfenster <= 5 Then startknopf(Programmstartfenster).PerformClick()
+
+        If Programmstart Then Timer_Einrichtungsassi_starten()
+        If Version_autoprüfen Then
+            form_Updateinformation.Programmstart = True
+            form_Updateinformation.Show()
+        End If
+    End Sub
 
 #End Region
 

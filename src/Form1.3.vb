@@ -138,7 +138,7 @@ L0:
     ''' Ports are released before any file is saved. The hardware is sent its switch-off commands
     ''' only while the Arduino port is still open.
     ''' </summary>
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         'Beim verlassen des Programms Einstellungen und Strecke abspeichern.
 
         If SerialPort_arduino.IsOpen Then

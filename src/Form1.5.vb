@@ -99,6 +99,7 @@ Partial Public Class Form1
                 ' Renneinteilung_vornehmen.
                 laufanzahl = lsv_Renneinteilung_Namen.Items.Count
                 Array.Clear(Rennergebnis, 0, 100)
+                ReDim Rennfortsetzung_letzter_lauf_fahrer(intMaxFahrerAnzahl)
                 fahrerliste_erstellen()
                 ' Every cell from row 0 to 100 and column 0 to 6 gets a fresh object, so later
                 ' code never meets an empty slot. Column j takes its lane data from Strecke(j).

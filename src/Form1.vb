@@ -84,6 +84,13 @@ Partial Public Class Form1
 
     Dim boolfz_auswahl As Boolean
 
+    ' Lane controls by lane - 1; index 6 is the ghost-car lane. Filled in Form1_Load.
+    Dim chk_Spur() As CheckBox
+    Dim btn_Spurfarbe() As Button
+    Dim btn_SchriftfarbeSpur() As Button
+    Dim txt_Spurlänge() As TextBox
+    Dim txt_SpurBestzeit() As TextBox
+
     'Wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer
 

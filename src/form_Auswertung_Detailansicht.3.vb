@@ -1,10 +1,6 @@
 Partial Public Class form_Auswertung_Detailansicht
     Inherits System.Windows.Forms.Form
 
-    Public Property Anzahl As Integer
-    Public Property Laufnummer As Integer
-    Public Property Spuren As String
-    Public Property runden_zu_ab As Boolean
 
 
     ''' <summary>

@@ -3,11 +3,6 @@ Option Compare Text
 Partial Public Class form_Auswertung_Detailansicht
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Selects the heat row of Rennergebnis that every lookup on this form uses. It must be set
-    ''' before the lanes are written.
-    ''' </summary>
-    Public Property Laufnummer As Integer
 
     ''' <summary>
     ''' Fills the result panel numbered index (1 to 6) with the data of lane spur in heat

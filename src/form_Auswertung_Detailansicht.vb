@@ -59,20 +59,5 @@ Partial Public Class form_Auswertung_Detailansicht
 
     ''GLOBAL VARIABLES
 
-    ''' <summary>
-    ''' Anzahl and Laufnummer are plain auto-properties that read as 0 until a caller sets them.
-    ''' </summary>
-    Public Property Anzahl As Integer
-    Public Property Laufnummer As Integer
-    ''' <summary>
-    ''' Spuren has no initializer, so until a caller sets it, it holds Nothing rather than an empty
-    ''' string.
-    ''' </summary>
-    Public Property Spuren As String
-    ''' <summary>
-    ''' Being private, runden_zu_ab can only be read or written inside this form, and it starts as
-    ''' False.
-    ''' </summary>
-    Private Property runden_zu_ab As Boolean
 
 End Class

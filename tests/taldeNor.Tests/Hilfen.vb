@@ -1,0 +1,67 @@
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Shared helpers of the tests: the program's default form instances, answering a modal dialog
+''' from a timer, and a fresh data folder.
+''' </summary>
+Module Hilfen
+
+    Public ReadOnly Property Formulare As taldeNor.My.MyProject.MyForms
+        Get
+            Return taldeNor.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Runs aktion; while it runs, the first open form of type T is handed to antwort (which
+    ''' presses a button or closes it). Modal dialogs so never hang a test.
+    ''' </summary>
+    Public Sub MitAntwort(Of T As Form)(aktion As Action, antwort As Action(Of T))
+        Dim uhr As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler uhr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If TypeOf f Is T AndAlso f.Visible Then
+                                         uhr.Stop()
+                                         antwort(DirectCast(f, T))
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        uhr.Start()
+        Try
+            aktion()
+        Finally
+            uhr.Stop()
+            uhr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Answers every message box with OK (or the given button) while aktion runs.</summary>
+    Public Sub MeldungenBestätigen(aktion As Action, Optional knopf As String = "btn_ok")
+        Dim uhr As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler uhr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If TypeOf f Is form_msgAusgabe AndAlso f.Visible Then
+                                         Dim b As Button = DirectCast(f.Controls.Find(knopf, True).FirstOrDefault(), Button)
+                                         If b IsNot Nothing AndAlso b.Visible Then b.PerformClick() Else f.Close()
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        uhr.Start()
+        Try
+            aktion()
+        Finally
+            uhr.Stop()
+            uhr.Dispose()
+        End Try
+    End Sub
+
+    Public Function NeuerOrdner() As String
+        Dim pfad As String = Path.Combine(Path.GetTempPath(), "taldeNor-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(pfad)
+        Return pfad
+    End Function
+End Module
