@@ -201,8 +201,8 @@ Partial Public Class Form1
         Strecke.Add(New kl_Spur(0, False, Nothing, Nothing, Nothing, Nothing, Nothing))
 
         ' Must run once on an empty Strecke. Index 0 is a placeholder, so lane n sits at
-        ' Strecke.Item(n) while the form's control arrays use n - 1.
-        For n = 1 To 6
+        ' Strecke.Item(n) while the form's control arrays use n - 1. Lane 7 is the ghost car.
+        For n = 1 To 7
             'Spuren mit Bestzeiten und Sektoren übertragen
             Strecke.Add(New kl_Spur(n, chk_Spur(n - 1).Checked, btn_Spurfarbe(n - 1).BackColor, btn_Spurfarbe(n - 1).ForeColor, 25, New List(Of kl_Bestzeiten), New List(Of Double)))
             'Nullzeit vorbereiten...

@@ -7,6 +7,7 @@ Partial Class Form1
     Private Sub InitializeComponentPart4()
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.Label11.Text = "Rennauswertung nach:"
         '
         'Label10
@@ -951,7 +952,17 @@ Partial Class Form1
         Me.dgv_Auswertung.AllowUserToDeleteRows = False
         Me.dgv_Auswertung.AllowUserToResizeRows = False
         Me.dgv_Auswertung.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
-        Me.dgv_Auswertung.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgv_Auswertung.BackgroundColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgv_Auswertung.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgv_Auswertung.ColumnHeadersHeight = 34
+        Me.dgv_Auswertung.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         Me.dgv_Auswertung.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgv_lauf, Me.dgv_spur1, Me.dgv_spur2, Me.dgv_spur3, Me.dgv_spur4, Me.dgv_spur5, Me.dgv_spur6})
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
@@ -966,6 +977,7 @@ Partial Class Form1
         Me.dgv_Auswertung.Name = "dgv_Auswertung"
         Me.dgv_Auswertung.ReadOnly = True
         Me.dgv_Auswertung.RowHeadersVisible = False
+        Me.dgv_Auswertung.RowTemplate.Height = 56
         Me.dgv_Auswertung.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.dgv_Auswertung.Size = New System.Drawing.Size(1075, 650)
         Me.dgv_Auswertung.TabIndex = 2
@@ -973,8 +985,8 @@ Partial Class Form1
         '
         'dgv_lauf
         '
-        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        Me.dgv_lauf.DefaultCellStyle = DataGridViewCellStyle1
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.dgv_lauf.DefaultCellStyle = DataGridViewCellStyle3
         Me.dgv_lauf.HeaderText = "Lauf"
         Me.dgv_lauf.Name = "dgv_lauf"
         Me.dgv_lauf.ReadOnly = True

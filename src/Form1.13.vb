@@ -140,6 +140,11 @@ Partial Public Class Form1
         If Lauf_wiederholen Then vorher = Rennen_letzter_Lauf2
         If rennstatus = "laufabbruch" Then vorher = Rennen_letzter_Lauf
         If Rennfortsetzung_letzter_lauf_fahrer Is Nothing Then ReDim Rennfortsetzung_letzter_lauf_fahrer(intMaxFahrerAnzahl)
+        ' The penalty settings reach the race screen only through aktuelles_Rennen.
+        aktuelles_Rennen.Frühstart_Strafe = Frühstart_Strafe
+        aktuelles_Rennen.Frühstart_Strafdauer = Frühstart_Strafdauer
+        aktuelles_Rennen.Chaosstrafzeit = Chaosstrafzeit
+        aktuelles_Rennen.Chaos_Strafe = Chaos_Strafe
 
         Rennen.Clear()
         Rennen.Add(Nothing)

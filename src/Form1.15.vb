@@ -501,9 +501,9 @@ L0:
 
         newSplit = Split(speicherwert, "##")
         sensor_kanal = Val(newSplit(0))
-        ' Only sensor channels 40 to 47 get a sound file. Other channels are ignored without an
-        ' error code.
-        If sensor_kanal >= 40 And sensor_kanal <= 47 Then
+        ' Only the sensor channels sound_anzahl+1 to sound_anzahl+8 get a sound file. Other channels
+        ' are ignored without an error code.
+        If sensor_kanal >= sound_anzahl + 1 And sensor_kanal <= sound_anzahl + 8 Then
             sounddatei(sensor_kanal) = newSplit(1)
         End If
         Exit Sub

@@ -53,6 +53,15 @@ Partial Public Class Form1
 
         Bildschirm_einstellen()
         If farben > 0 Then farben_einstellen()
+        ' Heat preview: the designer places the driver row below the car pictures; without them
+        ' it moves up into their place.
+        Dim versatz As Integer = lbl_Fahrer1.Top - pic_Fahrzeug1.Top
+        hoehe_lbl_nächstes_Rennen_mitFzB = lbl_nächstes_Rennen.Top
+        hoehe_lbl_nächstes_Rennen_ohneFzB = lbl_nächstes_Rennen.Top
+        hoehe_lbl_Fahrer_mitFzB = lbl_Fahrer1.Top
+        hoehe_lbl_Fahrer_ohneFzB = lbl_Fahrer1.Top - versatz
+        hoehe_pic_Fahrer_mitFzB = pic_Fahrer1.Top
+        hoehe_pic_Fahrer_ohneFzB = pic_Fahrer1.Top - versatz
         Dim startknopf() As Button = {btn_Strecke, btn_Fahrer, btn_Fahrzeuge, btn_Rennen, btn_Auswertung, btn_Einstellungen}
         If Programmstartfenster >= 0 And Programmstartfenster <= 5 Then startknopf(Programmstartfenster).PerformClick()
 

@@ -615,10 +615,6 @@ err_comopen_cu:
 
             RxDataCU2 = ""
 
-        Else
-            ' An empty read sets the no-contact flag. A later non-empty tick clears it again
-            ' before the final check runs.
-            CU_kein_Kontakt_Hinweis = True
         End If
 
     End Sub
@@ -634,7 +630,9 @@ err_comopen_cu:
     ''' </summary>
     Private Sub tanken_digital_prüfen()
         CU_pitlane_Hinweis = False
-        CU_kein_Kontakt_Hinweis = False
+        ' No contact until the first reply; the CU answers each 100 ms poll once, so every other
+        ' 50 ms read is empty and must not count as lost contact.
+        CU_kein_Kontakt_Hinweis = True
 
         tmr_Abfrage_digital.Enabled = True
         tmr_CU_Werte_zerlegen.Enabled = True

@@ -428,7 +428,7 @@ L0:
         objWriter.WriteLine("[Soundpfad]#|#" & strSoundKurzPfad & "##")
 
         'Sound für Sensoren
-        For index = 40 To 47
+        For index = sound_anzahl + 1 To sound_anzahl + 8
             objWriter.WriteLine("[Soundsensor]#|#" & index.ToString & "##" & sounddatei(index))
         Next
         ' The settings file is closed before the hardware files are saved. Closing it again in L0

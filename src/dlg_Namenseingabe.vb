@@ -15,7 +15,7 @@ Public Class dlg_Namenseingabe
         Text = Titel
         lbl_Name.Text = labeltext
         txt_Name.Text = ""
-        Name = ""
+        DateiName = ""
     End Sub
     Private Sub Bildschirm_einstellen()
         Dim breite As Double = Screen.FromControl(Me).WorkingArea.Width
@@ -81,11 +81,11 @@ Public Class dlg_Namenseingabe
     End Sub
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
-        Name = txt_Name.Text 'wenn der Name gültige Zeichen enthält, wird das Dialogergebnis OK
-        If IsValidFileName(Name) Then
+        DateiName = txt_Name.Text 'wenn der Name gültige Zeichen enthält, wird das Dialogergebnis OK
+        If IsValidFileName(DateiName) Then
             DialogResult = System.Windows.Forms.DialogResult.OK
         Else
-            msgAusgabe("Der Name '" & Name & "' ist ungültig. Bitte nur gültige Zeichen verwenden.", "OKError", "ungültige Zeichen")
+            msgAusgabe("Der Name '" & DateiName & "' ist ungültig. Bitte nur gültige Zeichen verwenden.", "OKError", "ungültige Zeichen")
             ' Setting DialogResult closes the dialog, so an invalid name ends it with Cancel after
             ' the message.
             DialogResult = System.Windows.Forms.DialogResult.Cancel

@@ -228,8 +228,8 @@ Partial Public Class form_Auswertung_Detailansicht
         If bahn > 0 And bahn < 7 Then
             runde = lsv_Runden(spur - 1).SelectedIndices(0)
             ' The selection may be a sector row. The loop steps up over rows starting with "S", at
-            ' most twice, to reach the lap row.
-            For x = 1 To 2
+            ' most three times (Sek 1 to Sek 3), to reach the lap row.
+            For x = 1 To 3
                 If lsv_Runden(spur - 1).Items.Item(runde).Text.Substring(0, 1) = "S" Then
                     runde -= 1
                 End If
@@ -315,7 +315,7 @@ Partial Public Class form_Auswertung_Detailansicht
                 End If
             Else
                 runde = lsv_Runden(spur - 1).SelectedIndices(0)
-                For x = 1 To 2
+                For x = 1 To 3
                     If lsv_Runden(spur - 1).Items.Item(runde).Text.Substring(0, 1) = "S" Then
                         runde -= 1
                     End If

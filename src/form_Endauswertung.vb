@@ -547,7 +547,7 @@ fehler:
         SW.WriteLine("[Anzahl_Spuren]#|#" & anzahl_Spuren & "##")
         SW.WriteLine("[laufanzahl]#|#" & laufanzahl.ToString & "##")
         'Rennergebnisse speichern
-        For z = 1 To anzahl_Fahrer
+        For z = 1 To laufanzahl
             'Runden speichern
             For runde = 1 To 6
                 SW.WriteLine("[Rennergebnis]#|#" & z & "##" & runde & "##")

@@ -766,23 +766,23 @@ Exitsub:
     ''' lanes also add pins 12 and 10.
     ''' </summary>
     Private Sub standard_1_2_hinzufügen()
-        lsv_Sensoren.Items.Add(analog_Sensorart(0))
-        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("13") 'Pin 13
         lsv_Sensoren.Items.Add(analog_Sensorart(1))
+        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("13") 'Pin 13
+        lsv_Sensoren.Items.Add(analog_Sensorart(2))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("11") 'Pin 11
     End Sub
 
     Private Sub standard_3_4_hinzufügen()
-        lsv_Sensoren.Items.Add(analog_Sensorart(2))
-        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("9") 'Pin 9
         lsv_Sensoren.Items.Add(analog_Sensorart(3))
+        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("9") 'Pin 9
+        lsv_Sensoren.Items.Add(analog_Sensorart(4))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("7") 'Pin 7
     End Sub
 
     Private Sub standard_5_6_hinzufügen()
-        lsv_Sensoren.Items.Add(analog_Sensorart(4))
-        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("12") 'Pin 12
         lsv_Sensoren.Items.Add(analog_Sensorart(5))
+        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("12") 'Pin 12
+        lsv_Sensoren.Items.Add(analog_Sensorart(6))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("10") 'Pin 10
     End Sub
 
@@ -834,15 +834,14 @@ Exitsub:
             ' The For bound is fixed when the loop starts, so after removals these checks keep the
             ' index inside the shrinking list.
             If i <= lsv_Sensoren.Items.Count Then
-                ' Types 30 to 36 count as chaos buttons here, while the menu items below add types
-                ' 30 to 34.
-                For j = 30 To 36
+                ' Types 31 to 37 are the chaos buttons, the ones the menu items below add.
+                For j = 31 To 37
                     If i <= lsv_Sensoren.Items.Count - 1 Then
                         If lsv_Sensoren.Items(i).Text = analog_Sensorart(j) Then
                             lsv_Sensoren.Items.RemoveAt(i)
                             ' After a removal the inner loop ends and i steps back, because the
                             ' next row has moved into position i.
-                            j = 36
+                            j = 37
                             i = i - 1
                         End If
                     End If
@@ -856,7 +855,7 @@ Exitsub:
         ' of adding more.
         chaostaster_löschen()
         lsv_Sensoren.Sorting = SortOrder.None
-        lsv_Sensoren.Items.Add(analog_Sensorart(30))
+        lsv_Sensoren.Items.Add(analog_Sensorart(31))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("5")
         lsv_Sensoren.Sorting = SortOrder.Ascending
     End Sub
@@ -864,9 +863,9 @@ Exitsub:
     Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
         chaostaster_löschen()
         lsv_Sensoren.Sorting = SortOrder.None
-        lsv_Sensoren.Items.Add(analog_Sensorart(31))
-        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("5")
         lsv_Sensoren.Items.Add(analog_Sensorart(32))
+        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("5")
+        lsv_Sensoren.Items.Add(analog_Sensorart(33))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("4")
         lsv_Sensoren.Sorting = SortOrder.Ascending
     End Sub
@@ -874,11 +873,11 @@ Exitsub:
     Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
         chaostaster_löschen()
         lsv_Sensoren.Sorting = SortOrder.None
-        lsv_Sensoren.Items.Add(analog_Sensorart(31))
-        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("5")
         lsv_Sensoren.Items.Add(analog_Sensorart(32))
-        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("4")
+        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("5")
         lsv_Sensoren.Items.Add(analog_Sensorart(33))
+        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("4")
+        lsv_Sensoren.Items.Add(analog_Sensorart(34))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("3")
         lsv_Sensoren.Sorting = SortOrder.Ascending
     End Sub
@@ -886,13 +885,13 @@ Exitsub:
     Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
         chaostaster_löschen()
         lsv_Sensoren.Sorting = SortOrder.None
-        lsv_Sensoren.Items.Add(analog_Sensorart(31))
-        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("5")
         lsv_Sensoren.Items.Add(analog_Sensorart(32))
-        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("4")
+        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("5")
         lsv_Sensoren.Items.Add(analog_Sensorart(33))
-        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("3")
+        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("4")
         lsv_Sensoren.Items.Add(analog_Sensorart(34))
+        lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("3")
+        lsv_Sensoren.Items.Add(analog_Sensorart(35))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("2")
         lsv_Sensoren.Sorting = SortOrder.Ascending
     End Sub

@@ -350,9 +350,11 @@ Partial Public Class form_Rennbildschirm
     End Sub
 
     Public Sub sound_abspielen(soundname As String)
-        ' A missing sound file or a playback error is ignored, so the race goes on silently.
+        ' A missing sound file or a playback error is ignored, so the race goes on silently. Mono
+        ' opens the file only in the background, where a missing one would end the program, so
+        ' only an existing file is handed on.
         On Error GoTo L0
-        My.Computer.Audio.Play(strSoundPfad & "\" & strSoundKurzPfad & "\" & soundname)
+        If IO.File.Exists(strSoundPfad & "\" & strSoundKurzPfad & "\" & soundname) Then My.Computer.Audio.Play(strSoundPfad & "\" & strSoundKurzPfad & "\" & soundname)
 L0:
     End Sub
 
@@ -645,6 +647,9 @@ L0:
                     Rennen(i).Timestamp.Add(timestamp(i))
                     Rennen(i).Rundenzeit.Add(timestamp(i) - Rennen(i).startzeit)
                     Rennen(i).Korrekturzeit.Add(Nullzeit)
+                    ' Like a counted lap, the logged hit gets its sector slots.
+                    If aktuelles_Rennen.Anzahl_Sektoren >= 1 Then Rennen(i).Sektorzeit1.Add(Nullzeit)
+                    If aktuelles_Rennen.Anzahl_Sektoren = 2 Then Rennen(i).Sektorzeit2.Add(Nullzeit)
                 End If
 
                 spuranzeige_einfärben(i)

@@ -16,9 +16,9 @@ Public Class form_Sensor_hinzufuegen
         End If
 
         cbo_Sensor_hinzufügen.Items.Clear()
-        ' Indices 0 to 44 give 45 entries, so analog_Sensorart needs at least 45 elements. The
-        ' earlier Clear stops entries from doubling on another load.
-        For i = 0 To 44
+        ' The sensor types 1 to 45, the numbers the list stores. The earlier Clear stops entries
+        ' from doubling on another load.
+        For i = 1 To 45
             cbo_Sensor_hinzufügen.Items.Add(analog_Sensorart(i))
         Next
     End Sub

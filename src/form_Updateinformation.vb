@@ -112,7 +112,7 @@ Public Class form_Updateinformation
 
         Dim request As New WebClient
         Try
-            request.DownloadFile(New Uri("https://download.example/download/laptimer_version.zms"), pfad_version_internet)
+            request.DownloadFile(New Uri(My.Settings.Updateadresse & "laptimer_version.zms"), pfad_version_internet)
         Catch
             lbl_Versionshinweis.Text = "Keine Verbindung zum Server, Fehlernummer #0087."
             autoende = True

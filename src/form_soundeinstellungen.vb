@@ -233,10 +233,16 @@ Public Class form_soundeinstellungen
         Close()
     End Sub
     ''' <summary>
-    ''' Row i-1 of the list is written to slot i, and slot 0 stays empty. This needs at least
-    ''' sound_anzahl rows, which means a regular profile must be shown.
+    ''' Row i-1 of the list is written to slot i, and slot 0 stays empty. The eight rows of the
+    ''' Soundsensoren list go to soundsensoren2 instead.
     ''' </summary>
     Private Sub bearbeiten_beenden()
+        If ein_strSoundKurzPfad = "Soundsensoren" Then
+            For i As Integer = 0 To 7
+                soundsensoren2(i) = lsv_Soundereignisse.Items(i).SubItems(1).Text
+            Next
+            Exit Sub
+        End If
         Dim in_sounddat(sound_anzahl) As String
         For i As Integer = 0 To sound_anzahl - 1
             in_sounddat(i + 1) = lsv_Soundereignisse.Items(i).SubItems(1).Text
@@ -400,8 +406,9 @@ L0:
 
             If hasencode = 2 Then
                 Dim dateilöschen As String = ein_strSoundPfad & "\" & ein_strSoundKurzPfad & "\" & lst_Dateiliste.SelectedItems(0)
-                ' The file goes to the recycle bin. Errors are shown only by the system dialog.
-                My.Computer.FileSystem.DeleteFile(dateilöschen, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                ' The file is deleted for good, as the question says (Mono's recycle-bin overload
+                ' throws).
+                My.Computer.FileSystem.DeleteFile(dateilöschen)
                 Sounddateien_in_Liste_einstellen()
             End If
 

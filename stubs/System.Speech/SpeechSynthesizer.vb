@@ -19,7 +19,11 @@ Namespace System.Speech.Synthesis
     Public Class SpeechSynthesizer
         Implements IDisposable
 
-        Private laufend As New List(Of Process)
+        ' SpeakAsync texts are spoken one after another, as the real synthesizer queues them; runde
+        ' grows with every SpeakAsyncCancelAll, so texts queued before it are dropped.
+        Private kette As Threading.Tasks.Task = Threading.Tasks.Task.FromResult(0)
+        Private runde As Integer = 0
+        Private laufend As Process
         Private stimme As String = "de"
         Private lautstärke As Integer = 100
 
@@ -43,7 +47,8 @@ Namespace System.Speech.Synthesis
                 Dim zeilen() As String = p.StandardOutput.ReadToEnd().Split(ControlChars.Lf)
                 For i As Integer = 1 To zeilen.Length - 1
                     Dim felder() As String = zeilen(i).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
-                    If felder.Length >= 5 Then liste.Add(New InstalledVoice With {.VoiceInfo = New VoiceInfo With {.Name = felder(4)}})
+                    ' mbrola voices ("mb/...") are listed but speak only with their extra packages.
+                    If felder.Length >= 5 AndAlso Not felder(4).StartsWith("mb/") Then liste.Add(New InstalledVoice With {.VoiceInfo = New VoiceInfo With {.Name = felder(4)}})
                 Next
             Catch
             End Try
@@ -59,37 +64,47 @@ Namespace System.Speech.Synthesis
         End Sub
 
         Public Sub Speak(textToSpeak As String)
-            Dim p As Process = Sprechen(textToSpeak)
-            If p IsNot Nothing Then p.WaitForExit()
+            Protokollieren(textToSpeak)
+            Sprechen(textToSpeak, runde)
         End Sub
 
         Public Sub SpeakAsync(textToSpeak As String)
-            Dim p As Process = Sprechen(textToSpeak)
-            If p IsNot Nothing Then SyncLock laufend : laufend.Add(p) : End SyncLock
-        End Sub
-
-        Public Sub SpeakAsyncCancelAll()
-            SyncLock laufend
-                For Each p As Process In laufend
-                    Try
-                        If Not p.HasExited Then p.Kill()
-                    Catch
-                    End Try
-                Next
-                laufend.Clear()
+            Protokollieren(textToSpeak)
+            Dim meine As Integer = runde
+            SyncLock Me
+                kette = kette.ContinueWith(Sub(t) Sprechen(textToSpeak, meine))
             End SyncLock
         End Sub
 
-        Private Function Sprechen(text As String) As Process
+        Public Sub SpeakAsyncCancelAll()
+            SyncLock Me
+                runde += 1
+                Try
+                    If laufend IsNot Nothing AndAlso Not laufend.HasExited Then laufend.Kill()
+                Catch
+                End Try
+            End SyncLock
+        End Sub
+
+        Private Sub Protokollieren(text As String)
             Dim log As String = Environment.GetEnvironmentVariable("SPEECH_LOG")
             If Not String.IsNullOrEmpty(log) Then IO.File.AppendAllText(log, stimme & "|" & lautstärke & "|" & text & Environment.NewLine)
-            Try
-                ' espeak-ng takes the amplitude 0..200; 100 is its normal loudness.
-                Return Starten("-v " & stimme & " -a " & lautstärke & " """ & text.Replace("""", "'") & """", True)
-            Catch
-                Return Nothing
-            End Try
-        End Function
+        End Sub
+
+        Private Sub Sprechen(text As String, meine As Integer)
+            Dim p As Process
+            SyncLock Me
+                If meine <> runde Then Return
+                Try
+                    ' espeak-ng takes the amplitude 0..200; 100 is its normal loudness.
+                    p = Starten("-v " & stimme & " -a " & lautstärke & " """ & text.Replace("""", "'") & """", True)
+                Catch
+                    Return
+                End Try
+                laufend = p
+            End SyncLock
+            p.WaitForExit()
+        End Sub
 
         Private Shared Function Starten(argumente As String, ohneAusgabe As Boolean) As Process
             Dim info As New ProcessStartInfo("espeak-ng", argumente)

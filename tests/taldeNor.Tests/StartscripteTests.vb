@@ -72,6 +72,17 @@ Public Class StartscripteTests
     End Sub
 
     <Fact>
+    Public Sub Meldung_gibt_den_gedrückten_Knopf_zurück()
+        Dim antwort As String = ""
+        MitAntwort(Of form_msgAusgabe)(Sub() antwort = msgAusgabe("Frage?", "YesNoQuest", "Titel"),
+                                       Sub(f) f.btn_nein.PerformClick())
+        Assert.Equal("No", antwort)
+        MitAntwort(Of form_msgAusgabe)(Sub() antwort = msgAusgabe("Hinweis", "OKCancelHint", "Titel"),
+                                       Sub(f) f.Close())
+        Assert.Equal("Cancel", antwort)
+    End Sub
+
+    <Fact>
     Public Sub Lizenz_wird_immer_abgelehnt()
         For Each schlüssel In {"", "abc", "ABCDEF-123456-ABCDEF-123456"}
             CU_Lizenz = schlüssel

@@ -1,0 +1,3 @@
+CU Einstellungen
+[COM_Port]#|#
+[Lizenz]#|#

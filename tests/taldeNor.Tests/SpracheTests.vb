@@ -1,0 +1,117 @@
+''' <summary>
+''' Speech and sound: an announcement of the race screen reaches the speech stand-in, the sound
+''' and speech settings dialogs write the profile mapping and the settings file.
+''' </summary>
+Public Class SpracheTests
+
+    Private Shared Sub Warten(bis As Func(Of Boolean))
+        Dim ende As Date = Date.Now.AddSeconds(20)
+        Do Until bis() OrElse Date.Now > ende
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>Starts Form1 on a fresh data folder (first start, wizard finished) and runs aktion.</summary>
+    Private Shared Sub MitProgramm(aktion As Action(Of String))
+        Dim altePfade() As String = {strSystemPfad, strSystemDatenPfad}
+        Dim daten As String = Path.Combine(NeuerOrdner(), "daten")
+        strSystemDatenPfad = daten
+        If strSystemPfad = "" Then strSystemPfad = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+        Programmstart = True
+        ' Answers the wizard, name entries ("Eigen") and questions (yes) from a timer.
+        Dim uhr As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler uhr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                     If Not f.Visible Then Continue For
+                                     If TypeOf f Is form_erster_Programmstart Then DirectCast(f, form_erster_Programmstart).btn_Fertig.PerformClick()
+                                     If TypeOf f Is dlg_Namenseingabe Then
+                                         DirectCast(f, dlg_Namenseingabe).txt_Name.Text = "Eigen"
+                                         DirectCast(f, dlg_Namenseingabe).btn_OK.PerformClick()
+                                     End If
+                                     If TypeOf f Is form_msgAusgabe Then
+                                         Dim m As form_msgAusgabe = DirectCast(f, form_msgAusgabe)
+                                         If m.btn_ja.Visible Then m.btn_ja.PerformClick() Else m.btn_ok.PerformClick()
+                                     End If
+                                 Next
+                             End Sub
+        uhr.Start()
+        Try
+            Formulare.Form1.Show()
+            Warten(Function() Not Programmstart)
+            aktion(daten)
+        Finally
+            uhr.Stop()
+            strSystemPfad = altePfade(0)
+            strSystemDatenPfad = altePfade(1)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Ansage_beim_Laufstart_erreicht_die_Sprachausgabe()
+        Dim log As String = Path.Combine(NeuerOrdner(), "sprache.log")
+        Environment.SetEnvironmentVariable("SPEECH_LOG", log)
+        Try
+            MitProgramm(Sub(daten)
+                            Dim f1 As Form1 = Formulare.Form1
+                            f1.btn_Fahrer.PerformClick()
+                            f1.btn_alle_Fahrer_auswählen.PerformClick()
+                            f1.btn_Rennen.PerformClick()
+                            f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
+                            f1.btn_Start.PerformClick()
+                            Formulare.form_Rennbildschirm.btn_Lauf_starten.PerformClick()
+                            Formulare.form_Rennbildschirm.btn_Lauf_abbrechen.PerformClick()
+                            f1.Close()
+                        End Sub)
+            Assert.Contains("|An die Fahrzeuge", File.ReadAllText(log))
+        Finally
+            Environment.SetEnvironmentVariable("SPEECH_LOG", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Soundprofil_und_Sensorsound_werden_gespeichert_und_geladen()
+        Try
+            MitProgramm(Sub(daten)
+                            Dim f As form_soundeinstellungen = Formulare.form_soundeinstellungen
+                            f.Show()
+                            ' Duplicate the standard profile as "Eigen", map "Runde" to ende.wav, use it.
+                            f.btn_duplizieren.PerformClick()
+                            Assert.Equal("Eigen", f.cbo_Soundprofil.Text)
+                            f.lsv_Soundereignisse.Items(2).Selected = True
+                            f.lst_Dateiliste.SelectedItem = "ende.wav"
+                            f.btn_sub_neuzuordnen.PerformClick()
+                            f.btn_Soundprofil_verwenden.PerformClick()
+                            f.lst_Dateiliste.SelectedItem = "start.wav"
+                            f.btn_löschen.PerformClick()
+                            Assert.False(File.Exists(Path.Combine(daten, "Sound", "Eigen", "start.wav")))
+                            ' Sensor sound 1 from the Soundsensoren list.
+                            f.cbo_Soundprofil.Text = "Soundsensoren"
+                            f.lsv_Soundereignisse.Items(0).Selected = True
+                            f.lst_Dateiliste.SelectedItem = "sensor.wav"
+                            f.btn_sub_neuzuordnen.PerformClick()
+                            f.btn_OK.PerformClick()
+
+                            Assert.Contains("3;ende.wav;Runde", File.ReadAllText(Path.Combine(daten, "Sound", "Eigen", "Soundzuordnungen.txt")))
+                            Assert.Equal("ende.wav", sounddatei(3))
+                            Assert.Equal("sensor.wav", sounddatei(sound_anzahl + 1))
+
+                            Dim s As form_spracheinstellungen = Formulare.form_spracheinstellungen
+                            s.Show()
+                            s.rdb_Sprache.Checked = True
+                            s.cbo_ergebnisse_vorlesen.SelectedIndex = 1
+                            s.btn_OK.PerformClick()
+                            Formulare.Form1.Close()
+
+                            Dim ini As String = File.ReadAllText(Path.Combine(daten, "Einstellungen", "einstellungen.ini"))
+                            Assert.Contains("[Soundpfad]#|#Eigen##", ini)
+                            Assert.Contains("[Soundsensor]#|#" & (sound_anzahl + 1) & "##sensor.wav", ini)
+                            Assert.Contains("##2##False##", ini)
+                        End Sub)
+        Finally
+            strSoundKurzPfad = "Standard"
+            sounddatei(sound_anzahl + 1) = ""
+            sound = False : sprache = False : soundsprache = True : sprache_ergebnisse = True
+        End Try
+    End Sub
+End Class
