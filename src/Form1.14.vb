@@ -223,14 +223,12 @@ Partial Public Class Form1
         Dim spurbreite As Integer = 150
 
         ' With a grid width of 900, column 0 at 100 and 4 lanes: 800/4 - 2*2 = 196. With more than
-        ' 6 lanes the width stays 150. Inactive lanes get width 0 so their columns are hidden.
+        ' 6 lanes the width stays 150. Inactive lanes are hidden (a width below MinimumWidth
+        ' throws).
         If anz_Spuren <= 6 Then spurbreite = (dgv_Auswertung.Width - dgv_Auswertung.Columns(0).Width) / anz_Spuren - (6 - anz_Spuren) * 2
         For spur As Integer = 1 To 6
-            If Rennergebnis(0, spur).Spur.Aktiv Then
-                dgv_Auswertung.Columns(spur).Width = spurbreite
-            Else
-                dgv_Auswertung.Columns(spur).Width = 0
-            End If
+            If Rennergebnis(0, spur).Spur.Aktiv Then dgv_Auswertung.Columns(spur).Width = spurbreite
+            dgv_Auswertung.Columns(spur).Visible = Rennergebnis(0, spur).Spur.Aktiv
         Next
         If rennstatus <> "kein" Then
             For delay As Integer = 1 To laufanzahl
@@ -319,8 +317,10 @@ Einschub:
                     ' any error jumps to the handler and the remaining files are not processed.
                     If msgAusgabe("Soll das Rennergebnis '" & dlg_Dateien_löschen.lst_Dateinamen.SelectedItems(i).ToString & "' gelöscht werden?", "YesNoQuest", "Rennergebnis löschen") = "Yes" Then
                         Dim strDateiname As String = dlg_Dateien_löschen.verzeichnis & "\" & dlg_Dateien_löschen.lst_Dateinamen.SelectedItems(i).ToString
-                        ' Deleted files go to the recycle bin, not removed permanently.
-                        My.Computer.FileSystem.DeleteFile(strDateiname, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                        ' Deleted files go to the recycle bin, not removed permanently. FileIO.FileSystem
+                        ' is called directly: Mono's My.Computer.FileSystem.DeleteFile with these
+                        ' options deletes a folder of that name instead.
+                        Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(strDateiname, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                     End If
                 Next
             End If

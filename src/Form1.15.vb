@@ -157,7 +157,7 @@ Partial Public Class Form1
                     Rennergebnis(renn_nr, lauf_nr).Zeitstrafe = timespan_laden(newSplit_Untergruppen(0))
                 End If
 
-                If newSplit(0) = "[Strumunterbrechung]" Then
+                If newSplit(0) = "[Stromunterbrechung]" Then
                     newSplit_Untergruppen = Split(newSplit(1), "##")
                     Rennergebnis(renn_nr, lauf_nr).Stromunterbrechung = timespan_laden(newSplit_Untergruppen(0))
                 End If
@@ -344,8 +344,8 @@ L0:
                     If msgAusgabe("Soll die Rennauswertung '" & dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Item(id).ToString & "' gelöscht werden?", "YesNoQuest", "Rennergebnis löschen") = "Yes" Then
                         pfad_und_datei = dlg_Dateien_löschen.verzeichnis & "\" & dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Item(id).ToString
                         ' Files go to the recycle bin, and only error dialogs are shown during
-                        ' deletion.
-                        My.Computer.FileSystem.DeleteFile(Trim(pfad_und_datei), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                        ' deletion (FileIO.FileSystem directly, as in Form1.14.vb).
+                        FileIO.FileSystem.DeleteFile(Trim(pfad_und_datei), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                     End If
                 Next
             End If

@@ -186,7 +186,7 @@ Public Class dlg_Dateien_IO
     Public Function IsValidFileName(ByVal name As String) As Boolean
         ' Contains invalid characters?
         If name Is Nothing Then Return False
-        Dim badChars As Char() = System.IO.Path.GetInvalidPathChars
+        Dim badChars As Char() = System.IO.Path.GetInvalidFileNameChars
         Dim ungültiges_Zeichen As Char
         For Each ungültiges_Zeichen In badChars
             If InStr(name, ungültiges_Zeichen) > 0 Then

@@ -355,7 +355,7 @@ Public Class form_Bestzeiten_Detailansicht
         Textform = New StreamWriter(Dateistrom, System.Text.Encoding.Default)
         Textform.WriteLine("Max's Light and Time - Fahrzeugbestzeiten")
 
-        For i = 0 To Bestzeiten(0).Bestzeit.Count - 1
+        For i = 0 To lsv_Detailansicht.Items.Count - 1
             Zeitstring_in_Tinmespanwandeln(lsv_Detailansicht.Items(i).SubItems(3).Text, Zeit)
             ' Row layout: "[Bestzeit]#|#" followed by time, driver, vehicle, lane and date, each
             ' ending in "##". Names containing "##" or "#|#" would shift the fields on reading.

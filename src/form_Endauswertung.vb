@@ -21,14 +21,14 @@ Public Class form_Endauswertung
     ''' </summary>
     Dim reihenfolge(Startscripte.intMaxFahrerAnzahl) As Integer
     Dim anzahl_Fahrer As Integer = 0
-    Dim Sprachausgabe_Platz1 As String = "erzielt den ersten Platz mit"
-    Dim Sprachausgabe_Platz2 As String = "befindet sich auf Platz zwei mit"
-    Dim Sprachausgabe_Platz3 As String = "folgt auf Platz drei mit"
-    Dim Sprachausgabe_Platzletzter As String = "Den letzten Platz belegt mit"
-    Dim Sprachausgabe_Meter As String = "Metern"
-    Dim Sprachausgabe_Runden As String = "Runden"
-    Dim Sprachausgabe_Sekunden As String = "Sekunden"
-    Dim Sprachausgabe_bestZeit As String = "einer Bestzeit von"
+    Dim Sprachausgabe_Platz1 As String = " erzielt den ersten Platz mit "
+    Dim Sprachausgabe_Platz2 As String = " befindet sich auf Platz zwei mit "
+    Dim Sprachausgabe_Platz3 As String = " folgt auf Platz drei mit "
+    Dim Sprachausgabe_Platzletzter As String = "Den letzten Platz belegt mit "
+    Dim Sprachausgabe_Meter As String = " Metern "
+    Dim Sprachausgabe_Runden As String = " Runden "
+    Dim Sprachausgabe_Sekunden As String = " Sekunden "
+    Dim Sprachausgabe_bestZeit As String = "einer Bestzeit von "
     Dim Ausgabe_Platz_1 As String = ""
     Dim Ausgabe_Platz_2 As String = ""
     Dim Ausgabe_Platz_3 As String = ""
@@ -250,8 +250,8 @@ Public Class form_Endauswertung
     End Sub
 
     ''' <summary>
-    ''' Sorts only the index array reihenfolge over places 1 to anzahl_Fahrer, using six passes of
-    ''' adjacent swaps; Endergebnis itself is never reordered. Criteria by Rennauswertung_nach are:
+    ''' Sorts only the index array reihenfolge over places 1 to anzahl_Fahrer, using anzahl_Fahrer
+    ''' passes of adjacent swaps; Endergebnis itself is never reordered. Criteria by Rennauswertung_nach are:
     ''' 0 = laps, then meters, total time, best lap; 1 = meters, then laps, total time, best lap; 2
     ''' = best lap, then laps, meters, total time.
     ''' </summary>
@@ -259,7 +259,7 @@ Public Class form_Endauswertung
     Dim merken As Integer
         Dim tauschen As Integer = 0
 
-        For z = 1 To 6 'So oft wie benötigt, immer ein bischen tauschen
+        For z = 1 To anzahl_Fahrer 'So oft wie benötigt, immer ein bischen tauschen
             For x = 1 To anzahl_Fahrer - 1
                 ' tauschen means 0 keep, 1 equal so try the next criterion, 2 swap. If every
                 ' criterion is equal the pair keeps its order.

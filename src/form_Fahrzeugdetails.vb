@@ -77,6 +77,7 @@ Public Class form_Fahrzeugdetails
             Endung = Startscripte.strRight(strDateiName_Fahrzeugbild, 4)
             strNeuBildName = "FZ_" & ausgewähltesFahrzeug.ID.ToString & Endung
             strDateiZiel_Fahrzeugbild = strFahrzeugbilderPfad & strNeuBildName
+            strDateiName_Fahrzeugbild = strNeuBildName
             strDateiPfad_Fahrzeugbild = strFahrzeugbilderPfad & ausgewähltesFahrzeug.Bild
             pic_Fahrzeugbild.Load(strDateiPfad_Fahrzeugbild)
             pic_Fahrzeugbild.Visible = True
@@ -414,6 +415,9 @@ Fehlerbehandlung:
         Call Fahrzeugwerte_in_Klasse_übernehmen()
         If Funktionsergebnis = "weitere" Then
             Me.Close()
+        Else
+            ' The button's designer DialogResult would close the dialog with OK all the same.
+            Me.DialogResult = DialogResult.None
         End If
     End Sub
     ''' <summary>

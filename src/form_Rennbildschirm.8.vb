@@ -35,8 +35,8 @@ Partial Public Class form_Rennbildschirm
             End If
         Else
             ' If the port could not be opened, the run is cancelled through the cancel handler,
-            ' called without sender or event args.
-            btn_Lauf_abbrechen_Click(Nothing, Nothing)
+            ' called without sender or event args once Load and Show have finished.
+            BeginInvoke(New EventHandler(AddressOf btn_Lauf_abbrechen_Click), Nothing, Nothing)
         End If
     End Sub
 
@@ -63,7 +63,7 @@ Partial Public Class form_Rennbildschirm
         For aktuelle_spur = 1 To aktuelles_Rennen.Anzahl_Spuren
             ' One-based lane IDs are sent zero-based. PosAnzeige uses the same index as Rennen.
             Call CU_Befehl_berechnen("6", CStr(Rennen(aktuelle_spur).Spur.ID - 1), CStr(PosAnzeige(aktuelle_spur)), "1", cu_befehl)
-            form1.SerialPort_cu.WriteLine(cu_befehl)
+            If form1.SerialPort_cu.IsOpen Then form1.SerialPort_cu.WriteLine(cu_befehl)
             Thread.Sleep(20)
         Next
 

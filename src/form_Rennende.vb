@@ -7,14 +7,14 @@ Public Class form_Rennende
     Public Property grössenanpassung As Boolean = False
     Dim reihenfolge(6) As Integer 'Feld, welchem die Fahrer ihre Startpositionen zugeordnet werden
     'sprachansagen
-    Dim Sprachausgabe_Platz1 As String = "erzielt den ersten Platz mit"
-    Dim Sprachausgabe_Platz2 As String = "befindet sich auf Platz zwei mit"
-    Dim Sprachausgabe_Platz3 As String = "folgt auf Platz drei mit"
-    Dim Sprachausgabe_Platzletzter As String = "Den letzten Platz belegt mit"
-    Dim Sprachausgabe_Meter As String = "Metern"
-    Dim Sprachausgabe_Runden As String = "Runden"
-    Dim Sprachausgabe_Sekunden As String = "Sekunden"
-    Dim Sprachausgabe_bestZeit As String = "einer Bestzeit von"
+    Dim Sprachausgabe_Platz1 As String = " erzielt den ersten Platz mit "
+    Dim Sprachausgabe_Platz2 As String = " befindet sich auf Platz zwei mit "
+    Dim Sprachausgabe_Platz3 As String = " folgt auf Platz drei mit "
+    Dim Sprachausgabe_Platzletzter As String = "Den letzten Platz belegt mit "
+    Dim Sprachausgabe_Meter As String = " Metern "
+    Dim Sprachausgabe_Runden As String = " Runden "
+    Dim Sprachausgabe_Sekunden As String = " Sekunden "
+    Dim Sprachausgabe_bestZeit As String = "einer Bestzeit von "
 
     Dim Ausgabe_Platz_1 As String = ""
     Dim Ausgabe_Platz_2 As String = ""

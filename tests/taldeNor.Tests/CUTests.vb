@@ -136,6 +136,7 @@ Public Class CUTests
         strSystemPfad = alterSystemPfad
         Messhardware = alteHardware
         CU_Lizenz_gültig = False
+        rennstatus = "kein"
         Directory.Delete(Path.GetDirectoryName(daten), True)
     End Sub
 
@@ -225,7 +226,7 @@ Public Class CUTests
                 f.btn_senden.PerformClick()
                 f.txt_Runden.Text = "37"
                 f.btn_Runden_senden.PerformClick()
-                Assert.True(Warten(Function() cu.Hat("empfangen " & befehl)))
+                Assert.True(Warten(Function() cu.Zustand().Contains("runden=37 ")))
                 Dim zustand As String = cu.Zustand()
                 Assert.Contains("position=0,0,4,", zustand)
                 Assert.Contains("runden=37 ", zustand)
@@ -279,6 +280,39 @@ Public Class CUTests
                 r.btn_Lauf_abbrechen.PerformClick()
                 Assert.Equal("laufabbruch", rennstatus)
             Finally
+                Form1_schließen()
+                COM_Port_digital = alterPort
+                digitalport_geöffnet = False
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Öffnet_der_CU_Port_nicht_wird_der_Lauf_ohne_Ausnahme_abgebrochen()
+        Using cu As New CUErsatz
+            Form1_laden()
+            Dim alterPort As String = COM_Port_digital
+            Dim ausnahmen As New List(Of Exception)
+            Dim fangen As New ThreadExceptionEventHandler(Sub(s, e) ausnahmen.Add(e.Exception))
+            AddHandler Application.ThreadException, fangen
+            Try
+                Dim f As Form1 = Formulare.Form1
+                CU_Lizenz_gültig = True
+                COM_Port_digital = cu.Programm
+                f.DigitalrennbahnMitCarreraCUToolStripMenuItem.PerformClick()
+                Assert.True(Warten(Function() f.SerialPort_cu.IsOpen))
+                Lauf_einteilen()
+                ' The tank check still reaches the CU; the race screen then cannot open its port.
+                f.btn_Start.PerformClick()
+                COM_Port_digital = cu.Programm & "-fehlt"
+                Dim texte As New List(Of String)
+                Meldungen(texte, Sub() Warten(Function() texte.Count > 0 AndAlso f.Enabled AndAlso Not Application.OpenForms.OfType(Of form_Rennbildschirm).Any()))
+                Assert.Equal({"Die ControlUnit konnte nicht erreicht werden, bitte prüfe, ob das USB-Kabel eingesteckt ist."}, texte)
+                Assert.Empty(ausnahmen)
+                Assert.True(f.Enabled)
+                Assert.Empty(Application.OpenForms.OfType(Of form_Rennbildschirm))
+            Finally
+                RemoveHandler Application.ThreadException, fangen
                 Form1_schließen()
                 COM_Port_digital = alterPort
                 digitalport_geöffnet = False

@@ -16,6 +16,10 @@ Public Class RennenTests
     Dim beiRennende As Action(Of form_Rennende) = Sub(f) f.btn_Weiter.PerformClick()
     Dim beiEndauswertung As Action(Of form_Endauswertung) = Sub(f) f.btn_schließen.PerformClick()
     Dim uhr As Timer
+    ''' <summary>What other dialogs do when they open (none by default); jaSagen answers questions with yes.</summary>
+    Dim beiAnderem As Action(Of Form) = Sub(f)
+                                        End Sub
+    Dim jaSagen As Boolean
 
     ''' <summary>Starts the program on a fresh data folder; a race of 2 laps, timeout 0.1 s.</summary>
     Public Sub New()
@@ -47,6 +51,7 @@ Public Class RennenTests
         strSystemPfad = alterSystemPfad
         Taste_Sensorart = alteTasten
         rennstatus = "kein"
+        Environment.SetEnvironmentVariable("SPEECH_LOG", Nothing)
     End Sub
 
     ReadOnly inArbeit As New HashSet(Of Form)
@@ -56,14 +61,21 @@ Public Class RennenTests
             If Not f.Visible OrElse Not inArbeit.Add(f) Then Continue For
             Try
                 If TypeOf f Is form_msgAusgabe Then
-                    meldungen.Add(DirectCast(f, form_msgAusgabe).Hinweistext)
-                    f.Close()
+                    Dim m As form_msgAusgabe = DirectCast(f, form_msgAusgabe)
+                    If jaSagen AndAlso m.btn_ja.Visible Then
+                        m.btn_ja.PerformClick()
+                    Else
+                        meldungen.Add(m.Hinweistext)
+                        f.Close()
+                    End If
                 ElseIf TypeOf f Is form_erster_Programmstart Then
                     DirectCast(f, form_erster_Programmstart).btn_Fertig.PerformClick()
                 ElseIf TypeOf f Is form_Rennende Then
                     beiRennende(DirectCast(f, form_Rennende))
                 ElseIf TypeOf f Is form_Endauswertung Then
                     beiEndauswertung(DirectCast(f, form_Endauswertung))
+                Else
+                    beiAnderem(f)
                 End If
             Finally
                 inArbeit.Remove(f)
@@ -152,11 +164,15 @@ Public Class RennenTests
     Public Sub Rennen_mit_drei_Fahrern_in_zwei_Läufen_bis_zum_Endergebnis_mit_Dateien()
         Dim läufe As New List(Of String())
         Dim ende() As String = Nothing
+        Dim sprache As String = Path.Combine(NeuerOrdner(), "sprache.log")
+        Environment.SetEnvironmentVariable("SPEECH_LOG", sprache)
         beiRennende = Sub(f)
                           läufe.Add(Zeilen(f.lsv_Laufende))
+                          Aufruf(f, "tmr_Sprachausgabe_Verzögerung_Tick", Nothing, EventArgs.Empty)
                           f.btn_Weiter.PerformClick()
                       End Sub
         beiEndauswertung = Sub(f)
+                               Environment.SetEnvironmentVariable("SPEECH_LOG", Nothing)
                                ende = Zeilen(f.lsv_Rennende)
                                f.txt_Rennname.Text = "Finale"
                                Dateidialog_bestätigen(AddressOf f.btn_Ergebnis_speichern.PerformClick)
@@ -178,6 +194,12 @@ Public Class RennenTests
         Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|0|00:00.1", läufe(0)(1))
         Assert.StartsWith("1|Fahrer 3|", läufe(1)(0))
         Assert.Equal({"1|Fahrer 3", "2|Fahrer 1", "3|Fahrer 2"}, ende.Select(Function(z) z.Substring(0, 10)).ToArray())
+        ' Places spoken after the first heat and at the end, in sentences with their spaces.
+        Dim gesprochen As String = File.ReadAllText(sprache)
+        Assert.Contains("|Fahrer 1 erzielt den ersten Platz mit 2 Runden", gesprochen)
+        Assert.Contains("|Fahrer 2 befindet sich auf Platz zwei mit 1 Runden", gesprochen)
+        Assert.Contains("|Fahrer 3 erzielt den ersten Platz mit 2 Runden", gesprochen)
+        Assert.Contains("|Fahrer 2 folgt auf Platz drei mit 1 Runden", gesprochen)
         Dim csv() As String = File.ReadAllLines(Directory.GetFiles(strRennergebnisPfad, "Finale*.csv").Single())
         Assert.Equal("Finale", csv(1))
         Assert.Equal({"1;Fahrer 3;Fahrzeugwechsel;2", "2;Fahrer 1;Fahrzeugwechsel;2", "3;Fahrer 2;Fahrzeugwechsel;1"}, csv.Skip(3).Select(Function(z) String.Join(";", z.Split(";"c).Take(4))).ToArray())

@@ -1,0 +1,124 @@
+''' <summary>
+''' The results panel: load a result, merge results and add up the same drivers, delete files,
+''' load an evaluation file back and show its final result.
+''' </summary>
+Partial Public Class RennenTests
+
+    ''' <summary>Writes a result file as the results form saves it: three header lines, then place;driver;car;laps;metres;best lap;penalty;time;ID.</summary>
+    Private Shared Sub Ergebnisdatei(name As String, ParamArray zeilen() As String)
+        Directory.CreateDirectory(strRennergebnisPfad)
+        File.WriteAllLines(Path.Combine(strRennergebnisPfad, name), {"LapTimer - Rennergebnisse", name, "01.01.2024 10:00"}.Concat(zeilen))
+    End Sub
+
+    ''' <summary>Confirms the file dialog that aktion opens with the given file name typed in.</summary>
+    Private Shared Sub Datei_öffnen(aktion As Action, datei As String)
+        Dim uhr2 As New Timer With {.Interval = 100}
+        AddHandler uhr2.Tick, Sub()
+                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                      If f.Visible AndAlso f.GetType().Name = "DialogForm" Then
+                                          uhr2.Stop()
+                                          Dim alle = f.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).ToList()
+                                          alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
+                                          alle.OfType(Of Button)().First(Function(b) b.Text.Contains("Open")).PerformClick()
+                                      End If
+                                  Next
+                              End Sub
+        uhr2.Start()
+        Try
+            aktion()
+        Finally
+            uhr2.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Ergebnisse_laden_zusammenfassen_addieren_und_löschen()
+        Ergebnisdatei("Lauf A.csv", "1;Anna;Auto 1;5;0;00:02.000;0;00:12.000;1", "2;Bert;Auto 2;4;0;00:02.500;0;00:12.500;2")
+        Ergebnisdatei("Lauf B.csv", "1;Bert;Auto 3;7;0;00:01.900;1;00:13.000;2", "2;Anna;Auto 1;1;0;00:03.000;0;00:14.000;1")
+        Dim liste() As String = Nothing
+        beiEndauswertung = Sub(f)
+                               liste = Zeilen(f.lsv_Rennende)
+                               f.btn_schließen.PerformClick()
+                           End Sub
+        Datei_öffnen(AddressOf f1.ErgebnisladenToolStripMenuItem.PerformClick, Path.Combine(strRennergebnisPfad, "Lauf B.csv"))
+        Assert.Equal({"1|Bert|Auto 3|7|0|00:01.900|1|00:13.000|2", "2|Anna|Auto 1|1|0|00:03.000|0|00:14.000|1"}, liste)
+
+        beiEndauswertung = Sub(f)
+                               f.btn_addieren.PerformClick()
+                               liste = Zeilen(f.lsv_Rennende)
+                               f.btn_schließen.PerformClick()
+                           End Sub
+        beiAnderem = Sub(f)
+                         If TypeOf f Is dlg_Dateien_löschen Then
+                             Dim d As dlg_Dateien_löschen = DirectCast(f, dlg_Dateien_löschen)
+                             For i = 0 To d.lst_Dateinamen.Items.Count - 1
+                                 d.lst_Dateinamen.SetSelected(i, True)
+                             Next
+                             d.btn_löschen.PerformClick()
+                         End If
+                     End Sub
+        f1.ErgebnisseZusammenfassenToolStripMenuItem.PerformClick()
+        Assert.Equal({"1|Bert|Fahrzeugwechsel|11|0|00:01.900|1|00:25.500|2", "2|Anna|Auto 1|6|0|00:02.000|0|00:26.000|1"}, liste)
+
+        jaSagen = True
+        f1.ErgebnisdateiLöschenToolStripMenuItem.PerformClick()
+        Assert.Equal({".gitkeep"}, Directory.GetFiles(strRennergebnisPfad).Select(AddressOf Path.GetFileName))
+        Assert.Empty(meldungen)
+    End Sub
+
+    ''' <summary>Writes an evaluation file of eight heats, driver n alone on lane 1 in heat n with n laps of one second.</summary>
+    Private Shared Function Auswertungsdatei() As String
+        Dim z As New List(Of String) From {"LapTimer - Auswertungsdatei", "[Name des Rennens]#|#Acht##", "[Datum_Zeit]#|#01.01.2024 10:00##", "[Anzahl_Spuren]#|#1##", "[laufanzahl]#|#8##"}
+        For lauf = 1 To 8
+            For spur = 1 To 6
+                z.Add("[Rennergebnis]#|#" & lauf & "##" & spur & "##")
+                Dim n As Integer = If(spur = 1, lauf, 0)
+                z.Add("[Timestamp]#|#" & (n + 1) & "##" & String.Concat(Enumerable.Range(0, n + 1).Select(Function(k) TimeSpan.FromSeconds(k).Ticks & "##")))
+                z.Add("[Rundenzeit]#|#" & n & "##" & String.Concat(Enumerable.Repeat(TimeSpan.FromSeconds(1).Ticks & "##", n)))
+                z.Add("[schnellste]#|#1##" & TimeSpan.FromSeconds(1).Ticks & "##")
+                z.Add("[Stromunterbrechung]#|#" & TimeSpan.FromSeconds(If(n = 8, 3, 0)).Ticks & "##")
+                z.Add("[Fahrer_ID]#|#" & n & "##")
+                z.Add("[Fahrer_Name]#|#Fahrer " & n & "##")
+                z.Add("[Spur_Aktiv]#|#" & (spur = 1) & "##")
+            Next
+        Next
+        Directory.CreateDirectory(strAuswertungPfad)
+        File.WriteAllLines(Path.Combine(strAuswertungPfad, "Acht.aus"), z)
+        Return "Acht.aus"
+    End Function
+
+    <Fact>
+    Public Sub Auswertung_laden_zeigt_das_Endergebnis_von_acht_Fahrern_und_wird_gelöscht()
+        Dim alteAmpel As Boolean = Start_an_Ampel
+        f1.chk_Start_an_Ampel.Checked = True
+        Dim name As String = Auswertungsdatei()
+        beiAnderem = Sub(f)
+                         If TypeOf f Is dlg_Dateien_IO Then
+                             DirectCast(f, dlg_Dateien_IO).txt_Dateiname.Text = name
+                             DirectCast(f, dlg_Dateien_IO).btn_IO_ausführen.PerformClick()
+                         ElseIf TypeOf f Is dlg_Dateien_löschen Then
+                             DirectCast(f, dlg_Dateien_löschen).lst_Dateinamen.SetSelected(0, True)
+                             DirectCast(f, dlg_Dateien_löschen).btn_löschen.PerformClick()
+                         End If
+                     End Sub
+        Dim liste() As String = Nothing
+        beiEndauswertung = Sub(f)
+                               liste = Zeilen(f.lsv_Rennende)
+                               f.btn_schließen.PerformClick()
+                           End Sub
+        Try
+            f1.AuswertungRennenLadenToolStripMenuItem.PerformClick()
+            Assert.Equal(8, f1.dgv_Auswertung.Rows.Count)
+            Assert.Equal("Fahrer 3" & vbNewLine & "3  |  0m", f1.dgv_Auswertung.Item(1, 2).Value)
+            f1.ErgebnisanzeigenToolStripMenuItem.PerformClick()
+            Assert.Equal(Enumerable.Range(1, 8).Select(Function(p) p & "|Fahrer " & (9 - p) & "|").ToArray(), liste.Select(Function(z) z.Substring(0, z.IndexOf("|"c, 2) + 1)).ToArray())
+            Assert.Equal("1|Fahrer 8|Fahrzeugwechsel|8|0|00:01.000|3|00:08.000", liste(0))
+            jaSagen = True
+            f1.AuswertungsdateiLöschenToolStripMenuItem.PerformClick()
+            Assert.False(File.Exists(Path.Combine(strAuswertungPfad, name)))
+            Assert.Empty(meldungen)
+        Finally
+            Start_an_Ampel = alteAmpel
+        End Try
+    End Sub
+End Class

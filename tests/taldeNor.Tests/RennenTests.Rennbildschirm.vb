@@ -1,0 +1,98 @@
+''' <summary>
+''' Jobs of the race screen beyond the plain race: fuel and pit stops, the power-cut penalty.
+''' </summary>
+Partial Public Class RennenTests
+
+    <Fact>
+    Public Sub Tank_warnt_wird_leer_kostet_Strom_und_füllt_sich_in_der_Box()
+        Dim sprache As String = Path.Combine(NeuerOrdner(), "sprache.log")
+        Environment.SetEnvironmentVariable("SPEECH_LOG", sprache)
+        f1.chk_Tanken_ein_aus.Checked = True
+        f1.txt_Tanken_durchschnitt_Rundenzeit.Text = "1"
+        Aufruf(f1, "txt_Tanken_durchschnitt_Rundenzeit_Eingabe_Übernehmen")
+        f1.txt_Tanken_Warnung.Text = "99"
+        Aufruf(f1, "txt_Tanken_Warnung_Eingabe_Übernehmen", Nothing, EventArgs.Empty)
+        f1.cbo_Tanken_Strafe.SelectedIndex = 2
+        f1.txt_Tanken_Strafdauer.Text = "2"
+        Aufruf(f1, "txt_Tanken_Strafdauer_Eingabe_Übernehmen", Nothing, EventArgs.Empty)
+        Taste_Sensorart(6) = Keys.E
+        Taste_Sensorart(12) = Keys.R
+        Rennplan(False)
+        f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
+        Dim r As form_Rennbildschirm = Lauf_starten()
+        ' 12 units of consumption at the average lap of 1 s: a lap of about 0.15 s uses about 80 of 100.
+        Tasten(r, Keys.D1)
+        Threading.Thread.Sleep(150)
+        Tasten(r, Keys.D1)
+        Assert.InRange(CInt(r.lbl_tank1.Text), 1, 99)
+        Threading.Thread.Sleep(110)
+        Tasten(r, Keys.D1)
+        Assert.Equal("0", r.lbl_tank1.Text)
+        Assert.Equal(TimeSpan.FromSeconds(2), Rennen(1).Stromunterbrechung)
+        Assert.True(r.tmr_StromStrafe1.Enabled)
+        Assert.Equal(Drawing.Color.Yellow, r.pan_Spur1.BackColor)
+        ' Two one-second ticks later the power is back.
+        Aufruf(r, "tmr_StromStrafe1_Tick", Nothing, EventArgs.Empty)
+        Assert.True(r.tmr_StromStrafe1.Enabled)
+        Aufruf(r, "tmr_StromStrafe1_Tick", Nothing, EventArgs.Empty)
+        Assert.False(r.tmr_StromStrafe1.Enabled)
+        Assert.NotEqual(Drawing.Color.Yellow, r.pan_Spur1.BackColor)
+        ' Pit entry: after the wait the tank fills by the fill rate per tick; the pit exit stops it.
+        Tasten(r, Keys.E)
+        Assert.True(r.tmr_Tankwarten1.Enabled)
+        Aufruf(r, "tmr_Tankwarten1_Tick", Nothing, EventArgs.Empty)
+        Aufruf(r, "tmr_Tankfüllen1_Tick", Nothing, EventArgs.Empty)
+        Aufruf(r, "tmr_Tankfüllen1_Tick", Nothing, EventArgs.Empty)
+        Assert.Equal((2 * Val(f1.txt_Tanken_Füllrate.Text)).ToString(), r.lbl_tank1.Text)
+        Tasten(r, Keys.R)
+        Assert.False(r.tmr_Tankfüllen1.Enabled)
+        Dim gesprochen As String = File.ReadAllText(sprache)
+        Assert.Contains("|Fahrer 1 in die Box", gesprochen)
+        Assert.Contains("|Fahrer 1 Tank leer", gesprochen)
+    End Sub
+
+    ''' <summary>A sensor hit during the warm-up, evaluated by the warm-up timer.</summary>
+    Private Shared Sub Einfahrtaste(r As form_Rennbildschirm, taste As Keys)
+        Aufruf(r, "Form_Rennbildschirm_KeyDown", r, New KeyEventArgs(taste))
+        Aufruf(r, "tmr_einfahrtimer_Tick", Nothing, EventArgs.Empty)
+    End Sub
+
+    <Fact>
+    Public Sub Einfahren_nach_Runden_endet_nach_der_Runde_jeder_Spur_und_nach_Minuten_auf_Knopfdruck()
+        f1.mnu_Einfahren_Runden.PerformClick()
+        f1.mnu_einfahren_rundendauer.SelectedIndex = 1
+        Rennplan(False)
+        f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
+        f1.btn_Start.PerformClick()
+        Dim r As form_Rennbildschirm = Formulare.form_Rennbildschirm
+        Assert.True(r.btn_einfahren_starten.Visible)
+        r.btn_einfahren_starten.PerformClick()
+        Assert.Equal("Einfahren gestartet", r.lbl_Rennart.Text)
+        Einfahrtaste(r, Keys.D1)
+        Einfahrtaste(r, Keys.D2)
+        Threading.Thread.Sleep(150)
+        Einfahrtaste(r, Keys.D1)
+        Assert.Equal("2", r.lbl_zähler1.Text)
+        Assert.Empty(meldungen)
+        Threading.Thread.Sleep(150)
+        Einfahrtaste(r, Keys.D1)
+        Assert.Equal("2", r.lbl_zähler1.Text)
+        Einfahrtaste(r, Keys.D2)
+        Assert.Equal({"Einfahrzeit ist beendet"}, meldungen)
+        Assert.Equal("0", r.lbl_zähler1.Text)
+        Assert.True(r.btn_Lauf_starten.Enabled)
+        r.btn_Lauf_abbrechen.PerformClick()
+
+        f1.mnu_Einfahren_Minuten.PerformClick()
+        f1.mnu_einfahren_minutendauer.SelectedIndex = 1
+        f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
+        f1.btn_Start.PerformClick()
+        r = Formulare.form_Rennbildschirm
+        r.btn_einfahren_starten.PerformClick()
+        Einfahrtaste(r, Keys.D1)
+        Assert.StartsWith("01:59.", r.lbl_uhr2.Text)
+        r.btn_einfahren_starten.PerformClick()
+        Assert.Equal(2, meldungen.Count)
+        Assert.Equal("Einfahren START", r.btn_einfahren_starten.Text)
+    End Sub
+End Class
