@@ -357,8 +357,10 @@ Lesefehler:
                             geloeschte_datei = dlg_Dateien_löschen.verzeichnis & "\" & Dateiname.Substring(0, Dateiname.Length - 4)
                             von_pfad = dlg_Dateien_löschen.verzeichnis & "\" & Dateiname
                             ' Files go to the recycle bin. The first failure jumps to Löschfehler,
-                            ' and the files after it are not processed.
-                            My.Computer.FileSystem.DeleteFile(von_pfad, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, _
+                            ' and the files after it are not processed. FileIO.FileSystem is called
+                            ' directly: Mono's My.Computer.FileSystem.DeleteFile with these options
+                            ' deletes a folder of that name instead.
+                            FileIO.FileSystem.DeleteFile(von_pfad, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, _
                                                               Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
 
                         End If

@@ -69,7 +69,8 @@ Partial Public Class Form1
         ' The file name is appended without a separator.
         On Error GoTo Fehler
         If Bildname <> "kein Bild" And Bildname <> "" Then
-            bild.Load(strFahrerbilderPfad & Bildname)
+            ' Slashes: Mono's image loader (libgdiplus) does not read backslash paths.
+            bild.Load((strFahrerbilderPfad & Bildname).Replace("\", "/"))
             bild.Visible = True
         Else
             bild.Visible = False
@@ -82,7 +83,7 @@ Fehler:
     Public Sub fahrzeugbild_laden_nächstes_Rennen(ByRef bild As PictureBox, ByVal Bildname As String)
         On Error GoTo Fehler
         If Bildname <> "kein Bild" And Bildname <> "" Then
-            bild.Load(strFahrzeugbilderPfad & Bildname)
+            bild.Load((strFahrzeugbilderPfad & Bildname).Replace("\", "/"))
             bild.Visible = True
         Else
             bild.Visible = False

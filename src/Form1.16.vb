@@ -471,11 +471,12 @@ fehler:
             Dim dateiname As String
 
             ' Files go to the recycle bin. An error on one file jumps to fehler, so the remaining
-            ' selected files are not deleted.
+            ' selected files are not deleted. FileIO.FileSystem is called directly: Mono's
+            ' My.Computer.FileSystem.DeleteFile with these options deletes a folder instead.
             If dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Count > 0 Then
                 For index = 0 To dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Count - 1
                     dateiname = dlg_Dateien_löschen.verzeichnis & "\" & dlg_Dateien_löschen.lst_Dateinamen.SelectedItems(index).ToString
-                    My.Computer.FileSystem.DeleteFile(dateiname, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                    FileIO.FileSystem.DeleteFile(dateiname, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                 Next
             End If
 

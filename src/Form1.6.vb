@@ -104,7 +104,8 @@ Partial Public Class Form1
       ' strFahrerbilderPfad is joined without a separator, so it must end with a backslash. The
       ' list path, in contrast, is joined with Chr(92). sender must have at least one selected
       ' item. On a load error the picture keeps its previous visibility.
-      pic_Fahrerbild.Load(strFahrerbilderPfad & strFahrerbild)
+      ' Slashes: Mono's image loader (libgdiplus) does not read backslash paths.
+      pic_Fahrerbild.Load((strFahrerbilderPfad & strFahrerbild).Replace("\", "/"))
       pic_Fahrerbild.Visible = True
       Exit Sub
 L0:
@@ -455,7 +456,7 @@ L0:
       End If
 
       ' neue Bilddatei öffnen
-      pic_Fahrerbild.Load(strZieldateiPfadUndName)
+      pic_Fahrerbild.Load(strZieldateiPfadUndName.Replace("\", "/"))
       pic_Fahrerbild.Visible = True
 
       ' Grundliste
@@ -519,8 +520,9 @@ L0:
                      dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Item(indexcounter).ToString
 
                ' Files go to the recycle bin. Errors show a system dialog, and the loop continues
-               ' only if no exception is raised.
-               My.Computer.FileSystem.DeleteFile(strDateiquelle, UIOption.OnlyErrorDialogs,
+               ' only if no exception is raised. FileIO.FileSystem is called directly: Mono's
+               ' My.Computer.FileSystem.DeleteFile with these options deletes a folder instead.
+               FileIO.FileSystem.DeleteFile(strDateiquelle, UIOption.OnlyErrorDialogs,
                 RecycleOption.SendToRecycleBin)
             Next
          End If
@@ -554,7 +556,7 @@ L0:
                Else
                   Dim strDateiquelle As String = dlg_Dateien_löschen.verzeichnis & "\" &
                                                  dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Item(indexcounter).ToString
-                  My.Computer.FileSystem.DeleteFile(strDateiquelle, UIOption.OnlyErrorDialogs,
+                  FileIO.FileSystem.DeleteFile(strDateiquelle, UIOption.OnlyErrorDialogs,
                                                     RecycleOption.SendToRecycleBin)
                End If
 

@@ -150,16 +150,18 @@ ErrorBlock1:
                 'Fahrzeugdatei löschen: 
                 On Error Resume Next
                 ' Because of Resume Next, a missing .fzb, .jpg or .gif file does not stop the list
-                ' entry from being removed. Deleted files go to the Recycle Bin.
+                ' entry from being removed. Deleted files go to the Recycle Bin. FileIO.FileSystem
+                ' is called directly: Mono's My.Computer.FileSystem.DeleteFile with these options
+                ' deletes a folder of that name instead.
                 Pfad = strFahrzeugDatenPfad & "\FZ_" & lsv_FahrzeugGrundliste.SelectedItems(0).SubItems(0).Text & ".fzb"
-                My.Computer.FileSystem.DeleteFile(Pfad, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                FileIO.FileSystem.DeleteFile(Pfad, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
 
                 'Fahrzeugbild löschen: 
                 Dateiname = strFahrzeugbilderPfad & "FZ_" & lsv_FahrzeugGrundliste.SelectedItems(0).SubItems(0).Text & ".jpg"
-                My.Computer.FileSystem.DeleteFile(Dateiname, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                FileIO.FileSystem.DeleteFile(Dateiname, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                 'Fahrzeugbild löschen: 
                 Dateiname = strFahrzeugbilderPfad & "FZ_" & lsv_FahrzeugGrundliste.SelectedItems(0).SubItems(0).Text & ".gif"
-                My.Computer.FileSystem.DeleteFile(Dateiname, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                FileIO.FileSystem.DeleteFile(Dateiname, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
 
                 fz_ID = lsv_FahrzeugGrundliste.SelectedItems(0).SubItems(0).Text
 
@@ -241,6 +243,7 @@ ErrorBlock1:
             My.Computer.FileSystem.CreateDirectory(strFahrzeugDatenPfad)
             My.Computer.FileSystem.CreateDirectory(strFahrzeugbilderPfad)
             lsv_FahrzeugGrundliste.Items.Clear()
+            lsv_FahrzeugGrundliste2.Items.Clear()
         End If
         Exit Sub
 ErrorBlock1:

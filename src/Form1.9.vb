@@ -273,7 +273,8 @@ Partial Public Class Form1
             ' No separator is inserted, so strFahrzeugbilderPfad has to end with one. Any failure
             ' here, such as a missing or unreadable file, jumps to Errorhandler and leaves the
             ' picture box as it was.
-            pic_Fahrzeugbild.Load(Startscripte.strFahrzeugbilderPfad + Bilddatei)
+            ' Slashes: Mono's image loader (libgdiplus) does not read backslash paths.
+            pic_Fahrzeugbild.Load((Startscripte.strFahrzeugbilderPfad + Bilddatei).Replace("\", "/"))
             pic_Fahrzeugbild.Visible = True
         End If
         Exit Sub
@@ -555,7 +556,9 @@ Errorhandler:
                             ' file stays, and the remaining selected files are skipped.
                             My.Computer.FileSystem.DeleteDirectory(strBilderverzeichnis, FileIO.DeleteDirectoryOption.DeleteAllContents)
                             'Fahrzeugliste entfernen
-                            My.Computer.FileSystem.DeleteFile(Dateiname, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                            ' FileIO.FileSystem is called directly: Mono's My.Computer.FileSystem.DeleteFile
+                            ' with these options deletes a folder of that name instead.
+                            FileIO.FileSystem.DeleteFile(Dateiname, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
 
 
                         End If

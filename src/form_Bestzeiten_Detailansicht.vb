@@ -39,7 +39,7 @@ Public Class form_Bestzeiten_Detailansicht
             cbo_Spurwahl.Visible = True
             Bestzeiten.Add(New kl_Bestzeitanzeige(1, New List(Of kl_Bestzeiten)))
             ' Index 0 is a filler, so lanes 1..6 sit at their own index. On the first lane
-            ' selection it is overwritten with the still empty list view.
+            ' selection it takes the list view left from an earlier opening.
             Bestzeiten(0).Bestzeit.Add(New kl_Bestzeiten(nullzeit_59, "Fahrername", "Fahrzeugname", 0, "01.01.2000"))
 
             For i = 1 To 6
@@ -48,6 +48,7 @@ Public Class form_Bestzeiten_Detailansicht
             Next
             ' Items.Clear above reset the index to -1, so this always raises SelectedIndexChanged.
             ' That shows lane 1, and it has to come after all six lanes are loaded.
+            spur = 0
             cbo_Spurwahl.SelectedIndex = 0
         End If
 

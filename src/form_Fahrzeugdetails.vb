@@ -79,7 +79,8 @@ Public Class form_Fahrzeugdetails
             strDateiZiel_Fahrzeugbild = strFahrzeugbilderPfad & strNeuBildName
             strDateiName_Fahrzeugbild = strNeuBildName
             strDateiPfad_Fahrzeugbild = strFahrzeugbilderPfad & ausgewähltesFahrzeug.Bild
-            pic_Fahrzeugbild.Load(strDateiPfad_Fahrzeugbild)
+            ' Slashes: Mono's image loader (libgdiplus) does not read backslash paths.
+            pic_Fahrzeugbild.Load(strDateiPfad_Fahrzeugbild.Replace("\", "/"))
             pic_Fahrzeugbild.Visible = True
             btn_Bildauswählen.Text = "kein Bild"
             lbl_keinBild.Visible = False

@@ -698,8 +698,10 @@ Public Class form_Hardwareeinstellungen_AT2560
             If dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Count > 0 Then
                 For i = 0 To dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Count - 1
                     Dim pfad As String = dlg_Dateien_löschen.verzeichnis & "\" & dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Item(i).ToString
-                    ' Files go to the recycle bin, and only error dialogs are shown.
-                    My.Computer.FileSystem.DeleteFile(pfad,
+                    ' Files go to the recycle bin, and only error dialogs are shown. FileIO.FileSystem
+                    ' is called directly: Mono's My.Computer.FileSystem.DeleteFile with these options
+                    ' deletes a folder of that name instead.
+                    FileIO.FileSystem.DeleteFile(pfad,
                                  Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs,
                                  Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                 Next

@@ -244,6 +244,7 @@ Public Class form_Hardwareeinstellungen_CU
     Private Sub btn_abbrechen_Click(sender As System.Object, e As System.EventArgs) Handles btn_abbrechen.Click
         COM_Port_digital = COM_Port_einstellungen
         tmr_CU_Einstellungen.Enabled = False
+        tmr_Abfrage_Zieldurchfahrt.Enabled = False
         Me.Close()
     End Sub
 
@@ -264,6 +265,7 @@ Public Class form_Hardwareeinstellungen_CU
         End If
 
         tmr_CU_Einstellungen.Enabled = False
+        tmr_Abfrage_Zieldurchfahrt.Enabled = False
         Me.Close()
 
     End Sub

@@ -2,6 +2,7 @@ Imports System.Diagnostics
 Imports System.Runtime.InteropServices
 Imports System.Drawing
 Imports System.Text
+Imports System.Reflection
 
 ''' <summary>
 ''' Mono 6.8 sets the DTR line when it opens a port. A pseudo-terminal has no modem lines, and
@@ -121,6 +122,11 @@ Public Class AT2560Tests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+            If Not TypeOf f Is Form1 Then f.Close()
+        Next
+        rennstatus = "kein"
+        Formulare.Form1.Enabled = True
         MeldungenBestätigen(Sub() If Formulare.Form1.Visible Then Formulare.Form1.Close())
         Formulare.Form1.SerialPort_arduino.Close()
         If kasten IsNot Nothing Then kasten.Dispose()
@@ -236,6 +242,132 @@ Public Class AT2560Tests
         Next
         Assert.True(kasten.Hat("< " & IS_Befehl))
         Assert.Equal(6, IS_Befehl.Split("."c).Length)
+    End Sub
+
+    Private Shared Function Aufruf(ziel As Object, name As String, ParamArray werte() As Object) As Object
+        Return ziel.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(ziel, werte)
+    End Function
+
+    ''' <summary>
+    ''' Starts the program and connects the box with the given pin assignments ("pin=events"); switching
+    ''' to the box empties the vehicle choice, so two vehicles are chosen again.
+    ''' </summary>
+    Private Sub Box_verbinden(ParamArray belegung() As String)
+        Starten()
+        Dim f1 As Form1 = Formulare.Form1
+        For Each b In belegung
+            AT2560_Sensor(CInt(b.Split("="c)(0))) = "0##" & b.Split("="c)(1)
+        Next
+        IS_Befehl = ":IS," & String.Join(".", belegung.Select(Function(b) b.Split("="c)(0))) & ";"
+        f1.AnalogrennbahnMitAT2560ToolStripMenuItem.PerformClick()
+        Assert.True(kasten.Hat("< " & IS_Befehl))
+        f1.btn_Fahrzeuge.PerformClick()
+        f1.lsv_FahrzeugGrundliste.Items(0).Selected = True
+        f1.btn_Fz_auswählen.PerformClick()
+        f1.btn_Fz_auswählen.PerformClick()
+        f1.txt_Timeout.Text = "0.1"
+        Aufruf(f1, "Zeitwerte_aus_Eingaben_übernehmen")
+        f1.txt_dauer_runden.Text = "2"
+        Aufruf(f1, "Renndauer_Texteingabe_LostFocus", Nothing, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Plans the heats, starts the first and runs its start lights to green.</summary>
+    Private Shared Function Lauf_starten() As form_Rennbildschirm
+        Dim f1 As Form1 = Formulare.Form1
+        MeldungenBestätigen(AddressOf f1.btn_Rennen.PerformClick)
+        f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
+        f1.btn_Start.PerformClick()
+        Dim r As form_Rennbildschirm = Formulare.form_Rennbildschirm
+        r.btn_Lauf_starten.PerformClick()
+        For Each t In {"tmr_Ampel_R1_Tick", "tmr_Ampel_R2_Tick", "tmr_Ampel_R3_Tick", "tmr_Ampel_R4_Tick", "tmr_Ampel_R5_Tick", "tmr_Ampel_Grün_Tick", "tmr_Ampel_aus_Tick"}
+            Aufruf(r, t, Nothing, EventArgs.Empty)
+        Next
+        Return r
+    End Function
+
+    ''' <summary>The box sends a hit on pin; the race screen reads and evaluates it.</summary>
+    Private Sub Treffer(r As form_Rennbildschirm, pin As Integer)
+        Threading.Thread.Sleep(150)
+        Dim gesendet As Integer = kasten.Protokoll.Split({"> :S"}, StringSplitOptions.None).Length
+        kasten.Treffer(pin)
+        Warten(Function() kasten.Protokoll.Split({"> :S"}, StringSplitOptions.None).Length > gesendet, 5)
+        Threading.Thread.Sleep(50)
+        Aufruf(r, "tmr_Hardwareabfrage_Tick", Nothing, EventArgs.Empty)
+        Aufruf(r, "Hauptrenntimer_Tick", Nothing, EventArgs.Empty)
+    End Sub
+
+    <Fact>
+    Public Sub Lauf_zählt_Runden_und_Sektor_aus_Treffern_der_Box()
+        Box_verbinden("13=1", "11=2", "9=19")
+        Formulare.Form1.SektorenToolStripMenuItem1.PerformClick()
+        Dim r As form_Rennbildschirm = Lauf_starten()
+        Assert.Equal("begonnen", rennstatus)
+        For Each pin In {13, 11, 9, 13, 11, 9, 13}
+            Treffer(r, pin)
+        Next
+        Assert.Equal("2", r.lbl_zähler1.Text)
+        Assert.Equal("1", r.lbl_zähler2.Text)
+        Assert.NotEqual(Nullzeit, Rennen(1).Sektorzeit1(0))
+        Assert.Equal(3, Rennen(1).Timestamp.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Box_Treffer_an_Boxeneinfahrt_Boxenausfahrt_und_Chaostaster_wirken_im_Lauf()
+        Box_verbinden("13=1", "7=7", "6=13", "5=32")
+        Formulare.Form1.chk_Tanken_ein_aus.Checked = True
+        Dim r As form_Rennbildschirm = Lauf_starten()
+        Treffer(r, 13)
+        Treffer(r, 7)
+        Assert.True(r.tmr_Tankwarten1.Enabled)
+        Treffer(r, 6)
+        Assert.False(r.tmr_Tankwarten1.Enabled)
+        Dim vorher As Integer = kasten.Protokoll.Length
+        Treffer(r, 5)
+        Assert.True(r.chaoswatch.IsRunning)
+        Assert.True(r.strafcheckbox(1))
+        Warten(Function() kasten.Protokoll.Substring(vorher).Contains("< :C1;"), 5)
+        Assert.Contains("< :P00;", kasten.Protokoll.Substring(vorher))
+        Assert.Contains("< :C1;", kasten.Protokoll.Substring(vorher))
+    End Sub
+
+    ''' <summary>Runs aktion; the file dialog it opens gets the name, the settings dialog opened after it is closed.</summary>
+    Private Shared Sub Dateidialog(aktion As Action, name As String)
+        MitAntwort(Of form_Hardwareeinstellungen_AT2560)(
+            Sub() MitAntwort(Of dlg_Dateien_IO)(aktion,
+                                                Sub(d)
+                                                    d.txt_Dateiname.Text = name
+                                                    d.btn_IO_ausführen.PerformClick()
+                                                End Sub),
+            Sub(f) f.Close())
+    End Sub
+
+    <Fact>
+    Public Sub Einstellungsdatei_speichern_laden_löschen_und_Ampelrichtung_im_Dialog()
+        Starten()
+        Dim datei As String = strAT2560_Pfad & "bahn2.at"
+        ImDialog(Sub(f)
+                     f.RechtsNachLinksToolStripMenuItem.PerformClick()
+                     f.chk_Ampel1.Checked = True
+                     f.DateiSpeichernToolStripMenuItem.PerformClick()
+                 End Sub)
+        Dateidialog(Sub() Warten(Function() File.Exists(datei), 10), "bahn2")
+        Assert.Equal("bahn2.at", strAT2560_Name)
+        Assert.Contains("[Ampelrichtung]#|#False", File.ReadAllText(datei))
+        Assert.True(kasten.Hat("< :A51;"))
+        Assert.DoesNotContain("< :A11;", kasten.Protokoll)
+
+        ImDialog(Sub(f) f.DateiLadenToolStripMenuItem.PerformClick())
+        Dateidialog(Sub() Warten(Function() strAT2560_Name = "analog_Standard.at", 10), "analog_Standard.at")
+        Assert.True(Ampelrichtung)
+
+        ImDialog(Sub(f) MeldungenBestätigen(Sub() MitAntwort(Of dlg_Dateien_löschen)(
+                     AddressOf f.DateiLöschenToolStripMenuItem.PerformClick,
+                     Sub(d)
+                         d.lst_Dateinamen.SelectedItem = "bahn2.at"
+                         d.btn_löschen.PerformClick()
+                     End Sub)))
+        Assert.False(File.Exists(datei))
+        Assert.True(File.Exists(strAT2560_Pfad & "analog_Standard.at"))
     End Sub
 
     <Fact>

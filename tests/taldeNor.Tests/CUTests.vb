@@ -320,4 +320,33 @@ Public Class CUTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Nach_dem_CU_Dialog_wird_die_CU_nicht_weiter_abgefragt()
+        Using cu As New CUErsatz
+            Form1_laden()
+            Dim alterPort As String = COM_Port_digital
+            Try
+                Dim f As Form1 = Formulare.Form1
+                CU_Lizenz_gültig = True
+                MitAntwort(Of form_Hardwareeinstellungen_CU)(
+                    Sub() f.CarreraControlUnitEinstellungenToolStripMenuItem.PerformClick(),
+                    Sub(d)
+                        d.ToolStripComboBox2.Items.Add(cu.Programm)
+                        d.ToolStripComboBox2.SelectedItem = cu.Programm
+                        d.btn_ok.PerformClick()
+                    End Sub)
+                ' Replies still under way are dropped; a dialog that went on polling would pile up
+                ' new ones that the race screen later reads one per tick.
+                Warten(Function() False, 0.5)
+                f.SerialPort_cu.DiscardInBuffer()
+                Warten(Function() False, 1)
+                Assert.Equal(0, f.SerialPort_cu.BytesToRead)
+            Finally
+                Form1_schließen()
+                COM_Port_digital = alterPort
+                digitalport_geöffnet = False
+            End Try
+        End Using
+    End Sub
+
 End Class

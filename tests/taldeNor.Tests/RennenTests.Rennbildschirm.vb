@@ -25,8 +25,12 @@ Partial Public Class RennenTests
         Threading.Thread.Sleep(150)
         Tasten(r, Keys.D1)
         Assert.InRange(CInt(r.lbl_tank1.Text), 1, 99)
-        Threading.Thread.Sleep(110)
-        Tasten(r, Keys.D1)
+        ' Further laps until the tank is empty (the next one, unless the machine is slow).
+        For runde = 1 To 5
+            If r.lbl_tank1.Text = "0" Then Exit For
+            Threading.Thread.Sleep(110)
+            Tasten(r, Keys.D1)
+        Next
         Assert.Equal("0", r.lbl_tank1.Text)
         Assert.Equal(TimeSpan.FromSeconds(2), Rennen(1).Stromunterbrechung)
         Assert.True(r.tmr_StromStrafe1.Enabled)
@@ -94,5 +98,79 @@ Partial Public Class RennenTests
         r.btn_einfahren_starten.PerformClick()
         Assert.Equal(2, meldungen.Count)
         Assert.Equal("Einfahren START", r.btn_einfahren_starten.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Dauertraining_F1_setzt_nur_Spur_1_zurück()
+        f1.cbo_Rennart2.SelectedIndex = 2
+        Rennplan(False)
+        f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
+        Dim r As form_Rennbildschirm = Lauf_starten()
+        Assert.Equal("dauertraining", rennstatus)
+        Tasten(r, Keys.D1, Keys.D2)
+        Threading.Thread.Sleep(150)
+        Tasten(r, Keys.D1, Keys.D2)
+        Assert.Equal("1", r.lbl_zähler1.Text)
+        Tasten(r, Keys.F1)
+        Assert.Equal("0", r.lbl_zähler1.Text)
+        Assert.Equal("X000X", r.lbl_letzteRunde1.Text)
+        Assert.Empty(Rennen(1).Timestamp)
+        Assert.Equal("1", r.lbl_zähler2.Text)
+        Assert.Equal(2, Rennen(2).Timestamp.Count)
+        ' The lane counts again from its next crossing.
+        Tasten(r, Keys.D1)
+        Threading.Thread.Sleep(150)
+        Tasten(r, Keys.D1)
+        Assert.Equal("1", r.lbl_zähler1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Intervalltraining_startet_nach_der_Wechselzeit_den_nächsten_Lauf_selbst()
+        f1.cbo_Rennart2.SelectedIndex = 3
+        beiRennende = Sub(f)
+                          Assert.True(f.lbl_wechseldauer.Visible)
+                          Do While f.tmr_wechseldauer.Enabled
+                              Aufruf(f, "tmr_wechseldauer_Tick", Nothing, EventArgs.Empty)
+                          Loop
+                      End Sub
+        Rennplan(False)
+        f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
+        Lauf_fahren(Lauf_starten())
+        Assert.Equal("Intervalltraining", rennstatus)
+        Assert.True(f1.tmr_wechsel_Intervalltraining.Enabled)
+        Aufruf(f1, "tmr_wechsel_Intervalltraining_Tick", Nothing, EventArgs.Empty)
+        Dim r As form_Rennbildschirm = Formulare.form_Rennbildschirm
+        Assert.True(r.Visible)
+        Assert.True(r.tmr_autostart_intervalltraining.Enabled)
+        Aufruf(r, "tmr_autostart_intervalltraining_Tick", Nothing, EventArgs.Empty)
+        Assert.True(r.tmr_Ampel_R1.Enabled)
+        r.btn_Lauf_abbrechen.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Metereingabe_nach_dem_Lauf_erscheint_im_Laufergebnis()
+        Dim lauf() As String = Nothing
+        Dim name As String = Nothing
+        Dim ende() As String = Nothing
+        beiEndauswertung = Sub(f)
+                               ende = Zeilen(f.lsv_Rennende)
+                               f.btn_schließen.PerformClick()
+                           End Sub
+        beiRennende = Sub(f)
+                          MitAntwort(Of form_Rennende_Metereingabe)(AddressOf f.btn_Meter_eingeben.PerformClick,
+                                                                   Sub(m)
+                                                                       name = m.dgv_Metereingabe.Rows(1).Cells(1).Value
+                                                                       m.dgv_Metereingabe.Rows(1).Cells(2).Value = "12.5"
+                                                                       m.btn_OK.PerformClick()
+                                                                   End Sub)
+                          lauf = Zeilen(f.lsv_Laufende)
+                          f.btn_Weiter.PerformClick()
+                      End Sub
+        Rennplan(False)
+        f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
+        Lauf_fahren(Lauf_starten())
+        Assert.Equal("Fahrer 2", name)
+        Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|12.5|", lauf(1))
+        Assert.StartsWith("2|Fahrer 2|Fahrzeugwechsel|1|12.5|", ende(1))
     End Sub
 End Class

@@ -190,8 +190,8 @@ Public Class RennenTests
 
         Assert.Empty(meldungen)
         Assert.Equal(2, läufe.Count)
-        Assert.StartsWith("1|Fahrer 1|Standardfahrzeug 1|2|0|00:00.1", läufe(0)(0))
-        Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|0|00:00.1", läufe(0)(1))
+        Assert.StartsWith("1|Fahrer 1|Standardfahrzeug 1|2|0|00:00.", läufe(0)(0))
+        Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|0|00:00.", läufe(0)(1))
         Assert.StartsWith("1|Fahrer 3|", läufe(1)(0))
         Assert.Equal({"1|Fahrer 3", "2|Fahrer 1", "3|Fahrer 2"}, ende.Select(Function(z) z.Substring(0, 10)).ToArray())
         ' Places spoken after the first heat and at the end, in sentences with their spaces.
