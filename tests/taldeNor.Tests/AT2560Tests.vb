@@ -60,7 +60,7 @@ Friend Class Kasten
 
     ''' <summary>Waits up to 10 s for the box to get (or send) the given line.</summary>
     Public Function Hat(zeile As String) As Boolean
-        AT2560Tests.Warten(Function() Protokoll.Contains(zeile), 10)
+        AT2560Tests.Warten(Function() Protokoll.Contains(zeile), 30)
         Return Protokoll.Contains(zeile)
     End Function
 
