@@ -37,7 +37,7 @@ Friend Class Kasten
         als_seriellen_Port_erlauben()
         Dim ende As String = Path.Combine(NeuerOrdner(), "box")
         socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Port & " pty,raw,echo=0,link=" & ende) With {.UseShellExecute = False})
-        AT2560Tests.Warten(Function() File.Exists(Port) And File.Exists(ende), 5)
+        Warten(Function() File.Exists(Port) And File.Exists(ende), 5)
         Dim exe As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(Kasten).Assembly.CodeBase).LocalPath), "AT2560.exe")
         box = New Process With {.StartInfo = New ProcessStartInfo("mono", """" & exe & """ " & ende) With {
             .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}}
@@ -60,7 +60,7 @@ Friend Class Kasten
 
     ''' <summary>Waits up to 10 s for the box to get (or send) the given line.</summary>
     Public Function Hat(zeile As String) As Boolean
-        AT2560Tests.Warten(Function() Protokoll.Contains(zeile), 30)
+        Warten(Function() Protokoll.Contains(zeile), 30)
         Return Protokoll.Contains(zeile)
     End Function
 
@@ -95,14 +95,6 @@ Public Class AT2560Tests
     Private ReadOnly alterSystemPfad As String = strSystemPfad
     Private ReadOnly daten As String = Path.Combine(NeuerOrdner(), "daten")
     Private kasten As Kasten
-
-    Public Shared Sub Warten(bis As Func(Of Boolean), Optional sekunden As Integer = 20)
-        Dim ende As Date = Date.Now.AddSeconds(sekunden)
-        Do Until bis() OrElse Date.Now > ende
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
 
     ''' <summary>Starts the box and the program on a fresh data folder (setup wizard answered).</summary>
     Private Sub Starten(Optional Port As String = Nothing)

@@ -46,14 +46,6 @@ Public Class EinstellungenTests
         ziel.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ziel, args)
     End Sub
 
-    Private Shared Sub Warten(bis As Func(Of Boolean))
-        Dim ende As Date = Date.Now.AddSeconds(20)
-        Do Until bis() OrElse Date.Now > ende
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     ''' <summary>Starts the program on the test's data folder; the setup wizard of the first start is confirmed.</summary>
     Private Function Starten() As Form1
         strSystemPfad = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)

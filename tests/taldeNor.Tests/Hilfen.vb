@@ -59,6 +59,15 @@ Module Hilfen
         End Try
     End Sub
 
+    ''' <summary>Lets the program's timers run until bis holds, at most the given seconds.</summary>
+    Public Sub Warten(bis As Func(Of Boolean), Optional sekunden As Integer = 20)
+        Dim ende As Date = Date.Now.AddSeconds(sekunden)
+        Do Until bis() OrElse Date.Now > ende
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
     Public Function NeuerOrdner() As String
         Dim pfad As String = Path.Combine(Path.GetTempPath(), "taldeNor-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(pfad)

@@ -4,14 +4,6 @@
 ''' </summary>
 Public Class ProgrammstartTests
 
-    Private Shared Sub Warten(bis As Func(Of Boolean))
-        Dim ende As Date = Date.Now.AddSeconds(20)
-        Do Until bis() OrElse Date.Now > ende
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     <Fact>
     Public Sub Erster_Start_legt_Daten_an_Ende_speichert_zweiter_Start_lädt()
         Dim altePfade() As String = {strSystemPfad, strSystemDatenPfad}

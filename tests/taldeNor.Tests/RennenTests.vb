@@ -110,14 +110,6 @@ Public Class RennenTests
         End Try
     End Function
 
-    Private Shared Sub Warten(bis As Func(Of Boolean))
-        Dim ende As Date = Date.Now.AddSeconds(20)
-        Do Until bis() OrElse Date.Now > ende
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     Private Shared Function Zeilen(l As ListView) As String()
         Return l.Items.Cast(Of ListViewItem).Select(Function(it) String.Join("|", it.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
     End Function

@@ -4,14 +4,6 @@
 ''' </summary>
 Public Class SpracheTests
 
-    Private Shared Sub Warten(bis As Func(Of Boolean))
-        Dim ende As Date = Date.Now.AddSeconds(20)
-        Do Until bis() OrElse Date.Now > ende
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     ''' <summary>Starts Form1 on a fresh data folder (first start, wizard finished) and runs aktion.</summary>
     Private Shared Sub MitProgramm(aktion As Action(Of String))
         Dim altePfade() As String = {strSystemPfad, strSystemDatenPfad}
