@@ -628,7 +628,7 @@ L0:
     Public Sub ampelbild_laden(ByRef bild As PictureBox, Bildname As String)
 
         On Error GoTo L0
-        bild.Load(strSystemPfad + "\Ampel\" + Bildname)
+        bild.Load((strSystemPfad + "\Ampel\" + Bildname).Replace("\", "/"))
 
 L0:
 

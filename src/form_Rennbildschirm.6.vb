@@ -359,9 +359,10 @@ L0:
     End Sub
 
     Public Sub ampelbild_laden(ByRef bild As PictureBox, Bildname As String)
-        ' A missing light image leaves the old picture in place.
+        ' A missing light image leaves the old picture in place. Slashes: Mono's image loader
+        ' (libgdiplus) does not read backslash paths.
         On Error GoTo L0
-        bild.Load(strSystemPfad & "\Ampel\" & Bildname)
+        bild.Load((strSystemPfad & "\Ampel\" & Bildname).Replace("\", "/"))
 L0:
     End Sub
 

@@ -23,12 +23,14 @@ End Module
 
 ''' <summary>
 ''' The box stand-in (stubs/AT2560) on one end of a socat pseudo-terminal pair; the program's end is
-''' a link /dev/ttyUSB&lt;process id&gt;, so the program's port list shows it. Treffer types a pin.
+''' a link /dev/ttyUSB&lt;process id&gt;&lt;number&gt;, so the program's port list shows it. Treffer types a pin.
 ''' </summary>
 Friend Class Kasten
     Implements IDisposable
 
-    Public ReadOnly Port As String = "/dev/ttyUSB" & Process.GetCurrentProcess().Id
+    Private Shared nummer As Integer = 0
+    ' A link of its own for every box: a killed socat leaves its link behind.
+    Public ReadOnly Port As String = "/dev/ttyUSB" & Process.GetCurrentProcess().Id & Threading.Interlocked.Increment(nummer)
     Private ReadOnly socat As Process
     Private ReadOnly box As Process
     Private ReadOnly log As New StringBuilder
@@ -80,7 +82,7 @@ Friend Class Kasten
             socat.WaitForExit(3000)
         Catch
         End Try
-        If File.Exists(Port) Then File.Delete(Port)
+        File.Delete(Port)
     End Sub
 End Class
 
