@@ -104,14 +104,8 @@ Public Class AT2560Tests
         strSystemDatenPfad = daten
         ' The program's delivered data lie beside the test assembly.
         strSystemPfad = Path.GetDirectoryName(New Uri(GetType(Kasten).Assembly.CodeBase).LocalPath)
-        Programmstart = True
         Formulare.form_Hardwareeinstellungen_AT2560 = Nothing
-        MitAntwort(Of form_erster_Programmstart)(
-            Sub()
-                Formulare.Form1.Show()
-                Warten(Function() Not Programmstart)
-            End Sub,
-            Sub(f) f.btn_Fertig.PerformClick())
+        Erster_Start()
         COM_Port_analog = If(Port, kasten.Port)
     End Sub
 

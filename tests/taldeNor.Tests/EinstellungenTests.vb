@@ -50,13 +50,7 @@ Public Class EinstellungenTests
     Private Function Starten() As Form1
         strSystemPfad = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
         strSystemDatenPfad = daten
-        Programmstart = True
-        MitAntwort(Of form_erster_Programmstart)(
-            Sub()
-                Formulare.Form1.Show()
-                Warten(Function() Not Programmstart)
-            End Sub,
-            Sub(f) f.btn_Fertig.PerformClick())
+        Erster_Start()
         Return Formulare.Form1
     End Function
 

@@ -14,20 +14,12 @@ Module Hilfen
         End Get
     End Property
 
-    ''' <summary>
-    ''' Runs aktion; while it runs, the first open form of type T is handed to antwort (which
-    ''' presses a button or closes it). Modal dialogs so never hang a test.
-    ''' </summary>
-    Public Sub MitAntwort(Of T As Form)(aktion As Action, antwort As Action(Of T))
+    ''' <summary>Runs aktion while a 50 ms timer calls tick, paused during each call, until tick returns True.</summary>
+    Private Sub MitUhr(aktion As Action, tick As Func(Of Boolean))
         Dim uhr As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler uhr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms
-                                     If TypeOf f Is T AndAlso f.Visible Then
-                                         uhr.Stop()
-                                         antwort(DirectCast(f, T))
-                                         Exit For
-                                     End If
-                                 Next
+                                 uhr.Stop()
+                                 If Not tick() Then uhr.Start()
                              End Sub
         uhr.Start()
         Try
@@ -38,25 +30,39 @@ Module Hilfen
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs aktion; while it runs, the first open form of type T is handed to antwort (which
+    ''' presses a button or closes it). Modal dialogs so never hang a test.
+    ''' </summary>
+    Public Sub MitAntwort(Of T As Form)(aktion As Action, antwort As Action(Of T))
+        MitUhr(aktion, Function()
+                           Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                           If f Is Nothing Then Return False
+                           antwort(f)
+                           Return True
+                       End Function)
+    End Sub
+
     ''' <summary>Answers every message box with OK (or the given button) while aktion runs.</summary>
     Public Sub MeldungenBestätigen(aktion As Action, Optional knopf As String = "btn_ok")
-        Dim uhr As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler uhr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms
-                                     If TypeOf f Is form_msgAusgabe AndAlso f.Visible Then
-                                         Dim b As Button = DirectCast(f.Controls.Find(knopf, True).FirstOrDefault(), Button)
-                                         If b IsNot Nothing AndAlso b.Visible Then b.PerformClick() Else f.Close()
-                                         Exit For
-                                     End If
-                                 Next
-                             End Sub
-        uhr.Start()
-        Try
-            aktion()
-        Finally
-            uhr.Stop()
-            uhr.Dispose()
-        End Try
+        MitUhr(aktion, Function()
+                           Dim f As form_msgAusgabe = Application.OpenForms.OfType(Of form_msgAusgabe).FirstOrDefault(Function(x) x.Visible)
+                           If f Is Nothing Then Return False
+                           Dim b As Button = DirectCast(f.Controls.Find(knopf, True).FirstOrDefault(), Button)
+                           If b IsNot Nothing AndAlso b.Visible Then b.PerformClick() Else f.Close()
+                           Return False
+                       End Function)
+    End Sub
+
+    ''' <summary>Starts Form1 as a first start does and finishes the setup wizard.</summary>
+    Public Sub Erster_Start()
+        Programmstart = True
+        MitAntwort(Of form_erster_Programmstart)(
+            Sub()
+                Formulare.Form1.Show()
+                Warten(Function() Not Programmstart)
+            End Sub,
+            Sub(f) f.btn_Fertig.PerformClick())
     End Sub
 
     ''' <summary>Lets the program's timers run until bis holds, at most the given seconds.</summary>

@@ -10,14 +10,8 @@ Public Class ProgrammstartTests
         Dim daten As String = Path.Combine(NeuerOrdner(), "daten")
         strSystemPfad = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
         strSystemDatenPfad = daten
-        Programmstart = True
         Try
-            MitAntwort(Of form_erster_Programmstart)(
-                Sub()
-                    Formulare.Form1.Show()
-                    Warten(Function() Not Programmstart)
-                End Sub,
-                Sub(f) f.btn_Fertig.PerformClick())
+            Erster_Start()
             Assert.False(Programmstart)
             Assert.True(File.Exists(Path.Combine(daten, "Einstellungen", "einstellungen.ini")))
             Assert.True(Formulare.Form1.lsV_FahrerGrundliste.Items.Count > 0)
