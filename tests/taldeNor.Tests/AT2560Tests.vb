@@ -232,10 +232,6 @@ Public Class AT2560Tests
         Assert.Equal(6, IS_Befehl.Split("."c).Length)
     End Sub
 
-    Private Shared Function Aufruf(ziel As Object, name As String, ParamArray werte() As Object) As Object
-        Return ziel.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(ziel, werte)
-    End Function
-
     ''' <summary>
     ''' Starts the program and connects the box with the given pin assignments ("pin=events"); switching
     ''' to the box empties the vehicle choice, so two vehicles are chosen again.
@@ -266,10 +262,7 @@ Public Class AT2560Tests
         f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
         f1.btn_Start.PerformClick()
         Dim r As form_Rennbildschirm = Formulare.form_Rennbildschirm
-        r.btn_Lauf_starten.PerformClick()
-        For Each t In {"tmr_Ampel_R1_Tick", "tmr_Ampel_R2_Tick", "tmr_Ampel_R3_Tick", "tmr_Ampel_R4_Tick", "tmr_Ampel_R5_Tick", "tmr_Ampel_Grün_Tick", "tmr_Ampel_aus_Tick"}
-            Aufruf(r, t, Nothing, EventArgs.Empty)
-        Next
+        Start_bis_Grün(r)
         Return r
     End Function
 

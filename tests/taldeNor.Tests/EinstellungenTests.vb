@@ -42,10 +42,6 @@ Public Class EinstellungenTests
         farben = 0
     End Sub
 
-    Private Shared Sub Aufrufen(ziel As Object, name As String, ParamArray args() As Object)
-        ziel.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ziel, args)
-    End Sub
-
     ''' <summary>Starts the program on the test's data folder; the setup wizard of the first start is confirmed.</summary>
     Private Function Starten() As Form1
         strSystemPfad = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
@@ -68,15 +64,15 @@ Public Class EinstellungenTests
         f.btn_Einstellungen.PerformClick()
         f.cbo_Programmstart.SelectedIndex = 5
         f.txt_Timeout.Text = "2.5"
-        Aufrufen(f, "Zeitwerte_aus_Eingaben_übernehmen")
+        Aufruf(f, "Zeitwerte_aus_Eingaben_übernehmen")
         f.cbo_Rennauswertung_nach.SelectedIndex = 1
         f.cbo_Laufende_Zeitrennen.SelectedIndex = 1
         f.chk_Tanken_ein_aus.Checked = True
         f.txt_Chaosstrafzeit.Text = "9"
-        Aufrufen(f, "txt_Chaosstrafzeit_Eingabe_Übernehmen")
+        Aufruf(f, "txt_Chaosstrafzeit_Eingabe_Übernehmen")
         f.chk_Start_an_Ampel.Checked = True
         f.txt_wechseldauer.Text = "45"
-        Aufrufen(f, "txt_Wechseldauer_Eingabe_Übernehmen")
+        Aufruf(f, "txt_Wechseldauer_Eingabe_Übernehmen")
         Datei_wählen(Sub() f.ProfilSpeichernToolStripMenuItem.PerformClick(), "eigen")
         Assert.True(File.Exists(Path.Combine(daten, "Einstellungen", "eigen.ini")))
         f.Close()
@@ -106,7 +102,7 @@ Public Class EinstellungenTests
             Sub() f.SimulationseinstellungenToolStripMenuItem.PerformClick(),
             Sub(d)
                 d.lsv_Sensoren.Items(6).Selected = True
-                Aufrufen(d, "form_KeyDown", d, New KeyEventArgs(Keys.Q))
+                Aufruf(d, "form_KeyDown", d, New KeyEventArgs(Keys.Q))
                 d.Button2.PerformClick()
             End Sub)
         MitAntwort(Of form_Farben)(Sub() f.FarbmenüToolStripMenuItem.PerformClick(),
@@ -219,8 +215,8 @@ Public Class EinstellungenTests
             Environment.CurrentDirectory = strSystemPfad
             MitAntwort(Of dlg_Information)(Sub() f.ProgramminformationToolStripMenuItem.PerformClick(),
                                            Sub(d)
-                                               Aufrufen(d, "Label4_Click", d.Label4, EventArgs.Empty)
-                                               Aufrufen(d, "Label8_Click", d.Label8, EventArgs.Empty)
+                                               Aufruf(d, "Label4_Click", d.Label4, EventArgs.Empty)
+                                               Aufruf(d, "Label8_Click", d.Label8, EventArgs.Empty)
                                                d.Close()
                                            End Sub)
             MitAntwort(Of form_Updateinformation)(Sub() f.UpdateinformationToolStripMenuItem.PerformClick(),
@@ -277,7 +273,7 @@ Public Class EinstellungenTests
     Public Sub Wechseldauer_gilt_von_10_bis_999_sonst_30(eingabe As String, erwartet As Integer)
         Dim f As Form1 = Formulare.Form1
         f.txt_wechseldauer.Text = eingabe
-        Aufrufen(f, "txt_Wechseldauer_Eingabe_Übernehmen")
+        Aufruf(f, "txt_Wechseldauer_Eingabe_Übernehmen")
         Assert.Equal(erwartet, wechseldauer)
         Assert.Equal(CStr(erwartet), f.txt_wechseldauer.Text)
         f.Dispose()

@@ -1,4 +1,5 @@
 Imports System.Threading
+Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -72,6 +73,23 @@ Module Hilfen
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop
+    End Sub
+
+    ''' <summary>Calls a form's own (also private) handler or timer tick by name.</summary>
+    Public Function Aufruf(ziel As Object, name As String, ParamArray werte() As Object) As Object
+        Try
+            Return ziel.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(ziel, werte)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    ''' <summary>Presses "Lauf starten" on the race screen and runs its start lights to green.</summary>
+    Public Sub Start_bis_Grün(r As form_Rennbildschirm)
+        r.btn_Lauf_starten.PerformClick()
+        For Each t In {"tmr_Ampel_R1_Tick", "tmr_Ampel_R2_Tick", "tmr_Ampel_R3_Tick", "tmr_Ampel_R4_Tick", "tmr_Ampel_R5_Tick", "tmr_Ampel_Grün_Tick", "tmr_Ampel_aus_Tick"}
+            Aufruf(r, t, Nothing, EventArgs.Empty)
+        Next
     End Sub
 
     Public Function NeuerOrdner() As String

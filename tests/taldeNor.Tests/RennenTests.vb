@@ -102,14 +102,6 @@ Public Class RennenTests
         End Try
     End Sub
 
-    Private Shared Function Aufruf(ziel As Object, name As String, ParamArray werte() As Object) As Object
-        Try
-            Return ziel.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(ziel, werte)
-        Catch ex As TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Function
-
     Private Shared Function Zeilen(l As ListView) As String()
         Return l.Items.Cast(Of ListViewItem).Select(Function(it) String.Join("|", it.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
     End Function
@@ -127,10 +119,7 @@ Public Class RennenTests
     Private Function Lauf_starten() As form_Rennbildschirm
         f1.btn_Start.PerformClick()
         Dim r As form_Rennbildschirm = Formulare.form_Rennbildschirm
-        r.btn_Lauf_starten.PerformClick()
-        For Each t In {"tmr_Ampel_R1_Tick", "tmr_Ampel_R2_Tick", "tmr_Ampel_R3_Tick", "tmr_Ampel_R4_Tick", "tmr_Ampel_R5_Tick", "tmr_Ampel_Grün_Tick", "tmr_Ampel_aus_Tick"}
-            Aufruf(r, t, Nothing, EventArgs.Empty)
-        Next
+        Start_bis_Grün(r)
         Return r
     End Function
 
