@@ -795,6 +795,7 @@ Exitsub:
             lsv_Sensoren.Sorting = SortOrder.None
             standard_1_2_hinzufügen()
             lsv_Sensoren.Sorting = SortOrder.Ascending
+            sensorauswertung_neu_starten()
         End If
     End Sub
 
@@ -805,6 +806,7 @@ Exitsub:
             standard_1_2_hinzufügen()
             standard_3_4_hinzufügen()
             lsv_Sensoren.Sorting = SortOrder.Ascending
+            sensorauswertung_neu_starten()
         End If
     End Sub
 
@@ -816,6 +818,7 @@ Exitsub:
             standard_3_4_hinzufügen()
             standard_5_6_hinzufügen()
             lsv_Sensoren.Sorting = SortOrder.Ascending
+            sensorauswertung_neu_starten()
         End If
     End Sub
 
@@ -860,6 +863,7 @@ Exitsub:
         lsv_Sensoren.Items.Add(analog_Sensorart(31))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("5")
         lsv_Sensoren.Sorting = SortOrder.Ascending
+        sensorauswertung_neu_starten()
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
@@ -870,6 +874,7 @@ Exitsub:
         lsv_Sensoren.Items.Add(analog_Sensorart(33))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("4")
         lsv_Sensoren.Sorting = SortOrder.Ascending
+        sensorauswertung_neu_starten()
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
@@ -882,6 +887,7 @@ Exitsub:
         lsv_Sensoren.Items.Add(analog_Sensorart(34))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("3")
         lsv_Sensoren.Sorting = SortOrder.Ascending
+        sensorauswertung_neu_starten()
     End Sub
 
     Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
@@ -896,6 +902,7 @@ Exitsub:
         lsv_Sensoren.Items.Add(analog_Sensorart(35))
         lsv_Sensoren.Items(lsv_Sensoren.Items.Count - 1).SubItems.Add("2")
         lsv_Sensoren.Sorting = SortOrder.Ascending
+        sensorauswertung_neu_starten()
     End Sub
 #End Region
 

@@ -232,6 +232,21 @@ Public Class AT2560Tests
         Assert.Equal(6, IS_Befehl.Split("."c).Length)
     End Sub
 
+    <Fact>
+    Public Sub Vorgaben_Spuren_und_Chaostaster_erreichen_die_Box()
+        Starten()
+        Dim sechs As Boolean = False
+        ImDialog(Sub(f)
+                     MeldungenBestätigen(Sub() f.SpurigToolStripMenuItem2.PerformClick(), "btn_ja")
+                     sechs = kasten.Hat("< :IS,13.11.9.7.12.10;")
+                     f.ToolStripMenuItem2.PerformClick()
+                     f.btn_ok.PerformClick()
+                 End Sub)
+        Assert.True(sechs)
+        Assert.Equal(":IS,5.13.11.9.7.12.10;", IS_Befehl)
+        Assert.True(kasten.Hat("< " & IS_Befehl))
+    End Sub
+
     ''' <summary>
     ''' Starts the program and connects the box with the given pin assignments ("pin=events"); switching
     ''' to the box empties the vehicle choice, so two vehicles are chosen again.
