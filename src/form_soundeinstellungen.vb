@@ -237,6 +237,7 @@ Public Class form_soundeinstellungen
     ''' Soundsensoren list go to soundsensoren2 instead.
     ''' </summary>
     Private Sub bearbeiten_beenden()
+        sounds_bearbeitet = False
         If ein_strSoundKurzPfad = "Soundsensoren" Then
             For i As Integer = 0 To 7
                 soundsensoren2(i) = lsv_Soundereignisse.Items(i).SubItems(1).Text
@@ -359,9 +360,9 @@ L0:
 
             Dim gef_sounddatei As String = OpenFileDialog1.FileName
             Dim istImVerzeichnis As Integer = InStr(gef_sounddatei, ein_strSoundPfad & "\" & ein_strSoundKurzPfad, CompareMethod.Text)
-            ' InStrRev is 1-based, so Substring starts just after the last backslash. Example:
-            ' "D:\a\b.wav" gives 5, which yields "b.wav".
-            Dim s_pos As Integer = InStrRev(gef_sounddatei, "\", , CompareMethod.Text)
+            ' InStrRev is 1-based, so Substring starts just after the last path separator ("\" on
+            ' Windows, "/" under Mono). Example: "D:\a\b.wav" gives 5, which yields "b.wav".
+            Dim s_pos As Integer = InStrRev(gef_sounddatei, Path.DirectorySeparatorChar, , CompareMethod.Text)
             Dim sounddatei2 As String = gef_sounddatei.Substring(s_pos, gef_sounddatei.Length - s_pos)
             If istImVerzeichnis = 0 Then
                 My.Computer.FileSystem.CopyFile(gef_sounddatei, ein_strSoundPfad & "\" & ein_strSoundKurzPfad & "\" & sounddatei2)

@@ -4,14 +4,14 @@
 ''' </summary>
 Public Class SpracheTests
 
-    ''' <summary>Starts Form1 on a fresh data folder (first start, wizard finished) and runs aktion.</summary>
-    Private Shared Sub MitProgramm(aktion As Action(Of String))
+    ''' <summary>Starts Form1 on a fresh data folder (first start, wizard finished) and runs aktion; a file dialog gets datei.</summary>
+    Private Shared Sub MitProgramm(aktion As Action(Of String), Optional datei As String = "")
         Dim altePfade() As String = {strSystemPfad, strSystemDatenPfad}
         Dim daten As String = Path.Combine(NeuerOrdner(), "daten")
         strSystemDatenPfad = daten
         If strSystemPfad = "" Then strSystemPfad = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
         Programmstart = True
-        ' Answers the wizard, name entries ("Eigen") and questions (yes) from a timer.
+        ' Answers the wizard, name entries ("Eigen"), questions (yes) and file dialogs from a timer.
         Dim uhr As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler uhr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
@@ -24,6 +24,10 @@ Public Class SpracheTests
                                      If TypeOf f Is form_msgAusgabe Then
                                          Dim m As form_msgAusgabe = DirectCast(f, form_msgAusgabe)
                                          If m.btn_ja.Visible Then m.btn_ja.PerformClick() Else m.btn_ok.PerformClick()
+                                     End If
+                                     If f.GetType().Name = "DialogForm" Then
+                                         f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
+                                         f.Controls.OfType(Of Button).First(Function(b) b.Text.Contains("Open")).PerformClick()
                                      End If
                                  Next
                              End Sub
@@ -105,5 +109,27 @@ Public Class SpracheTests
             sounddatei(sound_anzahl + 1) = ""
             sound = False : sprache = False : soundsprache = True : sprache_ergebnisse = True
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Sounddatei_hinzufügen_und_gelöschtes_Profil_bleibt_gelöscht()
+        Dim klang As String = Path.Combine(NeuerOrdner(), "klang.wav")
+        File.WriteAllBytes(klang, {})
+        MitProgramm(Sub(daten)
+                        Dim f As form_soundeinstellungen = Formulare.form_soundeinstellungen
+                        f.Show()
+                        f.btn_duplizieren.PerformClick()
+                        f.btn_sub_hinzufügen.PerformClick()
+                        Assert.True(File.Exists(Path.Combine(daten, "Sound", "Eigen", "klang.wav")))
+                        Assert.Contains("klang.wav", f.lst_Dateiliste.Items.Cast(Of String))
+                        ' An edit in "Eigen", then the profile is deleted.
+                        f.lsv_Soundereignisse.Items(2).Selected = True
+                        f.lst_Dateiliste.SelectedItem = "klang.wav"
+                        f.btn_sub_neuzuordnen.PerformClick()
+                        f.btn_Profil_löschen.PerformClick()
+                        f.btn_OK.PerformClick()
+                        Formulare.Form1.Close()
+                        Assert.False(Directory.Exists(Path.Combine(daten, "Sound", "Eigen")))
+                    End Sub, klang)
     End Sub
 End Class
