@@ -375,6 +375,7 @@ Partial Public Class form_Auswertung_Detailansicht
                     Startscripte.Rennergebnis(Laufnummer, bahn).Sektorzeit2(runde + 1) = Startscripte.Nullzeit
                 End If
             End If
+            Startscripte.Rennergebnis(Laufnummer, bahn).meter = (Startscripte.Rennergebnis(Laufnummer, bahn).Timestamp.Count - 1) * Startscripte.Rennergebnis(Laufnummer, bahn).Spur.Länge
             Rundenzeiten_neu_berechnen(bahn)
             schnellste_runde(bahn)
             Ausgabe_der_Spur_schreiben(bahn, spur)

@@ -111,6 +111,8 @@ Partial Public Class form_Rennbildschirm
             End If
             ' Lanes without any crossing keep their previous endezeit.
             If Rennen(z).Timestamp.Count > 0 Then Rennen(z).endezeit = Rennen(z).Timestamp.Item(Rennen(z).Timestamp.Count - 1)
+            ' Measured metres are the laps times the lane length, as the lap details compute them.
+            Rennen(z).meter = Math.Max(0, Rennen(z).Timestamp.Count - 1) * Rennen(z).Spur.Länge
         Next z
 
         If aktuelles_Rennen.Rennart = "Zeit" And aktuelles_Rennen.Ende_Zeit = 0 Then

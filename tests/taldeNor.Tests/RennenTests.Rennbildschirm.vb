@@ -148,10 +148,13 @@ Partial Public Class RennenTests
     End Sub
 
     <Fact>
-    Public Sub Metereingabe_nach_dem_Lauf_erscheint_im_Laufergebnis()
+    Public Sub Wertung_nach_Meter_zählt_Runden_mal_Spurlänge_und_die_Metereingabe()
         Dim lauf() As String = Nothing
         Dim name As String = Nothing
         Dim ende() As String = Nothing
+        Dim sprache As String = Path.Combine(NeuerOrdner(), "sprache.log")
+        Environment.SetEnvironmentVariable("SPEECH_LOG", sprache)
+        f1.cbo_Rennauswertung_nach.SelectedIndex = 1
         beiEndauswertung = Sub(f)
                                ende = Zeilen(f.lsv_Rennende)
                                f.btn_schließen.PerformClick()
@@ -160,17 +163,22 @@ Partial Public Class RennenTests
                           MitAntwort(Of form_Rennende_Metereingabe)(AddressOf f.btn_Meter_eingeben.PerformClick,
                                                                    Sub(m)
                                                                        name = m.dgv_Metereingabe.Rows(1).Cells(1).Value
-                                                                       m.dgv_Metereingabe.Rows(1).Cells(2).Value = "12.5"
+                                                                       m.dgv_Metereingabe.Rows(0).Cells(2).Value = "5"
+                                                                       m.dgv_Metereingabe.Rows(1).Cells(2).Value = "10"
                                                                        m.btn_OK.PerformClick()
                                                                    End Sub)
                           lauf = Zeilen(f.lsv_Laufende)
+                          Aufruf(f, "tmr_Sprachausgabe_Verzögerung_Tick", Nothing, EventArgs.Empty)
                           f.btn_Weiter.PerformClick()
                       End Sub
         Rennplan(False)
         f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
         Lauf_fahren(Lauf_starten())
         Assert.Equal("Fahrer 2", name)
-        Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|12.5|", lauf(1))
-        Assert.StartsWith("2|Fahrer 2|Fahrzeugwechsel|1|12.5|", ende(1))
+        ' Ranked by metres, laps times the 25 m lane plus the metres typed: 2 laps + 5 m before 1 lap + 10 m.
+        Assert.StartsWith("1|Fahrer 1|Standardfahrzeug 1|2|55|", lauf(0))
+        Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|35|", lauf(1))
+        Assert.StartsWith("1|Fahrer 1|Fahrzeugwechsel|2|55|", ende(0))
+        Assert.Contains("|Fahrer 1 erzielt den ersten Platz mit 55 Metern", File.ReadAllText(sprache))
     End Sub
 End Class

@@ -171,8 +171,8 @@ Public Class RennenTests
 
         Assert.Empty(meldungen)
         Assert.Equal(2, läufe.Count)
-        Assert.StartsWith("1|Fahrer 1|Standardfahrzeug 1|2|0|00:00.", läufe(0)(0))
-        Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|0|00:00.", läufe(0)(1))
+        Assert.StartsWith("1|Fahrer 1|Standardfahrzeug 1|2|50|00:00.", läufe(0)(0))
+        Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|25|00:00.", läufe(0)(1))
         Assert.StartsWith("1|Fahrer 3|", läufe(1)(0))
         Assert.Equal({"1|Fahrer 3", "2|Fahrer 1", "3|Fahrer 2"}, ende.Select(Function(z) z.Substring(0, 10)).ToArray())
         ' Places spoken after the first heat and at the end, in sentences with their spaces.
@@ -317,6 +317,8 @@ Public Class RennenTests
         Dim vorher As New List(Of TimeSpan)(Rennergebnis(1, 1).Timestamp)
         d.btn_zufügen1.PerformClick()
         Assert.Equal(4, Rennergebnis(1, 1).Timestamp.Count)
+        ' Three laps on the 25 m lane.
+        Assert.Equal(75.0, Rennergebnis(1, 1).meter)
         Assert.Equal(vorher(0), Rennergebnis(1, 1).Timestamp(0))
         Assert.InRange(Rennergebnis(1, 1).Timestamp(1), vorher(0), vorher(1))
     End Sub
