@@ -490,6 +490,14 @@ fehler:
         ' This third header line is what Rennergebnis_laden shows in lbl_DatumUhrzeit.
         SW.WriteLine(Datum_Zeit)
         'Rennergebnisse speichern
+        If funktion_Form = "ergebnisse_zusammenfassen" Then
+            ' Merging and adding change only the list, so its rows are written as shown.
+            For Each zeile As ListViewItem In lsv_Rennende.Items
+                SW.WriteLine(String.Join(";", zeile.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)))
+            Next
+            SW.Close()
+            Exit Sub
+        End If
         For y = 1 To anzahl_Fahrer
             ' Str puts a leading space before positive numbers, so Trim is needed to keep the
             ' place field clean.

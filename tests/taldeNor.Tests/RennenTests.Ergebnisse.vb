@@ -46,6 +46,7 @@ Partial Public Class RennenTests
         beiEndauswertung = Sub(f)
                                f.btn_addieren.PerformClick()
                                liste = Zeilen(f.lsv_Rennende)
+                               Dateidialog_bestätigen(AddressOf f.btn_Ergebnis_speichern.PerformClick)
                                f.btn_schließen.PerformClick()
                            End Sub
         beiAnderem = Sub(f)
@@ -59,6 +60,8 @@ Partial Public Class RennenTests
                      End Sub
         f1.ErgebnisseZusammenfassenToolStripMenuItem.PerformClick()
         Assert.Equal({"1|Bert|Fahrzeugwechsel|11|0|00:01.900|1|00:25.500|2", "2|Anna|Auto 1|6|0|00:02.000|0|00:26.000|1"}, liste)
+        ' The saved file holds the summed rows as shown.
+        Assert.Equal(liste.Select(Function(z) z.Replace("|", ";")), File.ReadAllLines(Directory.GetFiles(strRennergebnisPfad, "Lauf Bcsv*.csv").Single()).Skip(3))
 
         jaSagen = True
         f1.ErgebnisdateiLöschenToolStripMenuItem.PerformClick()
