@@ -295,7 +295,7 @@ Partial Public Class Form1
                 form_Endauswertung.funktion_Form = "ergebnis_speichern"
                 form_Endauswertung.Rennname = ""
                 form_Endauswertung.Datum_Zeit = ""
-                form_Endauswertung.anzahl_Spuren = aktuelles_Rennen.Anzahl_Spuren
+                form_Endauswertung.anzahl_Spuren = Spuranzahl
                 form_Endauswertung.Rennauswertung_nach = aktuelles_Rennen.Rennauswertung_nach
                 form_Endauswertung.ShowDialog()
                 If auswertung_bei_Rennende = True Then

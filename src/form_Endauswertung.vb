@@ -364,7 +364,7 @@ Public Class form_Endauswertung
     Private Sub btn_Auswertung_anzeigen_Click(sender As Object, e As EventArgs) Handles btn_Auswertung_anzeigen.Click
         syn.SpeakAsyncCancelAll() 'Sprachausgabe löschen
         funktion_Form = "ergebnis_speichern"
-        Auswertung_Anzahl_Spuren = aktuelles_Rennen.Anzahl_Spuren
+        Auswertung_Anzahl_Spuren = anzahl_Spuren
         auswertung_bei_Rennende = True
         Me.Close()
     End Sub

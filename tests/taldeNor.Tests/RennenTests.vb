@@ -158,7 +158,7 @@ Public Class RennenTests
                                f.txt_Rennname.Text = "Finale"
                                Dateidialog_bestätigen(AddressOf f.btn_Ergebnis_speichern.PerformClick)
                                Dateidialog_bestätigen(AddressOf f.btn_Auswertunng_speichern.PerformClick)
-                               f.btn_schließen.PerformClick()
+                               f.btn_Auswertung_anzeigen.PerformClick()
                            End Sub
         Rennplan()
         Assert.Equal(2, f1.lsv_Renneinteilung_Namen.Items.Count)
@@ -188,6 +188,21 @@ Public Class RennenTests
         Dim aus As String = File.ReadAllText(Directory.GetFiles(strAuswertungPfad, "Finale*.aus").Single())
         Assert.Contains("[laufanzahl]#|#2##", aus)
         Assert.Equal(2 * 6, aus.Split({"[Rennergebnis]"}, StringSplitOptions.None).Length - 1)
+        ' It and the evaluation saved from the panel carry the race's 2 lanes, not the last heat's 1 driver:
+        ' loaded again, both lane columns share the grid's width.
+        Assert.Contains("[Anzahl_Spuren]#|#2##", aus)
+        Dateidialog_bestätigen(AddressOf f1.AuswertungRennenSpeichernToolStripMenuItem.PerformClick)
+        Dim zweite As String = Path.GetFileName(Directory.GetFiles(strAuswertungPfad, "Name des Rennens*.aus").Single())
+        beiAnderem = Sub(f)
+                         If TypeOf f Is dlg_Dateien_IO Then
+                             DirectCast(f, dlg_Dateien_IO).txt_Dateiname.Text = zweite
+                             DirectCast(f, dlg_Dateien_IO).btn_IO_ausführen.PerformClick()
+                         End If
+                     End Sub
+        f1.AuswertungRennenLadenToolStripMenuItem.PerformClick()
+        Dim g As DataGridView = f1.dgv_Auswertung
+        Assert.True(g.Columns(1).Visible AndAlso g.Columns(2).Visible)
+        Assert.InRange(g.Columns(1).Width + g.Columns(2).Width, 2, g.Width - g.Columns(0).Width)
     End Sub
 
     <Fact>
