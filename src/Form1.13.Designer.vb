@@ -1093,7 +1093,7 @@ Partial Class Form1
         '
         'tmr_wechsel_Intervalltraining
         '
-        Me.tmr_wechsel_Intervalltraining.Interval = 30000
+        Me.tmr_wechsel_Intervalltraining.Interval = 100
         '
         'tmr_weitere_FZ_hinzufügen
         '

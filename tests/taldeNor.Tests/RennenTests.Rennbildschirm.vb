@@ -138,7 +138,8 @@ Partial Public Class RennenTests
         Lauf_fahren(Lauf_starten())
         Assert.Equal("Intervalltraining", rennstatus)
         Assert.True(f1.tmr_wechsel_Intervalltraining.Enabled)
-        Aufruf(f1, "tmr_wechsel_Intervalltraining_Tick", Nothing, EventArgs.Empty)
+        ' The next heat's race screen opens as soon as the countdown has ended.
+        Warten(Function() Application.OpenForms.OfType(Of form_Rennbildschirm).Any(), 2)
         Dim r As form_Rennbildschirm = Formulare.form_Rennbildschirm
         Assert.True(r.Visible)
         Assert.True(r.tmr_autostart_intervalltraining.Enabled)
