@@ -220,6 +220,8 @@ Partial Public Class Form1
 
         On Error GoTo Einschub
         dgv_Auswertung.Rows.Clear()
+        ' Until a heat schedule or an evaluation file fills Rennergebnis there is nothing to show.
+        If Rennergebnis(0, 1) Is Nothing Then Exit Sub
         Dim spurbreite As Integer = 150
 
         ' With a grid width of 900, column 0 at 100 and 4 lanes: 800/4 - 2*2 = 196. With more than

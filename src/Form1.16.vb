@@ -29,6 +29,16 @@ Partial Public Class Form1
         lbl_Versionsinfo.Text = "Version " & Version
         lbl_Copyright.Text = Copyright
 
+        ' Heat preview: the designer places the driver row below the car pictures; without them
+        ' it moves up into their place. Taken from the designer before loading sets up the race
+        ' panel with them; Bildschirm_einstellen scales them.
+        Dim versatz As Integer = lbl_Fahrer1.Top - pic_Fahrzeug1.Top
+        hoehe_lbl_nächstes_Rennen_mitFzB = lbl_nächstes_Rennen.Top
+        hoehe_lbl_nächstes_Rennen_ohneFzB = lbl_nächstes_Rennen.Top
+        hoehe_lbl_Fahrer_mitFzB = lbl_Fahrer1.Top
+        hoehe_lbl_Fahrer_ohneFzB = lbl_Fahrer1.Top - versatz
+        hoehe_pic_Fahrer_mitFzB = pic_Fahrer1.Top
+        hoehe_pic_Fahrer_ohneFzB = pic_Fahrer1.Top - versatz
         Programmstart_abfangen = True
         Strecke_vorbereiten()
         If Not IO.File.Exists(strSystemDatenPfad & "\LapTimer.zms") Then
@@ -48,20 +58,12 @@ Partial Public Class Form1
         Next
         Streckendatei_laden(strStreckenPfad & "\" & strStreckenName)
         Einstellungsdatei_laden(strEinstellungsdatei_Pfad & "\" & strEinstellungsdatei_Name)
+        If digital Then Einstellungen_Digital() Else Einstellungen_Analog()
         sounddateien_laden(strSoundKurzPfad, sounddatei, "#0000")
         Programmstart_abfangen = False
 
         Bildschirm_einstellen()
         If farben > 0 Then farben_einstellen()
-        ' Heat preview: the designer places the driver row below the car pictures; without them
-        ' it moves up into their place.
-        Dim versatz As Integer = lbl_Fahrer1.Top - pic_Fahrzeug1.Top
-        hoehe_lbl_nächstes_Rennen_mitFzB = lbl_nächstes_Rennen.Top
-        hoehe_lbl_nächstes_Rennen_ohneFzB = lbl_nächstes_Rennen.Top
-        hoehe_lbl_Fahrer_mitFzB = lbl_Fahrer1.Top
-        hoehe_lbl_Fahrer_ohneFzB = lbl_Fahrer1.Top - versatz
-        hoehe_pic_Fahrer_mitFzB = pic_Fahrer1.Top
-        hoehe_pic_Fahrer_ohneFzB = pic_Fahrer1.Top - versatz
         Dim startknopf() As Button = {btn_Strecke, btn_Fahrer, btn_Fahrzeuge, btn_Rennen, btn_Auswertung, btn_Einstellungen}
         If Programmstartfenster >= 0 And Programmstartfenster <= 5 Then startknopf(Programmstartfenster).PerformClick()
 
