@@ -1142,6 +1142,29 @@ Partial Class Form1
         '
         Me.tmr_CU_tank_prüfung.Interval = 2000
         '
+        'lsv_FahrzeugZwischenliste
+        '
+        Me.lsv_FahrzeugZwischenliste.Visible = False
+        '
+        'lbl_aktuelleStreckendatei
+        '
+        Me.lbl_aktuelleStreckendatei.Location = New System.Drawing.Point(265, 744)
+        '
+        'txt_SpurBestzeit1 bis txt_SpurBestzeit6
+        '
+        Me.txt_SpurBestzeit1.Location = New System.Drawing.Point(405, 184)
+        Me.txt_SpurBestzeit1.Size = New System.Drawing.Size(110, 29)
+        Me.txt_SpurBestzeit2.Location = New System.Drawing.Point(405, 269)
+        Me.txt_SpurBestzeit2.Size = New System.Drawing.Size(110, 29)
+        Me.txt_SpurBestzeit3.Location = New System.Drawing.Point(405, 354)
+        Me.txt_SpurBestzeit3.Size = New System.Drawing.Size(110, 29)
+        Me.txt_SpurBestzeit4.Location = New System.Drawing.Point(405, 439)
+        Me.txt_SpurBestzeit4.Size = New System.Drawing.Size(110, 29)
+        Me.txt_SpurBestzeit5.Location = New System.Drawing.Point(405, 524)
+        Me.txt_SpurBestzeit5.Size = New System.Drawing.Size(110, 29)
+        Me.txt_SpurBestzeit6.Location = New System.Drawing.Point(405, 609)
+        Me.txt_SpurBestzeit6.Size = New System.Drawing.Size(110, 29)
+        '
         'Form1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
