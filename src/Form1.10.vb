@@ -119,10 +119,10 @@ Partial Public Class Form1
 
     Private Sub btn_filter_löschen_Click(sender As System.Object, e As System.EventArgs) Handles btn_filter_löschen.Click
 
-        lsv_FahrzeugGrundliste.Items.Clear()
+        AlleFahrzeugeToolStripMenuItem_Click(Nothing, Nothing)
         txt_Filter.Text = ""
         ' If both flags are set, Digital_anzeigen clears the list again, so only digital cars
-        ' remain. With neither set the list stays empty.
+        ' remain. With neither set (simulation) all cars stay in the list.
         If analog Then
             Analog_anzeigen()
         End If
@@ -512,6 +512,7 @@ Fehler:
         If dlg_Dateien_IO.ShowDialog = Windows.Forms.DialogResult.OK Then
             'Strecke speichern...
             strStreckenName = dlg_Dateien_IO.IO_Filename
+            lbl_aktuelleStreckendatei.Text = strStreckenName
             Streckendatei_speichern(strStreckenPfad & "\" & strStreckenName)
         End If
         Exit Sub
@@ -625,6 +626,11 @@ Fehler:
         ' The current track has already been saved above, whether or not a file is chosen here.
         If dlg_Dateien_IO.ShowDialog = Windows.Forms.DialogResult.OK Then
             strStreckenName = dlg_Dateien_IO.IO_Filename
+            ' The loader appends the file's records, so the previous track's ones go first.
+            For n = 1 To 6
+                Strecke.Item(n).Bestzeit.Clear()
+                Strecke.Item(n).Bestzeit.Add(New kl_Bestzeiten(nullzeit_59, "Fahrername", "Fahrzeugname", n, "01.01.2000"))
+            Next
 
             'Streckendatei laden...
             'passendes Laden-Script...

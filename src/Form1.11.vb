@@ -96,7 +96,10 @@ Lesefehler:
             grp_Sektoren.Enabled = False
         End If
 
-        ' Only the item for the current count is set here.
+        ' All items are cleared, then the one for the current count is set.
+        AusToolStripMenuItem1.Checked = False
+        SektorenToolStripMenuItem1.Checked = False
+        SektorenToolStripMenuItem2.Checked = False
         If Anzahl_Sektoren = 0 Then
             AusToolStripMenuItem1.Checked = True
         End If

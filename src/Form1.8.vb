@@ -231,7 +231,6 @@ ErrorBlock1:
             Fahrzeug_Auswahlliste_leeren(-1)
             strFahrzeuglistenName = dlg_Dateien_IO.IO_Filename
             lbl_aktuelle_Fahrzeugliste.Text = strFahrzeuglistenName
-            strFahrerbilderPfad = strFahrzeuglistenPfad
             ' Substring drops the 4-character ".fzl" ending to get the folder name. For example,
             ' "Rennen.fzl" gives the folder "Fahrzeuge\Rennen". A name shorter than 4 characters
             ' raises an error, which jumps to ErrorBlock1.
@@ -334,6 +333,8 @@ ErrorBlock:
         FileClose(1)
         Pfad_und_Namen_für_Grunddateien_setzen(4)
         msgAusgabe("Es ist ein Fehler beim Laden der Fahrzeugliste aufgetreten.", "OKError", "Fehler #0017")
+        ' The list was emptied above; the standard database is now current, so its cars are shown.
+        If Dateipfad_und_name <> strFahrzeuglistenPfad & "\" & strFahrzeuglistenName Then Fahrzeugliste_laden(lstView, strFahrzeuglistenPfad & "\" & strFahrzeuglistenName)
 
 #Enable Warning BC42105 ' Funktion endet nicht mit einem Rückgabewert
 #Enable Warning BC42105 ' Funktion endet nicht mit einem Rückgabewert
@@ -393,7 +394,6 @@ ErrorBlock:
             Fahrzeug_Auswahlliste_leeren(-1)
             strFahrzeuglistenName = dlg_Dateien_IO.IO_Filename
             lbl_aktuelle_Fahrzeugliste.Text = strFahrzeuglistenName
-            strFahrerbilderPfad = strFahrzeuglistenPfad
             strFahrzeugDatenPfad = strSystemDatenPfad & "\Fahrzeuge\" & strFahrzeuglistenName.Substring(0, strFahrzeuglistenName.Length - 4)
             strFahrzeugbilderPfad = strFahrzeugDatenPfad & "\Fahrzeugbilder\"
             ' lsv_FahrzeugGrundliste2 is the list that gets saved to the .fzl file.

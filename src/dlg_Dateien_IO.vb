@@ -124,19 +124,6 @@ Public Class dlg_Dateien_IO
         If Me.txt_Dateiname.Text = "" Then Exit Sub
 
 
-        If vorhanden_prüfen = True Then
-            'prüfung auf bereits vorhandenen Dateinamen
-            Dim i As Integer
-            For i = 0 To Me.lst_Dateinamen.Items.Count - 1
-                ' This comparison is case-insensitive because of Option Compare Text.
-                If Me.txt_Dateiname.Text = Me.lst_Dateinamen.Items(i).ToString Then
-                    msgAusgabe("Der Name " & Me.txt_Dateiname.Text & " existiert bereits. Bitte einen anderen Namen vergeben.", "OKError", "Fehler - Name existiert bereits")
-                    Exit Sub
-                End If
-            Next i
-        End If
-
-
         IO_Filename = Me.txt_Dateiname.Text
 
         ' Without a dot in pattern, IO_Filename keeps the typed text unchanged and no validity
@@ -164,6 +151,18 @@ Public Class dlg_Dateien_IO
                 msgAusgabe("Der Dateiname " & Filename & " ist ungültig.", "OKError", "Fehler")
                 Exit Sub
             End If
+        End If
+
+        If vorhanden_prüfen = True Then
+            'prüfung auf bereits vorhandenen Dateinamen
+            Dim i As Integer
+            For i = 0 To Me.lst_Dateinamen.Items.Count - 1
+                ' This comparison is case-insensitive because of Option Compare Text.
+                If Filename = Me.lst_Dateinamen.Items(i).ToString Then
+                    msgAusgabe("Der Name " & Me.txt_Dateiname.Text & " existiert bereits. Bitte einen anderen Namen vergeben.", "OKError", "Fehler - Name existiert bereits")
+                    Exit Sub
+                End If
+            Next i
         End If
 
         dlg_Result_OK = True

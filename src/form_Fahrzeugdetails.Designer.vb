@@ -272,7 +272,6 @@ Partial Class form_Fahrzeugdetails
         '
         'btn_weiteresFz
         '
-        Me.btn_weiteresFz.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btn_weiteresFz.Location = New System.Drawing.Point(525, 645)
         Me.btn_weiteresFz.Name = "btn_weiteresFz"
         Me.btn_weiteresFz.Size = New System.Drawing.Size(155, 58)

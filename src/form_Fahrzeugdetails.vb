@@ -20,6 +20,8 @@ Public Class form_Fahrzeugdetails
         strDateiName_Fahrzeugbild = ausgewähltesFahrzeug.Bild
         ' Cleared so a result from an earlier opening of this instance does not carry over.
         Funktionsergebnis = ""
+        strDateiPfad_Fahrzeugbild = ""
+        strDateiZiel_Fahrzeugbild = ""
         ' The designer hides the best-lap labels, so display mode must switch them on here. Edit
         ' modes hide them again further down.
         txt_D_fz_besteDatum.Visible = True
@@ -415,10 +417,8 @@ Fehlerbehandlung:
         Funktionsergebnis = "weitere"
         Call Fahrzeugwerte_in_Klasse_übernehmen()
         If Funktionsergebnis = "weitere" Then
+            Me.DialogResult = DialogResult.OK
             Me.Close()
-        Else
-            ' The button's designer DialogResult would close the dialog with OK all the same.
-            Me.DialogResult = DialogResult.None
         End If
     End Sub
     ''' <summary>
