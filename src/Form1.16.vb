@@ -58,7 +58,6 @@ Partial Public Class Form1
         Next
         Streckendatei_laden(strStreckenPfad & "\" & strStreckenName)
         Einstellungsdatei_laden(strEinstellungsdatei_Pfad & "\" & strEinstellungsdatei_Name)
-        If digital Then Einstellungen_Digital() Else Einstellungen_Analog()
         sounddateien_laden(strSoundKurzPfad, sounddatei, "#0000")
         Programmstart_abfangen = False
 

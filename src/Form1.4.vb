@@ -196,6 +196,8 @@ Partial Public Class Form1
         If Messhardware = 2 Then
             cu_öffnen()
         End If
+        ' The settings panels of the loaded hardware, as its menu entry shows them.
+        If digital Then Einstellungen_Digital() Else Einstellungen_Analog()
 
         ' A non-default errorcode from any loader falls through into fehler1, so file paths get
         ' reset and the error is shown even though the file itself was read.
