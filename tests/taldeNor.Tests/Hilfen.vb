@@ -55,15 +55,18 @@ Module Hilfen
                        End Function)
     End Sub
 
-    ''' <summary>Starts Form1 as a first start does and finishes the setup wizard.</summary>
-    Public Sub Erster_Start()
+    ''' <summary>Starts Form1 as a first start does and finishes the setup wizard, after wahl where given.</summary>
+    Public Sub Erster_Start(Optional wahl As Action(Of form_erster_Programmstart) = Nothing)
         Programmstart = True
         MitAntwort(Of form_erster_Programmstart)(
             Sub()
                 Formulare.Form1.Show()
                 Warten(Function() Not Programmstart)
             End Sub,
-            Sub(f) f.btn_Fertig.PerformClick())
+            Sub(f)
+                If wahl IsNot Nothing Then wahl(f)
+                f.btn_Fertig.PerformClick()
+            End Sub)
     End Sub
 
     ''' <summary>Lets the program's timers run until bis holds, at most the given seconds.</summary>
@@ -90,6 +93,27 @@ Module Hilfen
         For Each t In {"tmr_Ampel_R1_Tick", "tmr_Ampel_R2_Tick", "tmr_Ampel_R3_Tick", "tmr_Ampel_R4_Tick", "tmr_Ampel_R5_Tick", "tmr_Ampel_Grün_Tick", "tmr_Ampel_aus_Tick"}
             Aufruf(r, t, Nothing, EventArgs.Empty)
         Next
+    End Sub
+
+    ''' <summary>Confirms the file dialog that aktion opens with the given file name typed in.</summary>
+    Public Sub Datei_öffnen(aktion As Action, datei As String)
+        Dim uhr2 As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler uhr2.Tick, Sub()
+                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                      If f.Visible AndAlso f.GetType().Name = "DialogForm" Then
+                                          uhr2.Stop()
+                                          Dim alle = f.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).ToList()
+                                          alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
+                                          alle.OfType(Of Button)().First(Function(b) b.Text.Contains("Open")).PerformClick()
+                                      End If
+                                  Next
+                              End Sub
+        uhr2.Start()
+        Try
+            aktion()
+        Finally
+            uhr2.Dispose()
+        End Try
     End Sub
 
     Public Function NeuerOrdner() As String

@@ -55,15 +55,7 @@ Public Class ProgrammstartTests
     <Fact>
     Public Sub Start_mit_AT2560_und_Auswertung_zeigt_keinen_Fehler()
         ' The wizard's AT2560 choice empties the vehicle selection, so the next start sets up no heats.
-        Programmstart = True
-        MitAntwort(Of form_erster_Programmstart)(Sub()
-                                                     Formulare.Form1.Show()
-                                                     Warten(Function() Not Programmstart)
-                                                 End Sub,
-                                                 Sub(w)
-                                                     w.rdb_AT2560.Checked = True
-                                                     w.btn_Fertig.PerformClick()
-                                                 End Sub)
+        Erster_Start(Sub(w) w.rdb_AT2560.Checked = True)
         Warten(Function() analog)
         Formulare.Form1.cbo_Programmstart.SelectedIndex = 4
         Formulare.Form1.Close()

@@ -10,27 +10,6 @@ Partial Public Class RennenTests
         File.WriteAllLines(Path.Combine(strRennergebnisPfad, name), {"LapTimer - Rennergebnisse", name, "01.01.2024 10:00"}.Concat(zeilen))
     End Sub
 
-    ''' <summary>Confirms the file dialog that aktion opens with the given file name typed in.</summary>
-    Private Shared Sub Datei_öffnen(aktion As Action, datei As String)
-        Dim uhr2 As New Timer With {.Interval = 100}
-        AddHandler uhr2.Tick, Sub()
-                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                      If f.Visible AndAlso f.GetType().Name = "DialogForm" Then
-                                          uhr2.Stop()
-                                          Dim alle = f.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).ToList()
-                                          alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
-                                          alle.OfType(Of Button)().First(Function(b) b.Text.Contains("Open")).PerformClick()
-                                      End If
-                                  Next
-                              End Sub
-        uhr2.Start()
-        Try
-            aktion()
-        Finally
-            uhr2.Dispose()
-        End Try
-    End Sub
-
     <Fact>
     Public Sub Ergebnisse_laden_zusammenfassen_addieren_und_löschen()
         Ergebnisdatei("Lauf A.csv", "1;Anna;Auto 1;5;0;00:02.000;0;00:12.000;1", "2;Bert;Auto 2;4;0;00:02.500;0;00:12.500;2")

@@ -4,14 +4,14 @@
 ''' </summary>
 Public Class SpracheTests
 
-    ''' <summary>Starts Form1 on a fresh data folder (first start, wizard finished) and runs aktion; a file dialog gets datei.</summary>
-    Private Shared Sub MitProgramm(aktion As Action(Of String), Optional datei As String = "")
+    ''' <summary>Starts Form1 on a fresh data folder (first start, wizard finished) and runs aktion.</summary>
+    Private Shared Sub MitProgramm(aktion As Action(Of String))
         Dim altePfade() As String = {strSystemPfad, strSystemDatenPfad}
         Dim daten As String = Path.Combine(NeuerOrdner(), "daten")
         strSystemDatenPfad = daten
         If strSystemPfad = "" Then strSystemPfad = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
         Programmstart = True
-        ' Answers the wizard, name entries ("Eigen"), questions (yes) and file dialogs from a timer.
+        ' Answers the wizard, name entries ("Eigen") and questions (yes) from a timer.
         Dim uhr As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler uhr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
@@ -24,10 +24,6 @@ Public Class SpracheTests
                                      If TypeOf f Is form_msgAusgabe Then
                                          Dim m As form_msgAusgabe = DirectCast(f, form_msgAusgabe)
                                          If m.btn_ja.Visible Then m.btn_ja.PerformClick() Else m.btn_ok.PerformClick()
-                                     End If
-                                     If f.GetType().Name = "DialogForm" Then
-                                         f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
-                                         f.Controls.OfType(Of Button).First(Function(b) b.Text.Contains("Open")).PerformClick()
                                      End If
                                  Next
                              End Sub
@@ -119,7 +115,7 @@ Public Class SpracheTests
                         Dim f As form_soundeinstellungen = Formulare.form_soundeinstellungen
                         f.Show()
                         f.btn_duplizieren.PerformClick()
-                        f.btn_sub_hinzufügen.PerformClick()
+                        Datei_öffnen(AddressOf f.btn_sub_hinzufügen.PerformClick, klang)
                         Assert.True(File.Exists(Path.Combine(daten, "Sound", "Eigen", "klang.wav")))
                         Assert.Contains("klang.wav", f.lst_Dateiliste.Items.Cast(Of String))
                         ' An edit in "Eigen", then the profile is deleted.
@@ -130,6 +126,6 @@ Public Class SpracheTests
                         f.btn_OK.PerformClick()
                         Formulare.Form1.Close()
                         Assert.False(Directory.Exists(Path.Combine(daten, "Sound", "Eigen")))
-                    End Sub, klang)
+                    End Sub)
     End Sub
 End Class
