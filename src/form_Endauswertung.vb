@@ -295,7 +295,7 @@ Public Class form_Endauswertung
     ''' Gives 2 when the left value is smaller, so the larger lap or meter count moves ahead; gives
     ''' 1 on equality.
     ''' </summary>
-    Private Sub prüfen_RundenMeter_kleiner(ByRef tauschen As Integer, ByVal ii As Integer, ByVal iii As Integer)
+    Private Sub prüfen_RundenMeter_kleiner(ByRef tauschen As Integer, ByVal ii As Double, ByVal iii As Double)
         tauschen = 0
         If ii < iii Then tauschen = 2
         If ii = iii Then tauschen = 1
@@ -769,8 +769,6 @@ fehler:
                 ' the values are read back from the list texts instead of from Endergebnis.
                 Select Case Rennauswertung_nach
                     Case 0 'nach Runden
-                        ' Val returns a Double, which is rounded to Integer when passed here, so
-                        ' fractional laps or meters compare as whole numbers.
                         prüfen_RundenMeter_kleiner(prüf_int, Val(lsv_Rennende.Items(x).SubItems(3).Text), Val(lsv_Rennende.Items(prüf_A).SubItems(3).Text)) 'Runden
                         If prüf_int = 1 Then prüfen_RundenMeter_kleiner(prüf_int, Val(lsv_Rennende.Items(x).SubItems(4).Text), Val(lsv_Rennende.Items(prüf_A).SubItems(4).Text)) 'Meter
                         If prüf_int = 1 Then

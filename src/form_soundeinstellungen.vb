@@ -359,7 +359,7 @@ L0:
         If ergebnis = DialogResult.OK Then
 
             Dim gef_sounddatei As String = OpenFileDialog1.FileName
-            Dim istImVerzeichnis As Integer = InStr(gef_sounddatei, ein_strSoundPfad & "\" & ein_strSoundKurzPfad, CompareMethod.Text)
+            Dim istImVerzeichnis As Integer = InStr(gef_sounddatei.Replace("\", "/"), (ein_strSoundPfad & "\" & ein_strSoundKurzPfad).Replace("\", "/"), CompareMethod.Text)
             ' InStrRev is 1-based, so Substring starts just after the last path separator ("\" on
             ' Windows, "/" under Mono). Example: "D:\a\b.wav" gives 5, which yields "b.wav".
             Dim s_pos As Integer = InStrRev(gef_sounddatei, Path.DirectorySeparatorChar, , CompareMethod.Text)

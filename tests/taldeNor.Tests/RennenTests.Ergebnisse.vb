@@ -103,4 +103,40 @@ Partial Public Class RennenTests
             Start_an_Ampel = alteAmpel
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Wertung_nach_Meter_zählt_Bruchteile_im_Endergebnis_und_in_addierten_Ergebnissen()
+        f1.cbo_Rennauswertung_nach.SelectedIndex = 1
+        ' Fahrer 8 (8 laps) gets 47.5 m and Fahrer 1 (1 lap) 48 m: 48 m ranks first.
+        Dim name As String = Auswertungsdatei()
+        File.AppendAllLines(Path.Combine(strAuswertungPfad, name), {"[Rennergebnis]#|#8##1##", "[meter]#|#47.5##", "[Rennergebnis]#|#1##1##", "[meter]#|#48##"})
+        beiAnderem = Sub(f)
+                         If TypeOf f Is dlg_Dateien_IO Then
+                             DirectCast(f, dlg_Dateien_IO).txt_Dateiname.Text = name
+                             DirectCast(f, dlg_Dateien_IO).btn_IO_ausführen.PerformClick()
+                         ElseIf TypeOf f Is dlg_Dateien_löschen Then
+                             DirectCast(f, dlg_Dateien_löschen).lst_Dateinamen.SetSelected(0, True)
+                             DirectCast(f, dlg_Dateien_löschen).btn_löschen.PerformClick()
+                         End If
+                     End Sub
+        Dim liste() As String = Nothing
+        beiEndauswertung = Sub(f)
+                               liste = Zeilen(f.lsv_Rennende)
+                               f.btn_schließen.PerformClick()
+                           End Sub
+        f1.AuswertungRennenLadenToolStripMenuItem.PerformClick()
+        f1.ErgebnisanzeigenToolStripMenuItem.PerformClick()
+        Assert.Equal({"1|Fahrer 1|Fahrzeugwechsel|1|48", "2|Fahrer 8|Fahrzeugwechsel|8|47.5"}, liste.Take(2).Select(Function(z) z.Substring(0, z.IndexOf("|00:"))))
+
+        ' Added results are ranked again by the metre column.
+        Ergebnisdatei("Meter.csv", "1;Anna;Auto 1;3;47.5;00:02.000;0;00:12.000;1", "2;Bert;Auto 2;1;48;00:02.500;0;00:12.500;2")
+        beiEndauswertung = Sub(f)
+                               f.btn_addieren.PerformClick()
+                               liste = Zeilen(f.lsv_Rennende)
+                               f.btn_schließen.PerformClick()
+                           End Sub
+        f1.ErgebnisseZusammenfassenToolStripMenuItem.PerformClick()
+        Assert.Equal({"Bert", "Anna"}, liste.Select(Function(z) z.Split("|"c)(1)))
+        Assert.Empty(meldungen)
+    End Sub
 End Class

@@ -108,7 +108,7 @@ Public Class SpracheTests
     End Sub
 
     <Fact>
-    Public Sub Sounddatei_hinzufügen_und_gelöschtes_Profil_bleibt_gelöscht()
+    Public Sub Sounddatei_hinzufügen_nicht_aus_dem_Profilordner_und_gelöschtes_Profil_bleibt_gelöscht()
         Dim klang As String = Path.Combine(NeuerOrdner(), "klang.wav")
         File.WriteAllBytes(klang, {})
         MitProgramm(Sub(daten)
@@ -118,6 +118,9 @@ Public Class SpracheTests
                         Datei_öffnen(AddressOf f.btn_sub_hinzufügen.PerformClick, klang)
                         Assert.True(File.Exists(Path.Combine(daten, "Sound", "Eigen", "klang.wav")))
                         Assert.Contains("klang.wav", f.lst_Dateiliste.Items.Cast(Of String))
+                        ' A file of the profile's own folder is refused with a message, not copied onto itself.
+                        Datei_öffnen(AddressOf f.btn_sub_hinzufügen.PerformClick, Path.Combine(daten, "Sound", "Eigen", "klang.wav"))
+                        Assert.Single(f.lst_Dateiliste.Items.Cast(Of String).Where(Function(d) d = "klang.wav"))
                         ' An edit in "Eigen", then the profile is deleted.
                         f.lsv_Soundereignisse.Items(2).Selected = True
                         f.lst_Dateiliste.SelectedItem = "klang.wav"
