@@ -97,14 +97,19 @@ Module Hilfen
 
     ''' <summary>Confirms the file dialog that aktion opens with the given file name typed in.</summary>
     Public Sub Datei_öffnen(aktion As Action, datei As String)
+        Dateidialog_beantworten(aktion, "Open", datei)
+    End Sub
+
+    ''' <summary>Clicks knopf ("Open" or "Save") in the file dialog that aktion opens, with datei typed in unless it is Nothing (its own timer: a timer does not tick inside its own handler).</summary>
+    Public Sub Dateidialog_beantworten(aktion As Action, knopf As String, Optional datei As String = Nothing)
         Dim uhr2 As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler uhr2.Tick, Sub()
                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                       If f.Visible AndAlso f.GetType().Name = "DialogForm" Then
                                           uhr2.Stop()
                                           Dim alle = f.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).ToList()
-                                          alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
-                                          alle.OfType(Of Button)().First(Function(b) b.Text.Contains("Open")).PerformClick()
+                                          If datei IsNot Nothing Then alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
+                                          alle.OfType(Of Button)().First(Function(b) b.Text.Contains(knopf)).PerformClick()
                                       End If
                                   Next
                               End Sub

@@ -25,7 +25,7 @@ Partial Public Class RennenTests
         beiEndauswertung = Sub(f)
                                f.btn_addieren.PerformClick()
                                liste = Zeilen(f.lsv_Rennende)
-                               Dateidialog_bestätigen(AddressOf f.btn_Ergebnis_speichern.PerformClick)
+                               Dateidialog_beantworten(AddressOf f.btn_Ergebnis_speichern.PerformClick, "Save")
                                f.btn_schließen.PerformClick()
                            End Sub
         beiAnderem = Sub(f)
@@ -69,11 +69,8 @@ Partial Public Class RennenTests
         Return "Acht.aus"
     End Function
 
-    <Fact>
-    Public Sub Auswertung_laden_zeigt_das_Endergebnis_von_acht_Fahrern_und_wird_gelöscht()
-        Dim alteAmpel As Boolean = Start_an_Ampel
-        f1.chk_Start_an_Ampel.Checked = True
-        Dim name As String = Auswertungsdatei()
+    ''' <summary>The evaluation file dialogs open the file name and delete the first file listed.</summary>
+    Private Sub Auswertungsdialoge(name As String)
         beiAnderem = Sub(f)
                          If TypeOf f Is dlg_Dateien_IO Then
                              DirectCast(f, dlg_Dateien_IO).txt_Dateiname.Text = name
@@ -83,6 +80,14 @@ Partial Public Class RennenTests
                              DirectCast(f, dlg_Dateien_löschen).btn_löschen.PerformClick()
                          End If
                      End Sub
+    End Sub
+
+    <Fact>
+    Public Sub Auswertung_laden_zeigt_das_Endergebnis_von_acht_Fahrern_und_wird_gelöscht()
+        Dim alteAmpel As Boolean = Start_an_Ampel
+        f1.chk_Start_an_Ampel.Checked = True
+        Dim name As String = Auswertungsdatei()
+        Auswertungsdialoge(name)
         Dim liste() As String = Nothing
         beiEndauswertung = Sub(f)
                                liste = Zeilen(f.lsv_Rennende)
@@ -110,15 +115,7 @@ Partial Public Class RennenTests
         ' Fahrer 8 (8 laps) gets 47.5 m and Fahrer 1 (1 lap) 48 m: 48 m ranks first.
         Dim name As String = Auswertungsdatei()
         File.AppendAllLines(Path.Combine(strAuswertungPfad, name), {"[Rennergebnis]#|#8##1##", "[meter]#|#47.5##", "[Rennergebnis]#|#1##1##", "[meter]#|#48##"})
-        beiAnderem = Sub(f)
-                         If TypeOf f Is dlg_Dateien_IO Then
-                             DirectCast(f, dlg_Dateien_IO).txt_Dateiname.Text = name
-                             DirectCast(f, dlg_Dateien_IO).btn_IO_ausführen.PerformClick()
-                         ElseIf TypeOf f Is dlg_Dateien_löschen Then
-                             DirectCast(f, dlg_Dateien_löschen).lst_Dateinamen.SetSelected(0, True)
-                             DirectCast(f, dlg_Dateien_löschen).btn_löschen.PerformClick()
-                         End If
-                     End Sub
+        Auswertungsdialoge(name)
         Dim liste() As String = Nothing
         beiEndauswertung = Sub(f)
                                liste = Zeilen(f.lsv_Rennende)

@@ -83,25 +83,6 @@ Public Class RennenTests
         Next
     End Sub
 
-    ''' <summary>Runs aktion and confirms the file dialog it opens (its own timer: a timer does not tick inside its own handler).</summary>
-    Private Shared Sub Dateidialog_bestätigen(aktion As Action)
-        Dim uhr2 As New Timer With {.Interval = 100}
-        AddHandler uhr2.Tick, Sub()
-                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                      If f.Visible AndAlso f.GetType().Name = "DialogForm" Then
-                                          uhr2.Stop()
-                                          f.Controls.OfType(Of Button)().First(Function(b) b.Text.Contains("Save") OrElse b.Text.Contains("Open")).PerformClick()
-                                      End If
-                                  Next
-                              End Sub
-        uhr2.Start()
-        Try
-            aktion()
-        Finally
-            uhr2.Dispose()
-        End Try
-    End Sub
-
     Private Shared Function Zeilen(l As ListView) As String()
         Return l.Items.Cast(Of ListViewItem).Select(Function(it) String.Join("|", it.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
     End Function
@@ -156,8 +137,8 @@ Public Class RennenTests
                                Environment.SetEnvironmentVariable("SPEECH_LOG", Nothing)
                                ende = Zeilen(f.lsv_Rennende)
                                f.txt_Rennname.Text = "Finale"
-                               Dateidialog_bestätigen(AddressOf f.btn_Ergebnis_speichern.PerformClick)
-                               Dateidialog_bestätigen(AddressOf f.btn_Auswertunng_speichern.PerformClick)
+                               Dateidialog_beantworten(AddressOf f.btn_Ergebnis_speichern.PerformClick, "Save")
+                               Dateidialog_beantworten(AddressOf f.btn_Auswertunng_speichern.PerformClick, "Save")
                                f.btn_Auswertung_anzeigen.PerformClick()
                            End Sub
         Rennplan()
@@ -191,7 +172,7 @@ Public Class RennenTests
         ' It and the evaluation saved from the panel carry the race's 2 lanes, not the last heat's 1 driver:
         ' loaded again, both lane columns share the grid's width.
         Assert.Contains("[Anzahl_Spuren]#|#2##", aus)
-        Dateidialog_bestätigen(AddressOf f1.AuswertungRennenSpeichernToolStripMenuItem.PerformClick)
+        Dateidialog_beantworten(AddressOf f1.AuswertungRennenSpeichernToolStripMenuItem.PerformClick, "Save")
         Dim zweite As String = Path.GetFileName(Directory.GetFiles(strAuswertungPfad, "Name des Rennens*.aus").Single())
         beiAnderem = Sub(f)
                          If TypeOf f Is dlg_Dateien_IO Then
