@@ -602,6 +602,7 @@ Fehler:
 Fehler:
         ' Errors are handled here and not passed on, so calling handlers continue after a failed
         ' save.
+        If sr IsNot Nothing Then sr.Close()
         Pfad_und_Namen_für_Grunddateien_setzen(2)
         msgAusgabe("Es ist ein Fehler beim Speichern der Streckendatei aufgetreten.", "OKError", "Fehler #0059")
 

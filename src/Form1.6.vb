@@ -396,6 +396,7 @@ L0:
       Exit Sub
 
 L0:
+      If Schreiber IsNot Nothing Then Schreiber.Close()
       Pfad_und_Namen_für_Grunddateien_setzen(3)
 
       Startscripte.msgAusgabe("Es ist ein Fehler beim Speichern der Fahrerliste aufgetreten.", "OKError", "Fehler #0012")

@@ -634,6 +634,7 @@ fehler:
 
         Exit Sub
 fehler:
+        If SW IsNot Nothing Then SW.Close()
         msgAusgabe("Es ist ein Fehler beim Speichern der Auswertung aufgetreten.", "OKError", "Fehler #0043")
     End Sub
 
