@@ -243,7 +243,7 @@ Fehler:
 
 
             Me.Enabled = False 'dieses Formular deaktivieren
-            Form_Auswertung_Detailansicht.Show() 'die aktuelle Zeileninformation anzeigen
+            Form_Auswertung_Detailansicht.ShowDialog() 'die aktuelle Zeileninformation anzeigen
             Me.Enabled = True 'Formular wieder aktivieren
         End If
     End Sub
