@@ -216,6 +216,8 @@ Partial Public Class Form1
     Public Sub Rennergebnisse_für_Rennfortsetzung_duplizieren(ByVal Rennen2 As kl_laufendes_Rennen, ByRef Vorlauf As kl_laufendes_Rennen)
 
         Rennen2.Timestamp.Clear()
+        Rennen2.Rundenzeit.Clear()
+        Rennen2.Korrekturzeit.Clear()
         For i = 0 To Vorlauf.Timestamp.Count - 1
             Rennen2.Timestamp.Add(Vorlauf.Timestamp(i))
             Rennen2.Rundenzeit.Add(Vorlauf.Rundenzeit(i))
