@@ -423,7 +423,7 @@ L0:
         timeoutdauer = New TimeSpan(0, 0, 0, timeout_sekunden, timeout_millisek)
         ' The text is rebuilt from the stored span and shows only tenths. Example: 2.75 becomes 3
         ' s and -250 ms, so 2.750 s is displayed as "2.7".
-        txt_Timeout.Text = timeoutdauer.Seconds.ToString() & "." & (timeoutdauer.Milliseconds \ 100).ToString()
+        txt_Timeout.Text = (timeoutdauer.Ticks \ TimeSpan.TicksPerSecond).ToString() & "." & (timeoutdauer.Milliseconds \ 100).ToString()
 
         'sensornachlauf
         tmp_timeoutdauer = CDec(Val(txt_Sensornachlauf.Text))
@@ -431,7 +431,7 @@ L0:
         ' As with the stored setting, the sensor delay keeps whole seconds only. For example, 1.6
         ' becomes 2.
         sensornachlauf = New TimeSpan(0, 0, 0, timeout_sekunden, 0)
-        txt_Sensornachlauf.Text = sensornachlauf.Seconds.ToString()
+        txt_Sensornachlauf.Text = (sensornachlauf.Ticks \ TimeSpan.TicksPerSecond).ToString()
 
     End Sub
 

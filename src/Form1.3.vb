@@ -380,7 +380,7 @@ L0:
         objWriter.WriteLine("[Timeout]#|#" & txt_Timeout.Text & "##" & timeoutdauer.Seconds.ToString & "##" & timeoutdauer.Milliseconds.ToString & "##")
 
         'Sensornachlauf
-        objWriter.WriteLine("[Sensornachlauf]#|#" & sensornachlauf.Seconds.ToString & "##")
+        objWriter.WriteLine("[Sensornachlauf]#|#" & (sensornachlauf.Ticks \ TimeSpan.TicksPerSecond).ToString & "##")
 
         'Rennauswertung
         objWriter.WriteLine("[Auswertung nach]#|#" & rennauswertung_nach.ToString & "##")
