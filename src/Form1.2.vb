@@ -251,9 +251,9 @@ Partial Public Class Form1
             Me.Width = Me.Width * w_h
             Me.Height = Me.Height * w_h
             ' Centres the form in the working area. With a width of 1920 and a new form width of
-            ' 1850, Left becomes 35.
-            Me.Left = (rechts - Me.Width) / 2
-            Me.Top = (unten - Me.Height) / 2
+            ' 1850, Left becomes the working area's left edge plus 35.
+            Me.Left = Screen.FromControl(Me).WorkingArea.Left + (rechts - Me.Width) / 2
+            Me.Top = Screen.FromControl(Me).WorkingArea.Top + (unten - Me.Height) / 2
 
         End If
 

@@ -49,8 +49,8 @@ Public Class form_Hardwareeinstellungen_Simulation
 
         Me.Width = Me.Width * Faktor
         Me.Height = Me.Height * Faktor
-        Me.Left = (b - Me.Width) / 2
-        Me.Top = (h - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (b - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (h - Me.Height) / 2
     End Sub
 
     Private Sub farben_einstellen()

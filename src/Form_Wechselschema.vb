@@ -75,8 +75,8 @@ Public Class form_Wechselschema
         ' Anpassung der Größe und Position des Formulars
         Me.Width = Me.Width * faktor
         Me.Height = Me.Height * faktor
-        Me.Left = (WBreite - Me.Width) / 2
-        Me.Top = (WHöhe - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (WBreite - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (WHöhe - Me.Height) / 2
     End Sub
 
     Private Sub farben_einstellen()

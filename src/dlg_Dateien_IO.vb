@@ -90,8 +90,8 @@ Public Class dlg_Dateien_IO
 
             Me.Width = Me.Width * Einheit
             Me.Height = Me.Height * Einheit
-            Me.Left = (Breite - Me.Width) / 2
-            Me.Top = (Höhe - Me.Height) / 2
+            Me.Left = Screen.FromControl(Me).WorkingArea.Left + (Breite - Me.Width) / 2
+            Me.Top = Screen.FromControl(Me).WorkingArea.Top + (Höhe - Me.Height) / 2
         End If
     End Sub
 

@@ -94,8 +94,8 @@ L0:
             Next
             Me.Width = CInt(Me.Width * Skalierung)  'Fensterbreite
             Me.Height = CInt(Me.Height * Skalierung)    'Fensterhöhe
-            Me.Left = CInt(((l_breite - Me.Width) / 2))   'mittig
-            Me.Top = CInt(((l_höhe - Me.Height) / 2))
+            Me.Left = Screen.FromControl(Me).WorkingArea.Left + CInt(((l_breite - Me.Width) / 2))   'mittig
+            Me.Top = Screen.FromControl(Me).WorkingArea.Top + CInt(((l_höhe - Me.Height) / 2))
         End If
 
     End Sub

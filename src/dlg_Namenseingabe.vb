@@ -41,8 +41,8 @@ Public Class dlg_Namenseingabe
             Next
             Me.Width = Me.Width * zoomfaktor        'Fenster skalieren
             Me.Height = Me.Height * zoomfaktor      'Fenster skalieren
-            Me.Left = (breite - Me.Width) / 2
-            Me.Top = (höhe - Me.Height) / 2
+            Me.Left = Screen.FromControl(Me).WorkingArea.Left + (breite - Me.Width) / 2
+            Me.Top = Screen.FromControl(Me).WorkingArea.Top + (höhe - Me.Height) / 2
         End If
     End Sub
     Private Sub farben_einstellen()

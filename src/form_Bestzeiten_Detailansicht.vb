@@ -90,8 +90,8 @@ Public Class form_Bestzeiten_Detailansicht
             Next
             me.Width=me.Width * value_s
             Me.Height = Me.Height * value_s
-            Me.Left = (b - Me.Width) / 2
-            Me.Top = (h - Me.Height) / 2
+            Me.Left = Screen.FromControl(Me).WorkingArea.Left + (b - Me.Width) / 2
+            Me.Top = Screen.FromControl(Me).WorkingArea.Top + (h - Me.Height) / 2
         End If
     End Sub
     Private Sub farben_einstellen()

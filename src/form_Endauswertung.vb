@@ -155,8 +155,8 @@ Public Class form_Endauswertung
         'Jetzt noch das Formular auf die Richtige Größe bringen.
         Me.Width = Me.Width * ko
         Me.Height = Me.Height * ko
-        Me.Left = (w - Me.Width) / 2
-        Me.Top = (h - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (w - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (h - Me.Height) / 2
 
     End Sub
 

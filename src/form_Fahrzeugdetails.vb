@@ -126,8 +126,8 @@ Public Class form_Fahrzeugdetails
             Next ctrl
             Me.Width = CInt(Me.Width * skalFaktor)
             Me.Height = CInt(Me.Height * skalFaktor)
-            Me.Left = CInt((Breite - Me.Width) / 2)
-            Me.Top = CInt((Höhe - Me.Height) / 2)
+            Me.Left = Screen.FromControl(Me).WorkingArea.Left + CInt((Breite - Me.Width) / 2)
+            Me.Top = Screen.FromControl(Me).WorkingArea.Top + CInt((Höhe - Me.Height) / 2)
         End If
     End Sub
     Private Sub farben_einstellen()

@@ -90,8 +90,8 @@ Public Class form_Farben
         ' The form is resized after its children, then centred in the working area.
         Me.Width = Me.Width * gesamt_Quotient
         Me.Height = Me.Height * gesamt_Quotient
-        Me.Left = (Bild_x - Me.Width) / 2
-        Me.Top = (Bild_y - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (Bild_x - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (Bild_y - Me.Height) / 2
     End Sub
     ''' <summary>
     ''' The general colours are set first and buttons override them. The specific elements below

@@ -124,8 +124,8 @@ Public Class form_Hardwareeinstellungen_AT2560
         Me.Width = Me.Width * Monitor_faktor
         Me.Height = Me.Height * Monitor_faktor
         ' Centres the form in the working area using the scaled size.
-        Me.Left = (X_Skalierung - Me.Width) / 2
-        Me.Top = (Y_Skalierung - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (X_Skalierung - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (Y_Skalierung - Me.Height) / 2
     End Sub
 #End Region
 

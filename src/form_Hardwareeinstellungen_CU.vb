@@ -108,8 +108,8 @@ Public Class form_Hardwareeinstellungen_CU
         Me.Width = CInt(Me.Width * f)
         Me.Height = CInt(Me.Height * f)
 
-        Me.Left = CInt((bildschirmbreite - Me.Width) / 2)
-        Me.Top = CInt((bildschirmhoehe - Me.Height) / 2)
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + CInt((bildschirmbreite - Me.Width) / 2)
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + CInt((bildschirmhoehe - Me.Height) / 2)
 
     End Sub
 

@@ -268,8 +268,8 @@ Public Class form_Rennende
         Next
         Me.Width *= Verhaeltnis
         Me.Height *= Verhaeltnis
-        Me.Left = (Breite_Bildschirm - Me.Width) / 2
-        Me.Top = (Hoehe_Bildschirm - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (Breite_Bildschirm - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (Hoehe_Bildschirm - Me.Height) / 2
     End Sub
 
     Private Sub farben_einstellen()

@@ -106,8 +106,8 @@ Public Class form_Rennende_Metereingabe
         ' ------------------------------------------------------------------
         ' Form in die Mitte positionieren
         ' ------------------------------------------------------------------
-        Me.Left = (breite_screen - Me.Width) / 2
-        Me.Top = (hoehe_screen - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (breite_screen - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (hoehe_screen - Me.Height) / 2
 
     End Sub
 

@@ -60,8 +60,8 @@ Public Class form_Sensor_hinzufuegen
         Me.Height = Me.Height * Gr_Vgl
 
         ' Centres the form using the working area width and height.
-        Me.Left = (Bildschirmbreite - Me.Width) / 2
-        Me.Top = (Bildschirmhoehe - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (Bildschirmbreite - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (Bildschirmhoehe - Me.Height) / 2
         '###################################################################################################################################
     End Sub
 

@@ -63,8 +63,8 @@ Public Class form_Softwarewartung
       Me.Width = Me.Width * Verhältnis
       Me.Height = Me.Height * Verhältnis
       ' Centres the scaled form in the working area.
-      Me.Left = (ScreenBreite - Me.Width) / 2
-      Me.Top = (ScreenHöhe - Me.Height) / 2
+      Me.Left = Screen.FromControl(Me).WorkingArea.Left + (ScreenBreite - Me.Width) / 2
+      Me.Top = Screen.FromControl(Me).WorkingArea.Top + (ScreenHöhe - Me.Height) / 2
    End Sub
    Private Sub farben_einstellen()
       For Each ctrl As Control In Me.Controls

@@ -82,8 +82,8 @@ Public Class form_Strafzeiten
         End If
 
         ' Startposition des Forms anpassen auf Bildschirmmitte
-        Me.Left = (screenwidth - Me.Width) / 2
-        Me.Top = (screenheight - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (screenwidth - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (screenheight - Me.Height) / 2
     End Sub
 
     Private Sub farben_einstellen()

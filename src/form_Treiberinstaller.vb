@@ -55,8 +55,8 @@ Public Class form_Treiberinstaller
         Next
         Me.Width = Me.Width * skalierungsfaktor
         Me.Height = Me.Height * skalierungsfaktor
-        Me.Left = (BreiteAusgangsbildschirm - Me.Width) / 2
-        Me.Top = (HöheAusgangsbildschirm - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (BreiteAusgangsbildschirm - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (HöheAusgangsbildschirm - Me.Height) / 2
     End Sub
 
     Private Sub farben_einstellen()

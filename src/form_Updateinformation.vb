@@ -69,8 +69,8 @@ Public Class form_Updateinformation
         Me.Width *= anpassungsfaktor
         Me.Height *= anpassungsfaktor
 
-        Me.Left = (Bildschirm_breite - Me.Width) / 2
-        Me.Top = (Bildschirm_hoehe - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (Bildschirm_breite - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (Bildschirm_hoehe - Me.Height) / 2
     End Sub
     Private Sub farben_einstellen()
         For Each ctl As Control In Me.Controls

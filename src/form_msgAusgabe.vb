@@ -109,8 +109,8 @@ Public Class form_msgAusgabe
 
         Me.Width = Me.Width * Faktor
         Me.Height = Me.Height * Faktor
-        Me.Left = (Monitorbreite_ - Me.Width) / 2
-        Me.Top = (Monitorhoehe_ - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (Monitorbreite_ - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (Monitorhoehe_ - Me.Height) / 2
     End Sub
 
     Private Sub farben_einstellen()

@@ -144,8 +144,8 @@ Public Class form_soundeinstellungen
         Me.Width = Me.Width * faktor
         Me.Height = Me.Height * faktor
 
-        Me.Left = (Breite - Me.Width) / 2
-        Me.Top = (Höhe - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (Breite - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (Höhe - Me.Height) / 2
 
     End Sub
     Private Sub farben_einstellen()

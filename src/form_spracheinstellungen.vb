@@ -78,8 +78,8 @@ Public Class form_spracheinstellungen
 
         Me.Width = CInt(Me.Width * faktor)
         Me.Height = CInt(Me.Height * faktor)
-        Me.Left = CInt(((x - Me.Width) / 2))
-        Me.Top = CInt(((y - Me.Height) / 2))
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + CInt(((x - Me.Width) / 2))
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + CInt(((y - Me.Height) / 2))
     End Sub
     Private Sub farben_einstellen()
         Dim tet As String = ""
