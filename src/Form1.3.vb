@@ -306,7 +306,7 @@ L0:
 
         Exit Sub
 L0:
-        objWriter.Close() 'Datenstrom wegen Fehler schließen
+        If objWriter IsNot Nothing Then objWriter.Close() 'Datenstrom wegen Fehler schließen
         msgAusgabe("Es ist ein Fehler beim Speichern der L&T Grunddaten aufgetreten.", "OKError",
                    "Fehler #0004")
     End Sub
@@ -446,7 +446,7 @@ L0:
         ' Any failure, including one in the two hardware saves after the file was written, sets
         ' the settings file back to einstellungen.ini in the Einstellungen folder.
         Pfad_und_Namen_für_Grunddateien_setzen(1) ' Standardeinstellungen für Einstellungsdatei
-        objWriter.Close() 'Datenstrom wegen Fehler schließen
+        If objWriter IsNot Nothing Then objWriter.Close() 'Datenstrom wegen Fehler schließen
         msgAusgabe("Es ist ein Fehler beim Speichern der Einstellungen aufgetreten.",
                    "OKError",
                    "Fehler #0005")

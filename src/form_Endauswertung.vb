@@ -509,7 +509,7 @@ fehler:
 
         Exit Sub
 fehler:
-        SW.Close()
+        If SW IsNot Nothing Then SW.Close()
         msgAusgabe("Es ist ein Fehler beim Speichern der Rennergebnisse aufgetreten.", "OKError", "Fehler #0039")
     End Sub
 
