@@ -155,7 +155,7 @@ Partial Public Class Form1
 
         For i = 0 To lsV_FahrerAuswahlliste.Items.Count - 1
             ' Duplicates are found by ID in the first column, not by name.
-            If lsV_FahrerAuswahlliste.Items(i).SubItems(0).Text = lsV_FahrerGrundliste.Items(select_index).SubItems(0).Text Then schonvorhanden = True
+            If select_index > -1 AndAlso lsV_FahrerAuswahlliste.Items(i).SubItems(0).Text = lsV_FahrerGrundliste.Items(select_index).SubItems(0).Text Then schonvorhanden = True
         Next
 
         If schonvorhanden = False Then
