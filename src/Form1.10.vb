@@ -472,6 +472,7 @@ Fehler:
             'Fahrzeug- und Fahrerauswahl leeren...
             lsv_FahrzeugAuswahl.Items.Clear()
             lsV_FahrerAuswahlliste.Items.Clear()
+            lbl_anzahl_Fahrer.Text = lsV_FahrerAuswahlliste.Items.Count
 
             'neuen Namen in Feld kopieren...
             txt_Streckenname.Text = dlg_Dateien_IO.IO_Filename.Substring(0, dlg_Dateien_IO.IO_Filename.Length - 4)

@@ -291,6 +291,7 @@ L0:
          Next
 
          lsV_FahrerAuswahlliste.Items.Clear()
+         lbl_anzahl_Fahrer.Text = lsV_FahrerAuswahlliste.Items.Count
       End If
 
       ' keine Liste laden !!
