@@ -173,7 +173,7 @@ Partial Public Class Form1
         ' Daten an die Liste hängen
         ' ID muss zur Liste eindeutig sein
 
-        If (lsv_FahrzeugGrundliste2.Items.Count < intMaxFahrerAnzahl) Then
+        If (lsv_FahrzeugGrundliste2.Items.Count < intMaxFahrzeugAnzahl) Then
             Dim New_ID As Integer 'ID des neuen Fahrzeugs
 
             ID_erstellen(lsv_FahrzeugGrundliste2, 1, intMaxFahrzeugAnzahl, New_ID)
@@ -282,7 +282,7 @@ DateiNichtErstellt:
 
             End If
         Else
-            ' The limit check counts lsv_FahrzeugGrundliste2 against intMaxFahrerAnzahl.
+            ' The limit check counts lsv_FahrzeugGrundliste2 against intMaxFahrzeugAnzahl.
             msgAusgabe("Die Fahrzeugliste ist voll.", "OKHint", "Hinweis")
         End If
     End Sub
