@@ -12,7 +12,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub FahrzeugDuplizierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FahrzeugDuplizierenToolStripMenuItem.Click
         Dim neueID As Integer = 0
-        If lsv_FahrzeugGrundliste2.Items.Count < intMaxFahrerAnzahl Then
+        If lsv_FahrzeugGrundliste2.Items.Count < intMaxFahrzeugAnzahl Then
             ID_erstellen(lsv_FahrzeugGrundliste2, 1, intMaxFahrzeugAnzahl, neueID)
             If (lsv_FahrzeugGrundliste.SelectedItems.Count > 0) Or (lsv_FahrzeugAuswahl.SelectedItems.Count > 0) Then
                 Dim fz As New kl_Fahrzeug(Nothing, Nothing, Nothing, Nothing, Nothing, 0, 0, 0, Nothing, 0, 0, 0)
@@ -367,6 +367,7 @@ ErrorBlock:
         Exit Sub
 
 ErrorBlock:
+        If writer IsNot Nothing Then writer.Close()
         Pfad_und_Namen_für_Grunddateien_setzen(4)
         msgAusgabe("Es ist ein Fehler beim Speichern der Fahrzeugliste aufgetreten.", "OKError", "Fehler #0016")
 
