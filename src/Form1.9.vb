@@ -307,6 +307,7 @@ Errorhandler:
             'Funktion zur Anzeige eines Bildes, welches in der 5. Spalte definiert ist
             If .SelectedItems.Count = 1 Then FahrzeugBild_anzeigen(lsv_FahrzeugGrundliste.SelectedItems(0).SubItems(4).Text)
         End With
+        bildfehler = False
 
         With lsv_FahrzeugAuswahl
             'Funktion zur Anzeige eines Bildes, welches in der 7. Spalte definiert ist
@@ -354,6 +355,7 @@ Errorhandler:
             If .SelectedItems.Count = 1 Then FahrzeugBild_anzeigen(lsv_FahrzeugAuswahl.SelectedItems(0).SubItems(6).Text)
 
         End With
+        bildfehler = False
         With lsv_FahrzeugGrundliste
             'Funktion zur Anzeige eines Bildes, welches in der 5. Spalte definiert ist
             If .SelectedItems.Count = 1 Then FahrzeugBild_anzeigen(lsv_FahrzeugGrundliste.SelectedItems(0).SubItems(4).Text)
