@@ -62,9 +62,9 @@ Public Class dlg_Namenseingabe
     Public Function IsValidFileName(name As String) As Boolean
         'prüfen, ob der Name ungültige Zeichen enthält
         If name Is Nothing Then Return False
-        ' Vergleichen des Namens mit den Pfadzeichen
-        For Each c In System.IO.Path.GetInvalidPathChars
-            ' Nothing and any character from GetInvalidPathChars give False; an empty string
+        ' Vergleichen des Namens mit den Dateinamenzeichen
+        For Each c In System.IO.Path.GetInvalidFileNameChars
+            ' Nothing and any character from GetInvalidFileNameChars give False; an empty string
             ' passes.
             If InStr(name, c) > 0 Then Return False
         Next
