@@ -27,6 +27,8 @@ Public Class dlg_Treiberinstallation_nicht_automatisch
     Private Sub Bildschirm_einstellen()
         Dim pcw As Double = Screen.FromControl(Me).WorkingArea.Width
         Dim pch As Double = Screen.FromControl(Me).WorkingArea.Height
+        Dim pcx As Integer = Screen.FromControl(Me).WorkingArea.Left
+        Dim pcy As Integer = Screen.FromControl(Me).WorkingArea.Top
         Dim fw = pcw / 1920
         Dim fh = pch / 1032
         Dim f = 0.0
@@ -46,20 +48,20 @@ Public Class dlg_Treiberinstallation_nicht_automatisch
             ctl.Top = CInt(ctl.Top * f)
             ctl.Height = CInt(ctl.Height * f)
             ctl.Width = CInt(ctl.Width * f)
-            ctl.Font = New Font(ctl.Font.Name, CSng(ctl.Font.Size * f))
+            ctl.Font = New Font(ctl.Font.Name, CSng(ctl.Font.Size * f), ctl.Font.Style)
             ' Only one level of child controls is scaled.
             For Each sctl As Control In ctl.Controls
                 sctl.Left = CInt(sctl.Left * f)
                 sctl.Top = CInt(sctl.Top * f)
                 sctl.Height = CInt(sctl.Height * f)
                 sctl.Width = CInt(sctl.Width * f)
-                sctl.Font = New Font(sctl.Font.Name, CSng(sctl.Font.Size * f))
+                If sctl.Font IsNot ctl.Font Then sctl.Font = New Font(sctl.Font.Name, CSng(sctl.Font.Size * f), sctl.Font.Style)
             Next
         Next
         Me.Width = CInt(Me.Width * f)
         Me.Height = CInt(Me.Height * f)
-        Me.Left = CInt((pcw - Me.Width) / 2)
-        Me.Top = CInt((pch - Me.Height) / 2)
+        Me.Left = pcx + CInt((pcw - Me.Width) / 2)
+        Me.Top = pcy + CInt((pch - Me.Height) / 2)
     End Sub
 
     Private Sub farben_einstellen()
