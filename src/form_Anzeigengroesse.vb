@@ -145,8 +145,8 @@ Public Class form_Anzeigengroesse
         Me.Width = Me.Width * Prozent
         Me.Height = Me.Height * Prozent
         ' Recentres because the size changed after CenterScreen placed the form.
-        Me.Left = (Bildschirm_Breite - Me.Width) / 2
-        Me.Top = (Bildschirm_Hoehe - Me.Height) / 2
+        Me.Left = Screen.FromControl(Me).WorkingArea.Left + (Bildschirm_Breite - Me.Width) / 2
+        Me.Top = Screen.FromControl(Me).WorkingArea.Top + (Bildschirm_Hoehe - Me.Height) / 2
     End Sub
 
     Private Sub farben_einstellen()
