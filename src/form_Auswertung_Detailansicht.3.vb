@@ -233,7 +233,6 @@ Partial Public Class form_Auswertung_Detailansicht
         btn_löschen6.Top = offset
 
         btn_schliessen.Width = btn_schliessen.Width * grösse
-        btn_schliessen.Height = btn_schliessen.Height * y
         btn_schliessen.Font = New Font(btn_schliessen.Font.Name, btn_schliessen.Font.Size * grösse)
         btn_schliessen.Top = btn_schliessen.Top * y
         btn_schliessen.Left = btn_schliessen.Left * grösse
@@ -242,7 +241,6 @@ Partial Public Class form_Auswertung_Detailansicht
         btn_zwischenzeiten.Top = btn_schliessen.Top
         btn_zwischenzeiten.Left = btn_zwischenzeiten.Left * grösse
         btn_zwischenzeiten.Width = btn_zwischenzeiten.Width * grösse
-        btn_zwischenzeiten.Height = btn_zwischenzeiten.Height * y
         btn_zwischenzeiten.Font = New Font(btn_zwischenzeiten.Font.Name, btn_zwischenzeiten.Font.Size * grösse)
     End Sub
 
