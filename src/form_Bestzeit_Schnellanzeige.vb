@@ -122,7 +122,7 @@ Public Class form_Bestzeit_Schnellanzeige
                 ctrl.Width *= r
 
                 ' Schrift passend anpassen
-                ctrl.Font = New Drawing.Font(ctrl.Font.Name, ctrl.Font.Size * r)
+                ctrl.Font = New Drawing.Font(ctrl.Font.Name, CSng(ctrl.Font.Size * r), ctrl.Font.Style)
             Next
 
             ' Fensterbreite anpassen
@@ -130,8 +130,8 @@ Public Class form_Bestzeit_Schnellanzeige
             Me.Height *= r
 
             ' Mittig positionieren
-            Me.Left = ((screenX - Me.Width) / 2)
-            Me.Top = ((screenY - Me.Height) / 2)
+            Me.Left = Screen.FromControl(Me).WorkingArea.Left + ((screenX - Me.Width) / 2)
+            Me.Top = Screen.FromControl(Me).WorkingArea.Top + ((screenY - Me.Height) / 2)
         End If
     End Sub
     ''' <summary>
@@ -171,7 +171,7 @@ Public Class form_Bestzeit_Schnellanzeige
     ''' <summary>
     ''' Eingabefeld für Zeiten
     ''' </summary>
-    Private Sub zahleneingabe_Keypress(sender As Object, e As KeyPressEventArgs) Handles txt_Zeit.KeyPress
+    Private Sub zahleneingabe_Keypress(sender As Object, e As KeyPressEventArgs) Handles txt_Zeit.KeyPress, txt_std.KeyPress, txt_min.KeyPress, txt_sec.KeyPress, txt_milli.KeyPress
         Dim KeyAsc As Integer = Asc(e.KeyChar)
         ' Lets only the digits 0-9 (48-57) and Backspace (8) through.
         If (KeyAsc < 48 OrElse KeyAsc > 57) AndAlso KeyAsc <> 8 Then
