@@ -76,13 +76,13 @@ Public Class form_Farben
                 sub_Obj.Top = sub_Obj.Top * gesamt_Quotient
                 sub_Obj.Height = sub_Obj.Height * gesamt_Quotient
                 sub_Obj.Width = sub_Obj.Width * gesamt_Quotient
-                sub_Obj.Font = New Drawing.Font(sub_Obj.Font.Name, sub_Obj.Font.Size * gesamt_Quotient)
+                If sub_Obj.Font IsNot Obj.Font Then sub_Obj.Font = New Drawing.Font(sub_Obj.Font.Name, sub_Obj.Font.Size * gesamt_Quotient)
                 For Each sub_sub_Obj As Windows.Forms.Control In sub_Obj.Controls
                     sub_sub_Obj.Left = sub_sub_Obj.Left * gesamt_Quotient
                     sub_sub_Obj.Top = sub_sub_Obj.Top * gesamt_Quotient
                     sub_sub_Obj.Height = sub_sub_Obj.Height * gesamt_Quotient
                     sub_sub_Obj.Width = sub_sub_Obj.Width * gesamt_Quotient
-                    sub_sub_Obj.Font = New Drawing.Font(sub_sub_Obj.Font.Name, sub_sub_Obj.Font.Size * gesamt_Quotient)
+                    If sub_sub_Obj.Font IsNot sub_Obj.Font Then sub_sub_Obj.Font = New Drawing.Font(sub_sub_Obj.Font.Name, sub_sub_Obj.Font.Size * gesamt_Quotient)
                 Next
             Next
         Next
@@ -197,6 +197,8 @@ Public Class form_Farben
                 If cbo_Auswahl.SelectedIndex = 5 Then ein_Farbe_ButtonVordergrund = Farbauswahl.Color
                 If cbo_Auswahl.SelectedIndex = 6 Then ein_Farbe_TextHintergrund = Farbauswahl.Color
                 If cbo_Auswahl.SelectedIndex = 7 Then ein_Farbe_TextVordergrund = Farbauswahl.Color
+                Startscripte.farben = 2
+                Call farben_einstellen()
             End If
         End If
     End Sub
