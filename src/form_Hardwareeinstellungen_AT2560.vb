@@ -405,10 +405,9 @@ Public Class form_Hardwareeinstellungen_AT2560
                 End If
                 Dim Sensorevent_Endzeichen As Integer = InStr(1, Sensorevent, ",")
                 If Sensorevent_Endzeichen > 0 Then
-                    ' Val stops at the comma. ":S3,1234;" has its comma at 4, reads Substring(2,
-                    ' 4) = "3,12" and gives pin 3. Because of Option Compare Text, the prefix test
-                    ' also accepts lowercase letters.
-                    zeichen = Val(Sensorevent.Substring(Trennzeichen + 1, Sensorevent_Endzeichen)) 'sensornummer ist enthalten
+                    ' ":S3,1234;" has its comma at 4, reads Substring(2, 1) = "3" and gives pin 3.
+                    ' Because of Option Compare Text, the prefix test also accepts lowercase letters.
+                    zeichen = Val(Sensorevent.Substring(Trennzeichen + 1, Sensorevent_Endzeichen - Trennzeichen - 2)) 'sensornummer ist enthalten
                     ' Every row on the reported pin is highlighted, since several sensor types can
                     ' share one pin.
                     For i = 0 To lsv_Sensoren.Items.Count - 1
