@@ -177,8 +177,7 @@ Partial Public Class form_Rennbildschirm
         End If
 
         'Sensorevents zurücksetzen.
-        For i = 0 To 44
-            ' This clears Sensorevent indexes 0 to 44.
+        For i = 0 To 45
             Sensorevent(i) = False
         Next
 
@@ -467,9 +466,9 @@ Partial Public Class form_Rennbildschirm
         Next
 
         tmr_Nachlaufzeit.Interval = 100 'Einstellung aus Sensorenauswahl übergeben.
-        ' Only the whole-seconds part of the TimeSpan is used, without minutes or milliseconds.
-        ' 2.5 s gives 2000 ms, 1:10 gives 10000 ms, and anything under one second gives 0.
-        If aktuelles_Rennen.Sensornachlauf <> Nullzeit Then tmr_Nachlaufzeit.Interval = aktuelles_Rennen.Sensornachlauf.Seconds * 1000 'Einstellung aus Sensorenauswahl übergeben.
+        ' The whole TimeSpan is used in milliseconds.
+        ' 2.5 s gives 2500 ms and 1:10 gives 70000 ms.
+        If aktuelles_Rennen.Sensornachlauf <> Nullzeit Then tmr_Nachlaufzeit.Interval = CInt(aktuelles_Rennen.Sensornachlauf.TotalMilliseconds) 'Einstellung aus Sensorenauswahl übergeben.
         'Rennzeit-Anzeigen vorbelegen.
         lbl_uhr.Text = "00:00.000"
         ' A lap race shows its target Dauer in the second clock. Other races show the time from
