@@ -284,7 +284,7 @@ Partial Public Class form_Rennbildschirm
                                 ' Ermittlung der schnellsten Runde
 
                                 If zähler2(z) = 1 Then
-                                    Rennen(z).schnellste_Index = 1
+                                    Rennen(z).schnellste_Index = Rennen(z).Timestamp.Count - 1
                                     Rennen(z).schnellste_Zeit = Rundendauer(z)
                                     rundenzeitänderung = True
                                 End If
