@@ -24,7 +24,7 @@ Partial Public Class form_Auswertung_Detailansicht
             ' speed column. Speed is m/s times 3.6; for example, 10 m in 2.5 s is 4 m/s, shown as
             ' 14.4 km/h.
             If i > 0 Then
-                If strecke And zeit > 0 Then
+                If strecke > 0 And zeit > 0 Then
                     km_h = Math.Round((strecke / zeit) * 3.6, 2).ToString
                 End If
                 lsv_Runden(index - 1).Items(lsv_Runden(index - 1).Items.Count - 1).SubItems.Add(km_h)
@@ -53,7 +53,7 @@ Partial Public Class form_Auswertung_Detailansicht
                         strecke = Startscripte.Rennergebnis(Laufnummer, Spur).Spur.Sektorlänge(1)
                         zeit = sektorzeit.TotalSeconds
                         km_h = ""
-                        If strecke And zeit > 0 Then
+                        If strecke > 0 And zeit > 0 Then
                             km_h = Math.Round((strecke / zeit) * 3.6, 2).ToString
                         End If
                         lsv_Runden(index - 1).Items(lsv_Runden(index - 1).Items.Count - 1).SubItems.Add(km_h)
@@ -84,7 +84,7 @@ Partial Public Class form_Auswertung_Detailansicht
                         lsv_Runden(index - 1).Items(lsv_Runden(index - 1).Items.Count - 1).SubItems.Add(Startscripte.zeitausgabe_aufbereiten(sektorzeit))
                         zeit = sektorzeit.TotalSeconds
                         km_h = ""
-                        If strecke And zeit > 0 Then
+                        If strecke > 0 And zeit > 0 Then
                             km_h = Math.Round((strecke / zeit) * 3.6, 2).ToString
                         End If
                         lsv_Runden(index - 1).Items(lsv_Runden(index - 1).Items.Count - 1).SubItems.Add(km_h)
@@ -126,7 +126,7 @@ Partial Public Class form_Auswertung_Detailansicht
                     lsv_Runden(index - 1).Items(lsv_Runden(index - 1).Items.Count - 1).SubItems.Add(Startscripte.zeitausgabe_aufbereiten(sektorzeit))
                     zeit = sektorzeit.TotalSeconds
                     km_h = ""
-                    If strecke And zeit > 0 Then
+                    If strecke > 0 And zeit > 0 Then
                         km_h = Math.Round((strecke / zeit) * 3.6, 2).ToString
                     End If
                     lsv_Runden(index - 1).Items(lsv_Runden(index - 1).Items.Count - 1).SubItems.Add(km_h)

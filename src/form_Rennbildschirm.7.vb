@@ -264,7 +264,7 @@ Partial Public Class form_Rennbildschirm
                 If x > 2 And RxData2.Length > x Then
                     ' Val reads only the leading digits of the slice, so any text after the number
                     ' is ignored.
-                    Sensornummer = Val(RxData2.Substring(2, RxData2.Length - x))
+                    Sensornummer = Val(RxData2.Substring(2, x - 3))
                     Dim sensorstring As String = AT2560_Sensor(Sensornummer)
                     Dim stringarray() As String = Split(sensorstring, "##")
                     ' Bei mehrfachbelegung, wie z.B. P283:S21##67, werden Sensoren auch als "Event" Ereignis im Array gespeichert
@@ -436,7 +436,7 @@ Partial Public Class form_Rennbildschirm
                 If erster_sektor = True Then distanz += Rennen(spur).Spur.Sektorlänge(1)
                 Dim sekunden As Double = zeit.TotalSeconds
                 Dim geschwindigkeit As String = ""
-                If distanz And sekunden > 0 Then
+                If distanz > 0 And sekunden > 0 Then
                     ' distance / seconds * 3.6 turns m/s into km/h, e.g. 2.5 m in 0.5 s = 5 m/s =
                     ' 18 km/h.
                     geschwindigkeit = (Math.Round(distanz / sekunden * 3.6, 2)).ToString & " km/h"
