@@ -45,7 +45,7 @@ Public Class form_Rennende_Metereingabe
             Dim zeile As Integer = dgv_Metereingabe.RowCount - 1
             dgv_Metereingabe.Rows(zeile).Cells(0).Value = "    " & Rennen(r).Spur.ID.ToString
             dgv_Metereingabe.Rows(zeile).Cells(1).Value = Rennen(r).Fahrer.Name
-            dgv_Metereingabe.Rows(zeile).Cells(2).Value = Rennen(r).metereingabe.ToString
+            dgv_Metereingabe.Rows(zeile).Cells(2).Value = Trim(Str(Rennen(r).metereingabe))
         Next
 
         'DataGrid updaten
