@@ -142,6 +142,7 @@ Public Class form_Sensor_hinzufuegen
         Dim sensor_gefunden As Boolean                                         'Sensor Flag
         Dim anschlussnummer As Integer                                         'Sensoranschlussnummer, Rückgabewert für die Funktion Val()
         Dim i As Integer
+        Dim nachgefragt As Boolean = False
         '############################################################################################# Grundregeln prüfen, z.B. maximale Anzahl der Sensoren
         If form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items.Count >= 100 Then                           'Grundregel Sensoren
             msgAusgabe("Die maximale Anzahl an Sensoreintragungen ist erreicht. Es können keine weiteren Sensoren hinzugefügt werden.", "OKHint", "Hinweis")
@@ -165,7 +166,7 @@ Public Class form_Sensor_hinzufuegen
         End If
 
         '############################################################################### Anschlussnummer
-        anschlussnummer = Val(txt_Sensorpin.Text)                              'Nur Ganze Werte werden zurück gegeben bzw. umgewandelt
+        anschlussnummer = Math.Min(Math.Max(Val(txt_Sensorpin.Text), 0.0), 54.0) 'Nur Ganze Werte werden zurück gegeben bzw. umgewandelt
 
         ' Empty input gives Val 0 and is rejected.
         If anschlussnummer < 2 Or anschlussnummer > 53 Then                    'Anschlussnummer nicht zulässig
@@ -177,13 +178,14 @@ Public Class form_Sensor_hinzufuegen
         For i = 0 To form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items.Count - 1
             If cbo_Sensor_hinzufügen.Text = form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items(i).SubItems(0).Text Then 'Prüfung ob Sensortyp schon vorhanden ist
 
-                ' This compares the raw text with the stored column, which holds the number
-                ' written out again. For example "07" is stored as "7".
-                If txt_Sensorpin.Text = form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items(i).SubItems(1).Text Then 'Prüfung ob, Sensoranschlussnummer, bereits mit diesem Sensortyp vorhanden ist.
+                ' This compares the parsed number, written out as it is stored, with the stored
+                ' column. For example "07" is stored as "7".
+                If anschlussnummer.ToString = form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items(i).SubItems(1).Text Then 'Prüfung ob, Sensoranschlussnummer, bereits mit diesem Sensortyp vorhanden ist.
                     msgAusgabe("Der Sensoreintrag ist bereits vorhanden.", "OKHint", "Hinweis") 'ist bereits drin
                     eingabefelder_leeren()
                     Exit Sub
                 Else 'Sensortyp ist bereits vorhanden aber nicht mit dieser Anschlussnummer
+                    If nachgefragt Then Continue For
                     Dim hinweis As String
                     ' Any answer other than "No" counts as yes.
                     hinweis = msgAusgabe("Der Sensoreintrag ist bereits vorhanden, soll er dennoch hinzugefügt werden?", "YesNoQuest", "Frage")
@@ -191,25 +193,24 @@ Public Class form_Sensor_hinzufuegen
                         eingabefelder_leeren()
                         Exit Sub                                                'zurück ohne etwas zu tun
                     Else
-                        ' Setting the counter to the last index makes the loop end after this
-                        ' pass, so the question is asked only once, even when the type appears
-                        ' several times.
-                        i = form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items.Count - 1
+                        ' The flag makes the question be asked only once, even when the type
+                        ' appears several times, while later entries are still checked.
+                        nachgefragt = True
                     End If
                 End If
             End If
         Next
         '#################################################################### jetzt erfolgt die Prüfung, ob die Anschlussnummer bereits mit einem anderen Sensor verwendet wird
         For i = 0 To form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items.Count - 1
-            If txt_Sensorpin.Text = form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items(i).SubItems(1).Text Then 'Prüfung ob die Sensoranschlussnummer bereits verwendet wird.
+            If anschlussnummer.ToString = form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items(i).SubItems(1).Text Then 'Prüfung ob die Sensoranschlussnummer bereits verwendet wird.
                 Dim hinweis As String
                 hinweis = msgAusgabe("Die Sensoranschlussnummer (Pin-Nummer) wird bereits verwendet, dennoch hinzugefügen?", "YesNoQuest", "Frage")
                 If hinweis = "No" Then
                     eingabefelder_leeren()
                     Exit Sub                                                    'zurück ohne etwas zu tun
                 Else
-                    ' Same early end as above, so the pin question is asked only once, however
-                    ' many entries use this pin.
+                    ' Setting the counter to the last index ends the loop, so the pin question is
+                    ' asked only once, however many entries use this pin.
                     i = form_Hardwareeinstellungen_AT2560.lsv_Sensoren.Items.Count - 1
                 End If
             End If
