@@ -150,8 +150,8 @@ Public Class form_Softwarewartung
             ' The trailing ";" is needed because löschpfade_schreiben drops the last Split
             ' element.
             Löschpfade = "alle;"
-            löschpfade_schreiben()
             DialogResult = DialogResult.OK
+            löschpfade_schreiben()
          Else
             DialogResult = DialogResult.Cancel
          End If
@@ -168,8 +168,8 @@ Public Class form_Softwarewartung
          If Lösch_Verzeichnisse <> "" Then   'es wurde was ausgewählt
             If msgAusgabe("Sollen die ausgewählten Speicherverzeichnisse mit allen enthaltenen Einstellungen, Daten und Dateien gelöscht werden? Der LapTimer wird anschließend direkt beendet.", "YesNoQuest", "ausgewählte Speicherverzeichnisse löschen") = "Yes" Then
                Löschpfade = Lösch_Verzeichnisse
-               löschpfade_schreiben()
                DialogResult = DialogResult.OK
+               löschpfade_schreiben()
             Else
                DialogResult = DialogResult.Cancel
             End If
@@ -199,6 +199,7 @@ Public Class form_Softwarewartung
       Exit Sub
 Fehler_löschpfadschreiben:
       msgAusgabe("Es ist ein Fehler beim Schreiben der Datei LapTimerReset.zms aufgetreten.", "OKError", "Fehler #0092")
+      DialogResult = DialogResult.Cancel
    End Sub
 
    Private Sub btn_hilfe_Click(sender As Object, e As EventArgs) Handles btn_hilfe.Click
