@@ -44,13 +44,13 @@ Public Class form_Treiberinstaller
             c.Top = c.Top * skalierungsfaktor
             c.Height = c.Height * skalierungsfaktor
             c.Width = c.Width * skalierungsfaktor
-            c.Font = New Font(c.Font.Name, c.Font.Size * skalierungsfaktor)
+            c.Font = New Font(c.Font.Name, CSng(c.Font.Size * skalierungsfaktor), c.Font.Style)
             For Each d As Control In c.Controls
                 d.Left = d.Left * skalierungsfaktor
                 d.Top = d.Top * skalierungsfaktor
                 d.Height = d.Height * skalierungsfaktor
                 d.Width = d.Width * skalierungsfaktor
-                d.Font = New Font(d.Font.Name, d.Font.Size * skalierungsfaktor)
+                If d.Font IsNot c.Font Then d.Font = New Font(d.Font.Name, CSng(d.Font.Size * skalierungsfaktor), d.Font.Style)
             Next
         Next
         Me.Width = Me.Width * skalierungsfaktor
@@ -123,8 +123,8 @@ Public Class form_Treiberinstaller
             If Zwischenspeicher.Count > 1 Then
                 ' The type letter is the second character of the first field, compared
                 ' case-insensitively under Option Compare Text. A first field shorter than two
-                ' characters raises an error, and the error handler stops the whole load.
-                If Zwischenspeicher(0).Substring(1, 1) = typ And Not Zwischenspeicher(1) = "" Then
+                ' characters is skipped.
+                If Mid(Zwischenspeicher(0), 2, 1) = typ And Not Zwischenspeicher(1) = "" Then
                     teilstring_der_Liste_zufügen(Zwischenspeicher(1))
                 End If
             End If
@@ -159,7 +159,7 @@ Fehlerwarnung:
     End Sub
 
     Private Sub btn_installieren_Click(sender As Object, e As EventArgs) Handles btn_installieren.Click
-        If lsv_Treiberliste.SelectedItems.Count = 1 Then
+        If lsv_Treiberliste.SelectedItems.Count = 1 AndAlso lsv_Treiberliste.SelectedItems(0).SubItems.Count > 5 Then
             Dim Installationspfad As String = lsv_Treiberliste.SelectedItems(0).SubItems(4).Text
             ' Columns 4 and 5 have width 0, so they are hidden. Any column 5 text other than
             ' "auto" is shown as instructions in the dialog.
