@@ -31,7 +31,7 @@ Public Class form_Updateinformation
             chk_autoprüfen.Checked = True
             If Programmstart = True Then
 
-                Call btn_prüfen.PerformClick()
+                Me.BeginInvoke(New MethodInvoker(AddressOf btn_prüfen.PerformClick))
             End If
         Else
             chk_autoprüfen.Checked = False
@@ -110,14 +110,15 @@ Public Class form_Updateinformation
             File.Delete(pfad_version_internet)
         End If
 
-        Dim request As New WebClient
-        Try
-            request.DownloadFile(New Uri(My.Settings.Updateadresse & "laptimer_version.zms"), pfad_version_internet)
-        Catch
-            lbl_Versionshinweis.Text = "Keine Verbindung zum Server, Fehlernummer #0087."
-            autoende = True
-            Return
-        End Try
+        Using request As New WebClient
+            Try
+                request.DownloadFile(New Uri(My.Settings.Updateadresse & "laptimer_version.zms"), pfad_version_internet)
+            Catch
+                lbl_Versionshinweis.Text = "Keine Verbindung zum Server, Fehlernummer #0087."
+                autoende = True
+                Return
+            End Try
+        End Using
 
         If File.Exists(pfad_version_internet) Then
             Dim inhalt_io As String = File.ReadAllText(pfad_version_internet)
