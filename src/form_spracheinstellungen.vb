@@ -142,6 +142,8 @@ Public Class form_spracheinstellungen
 
     Private Sub btn_abbrechen_Click(sender As Object, e As EventArgs) Handles btn_abbrechen.Click
         syn.SpeakAsyncCancelAll()
+        syn.SelectVoice(Stimmliste(Stimme))
+        syn.Volume = Stimmlautstärke * 10
         Me.Close()
     End Sub
 
