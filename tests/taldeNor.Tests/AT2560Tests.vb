@@ -204,6 +204,8 @@ Public Class AT2560Tests
     Public Sub Einstellungen_Sensoren_Vorgaben_hinzufügen_entfernen_Testmodus()
         Starten()
         Dim grün As Boolean = False
+        Dim aufPin20 As Integer = 0
+        Dim überlauf As OverflowException = Nothing
         ImDialog(Sub(f)
                      MeldungenBestätigen(Sub() f.SpurigToolStripMenuItem1.PerformClick(), "btn_ja")
                      f.ToolStripMenuItem3.PerformClick()
@@ -212,8 +214,23 @@ Public Class AT2560Tests
                          Sub(d)
                              d.cbo_Sensor_hinzufügen.Text = analog_Sensorart(45)
                              d.txt_Sensorpin.Text = "20"
-                             d.btn_OK.PerformClick()
+                             d.btn_uebernehmen.PerformClick()
+                             ' The same entry written "020" and a pin past the Integer range are refused.
+                             MeldungenBestätigen(Sub()
+                                                     d.cbo_Sensor_hinzufügen.Text = analog_Sensorart(45)
+                                                     d.txt_Sensorpin.Text = "020"
+                                                     d.btn_uebernehmen.PerformClick()
+                                                     d.cbo_Sensor_hinzufügen.Text = analog_Sensorart(45)
+                                                     d.txt_Sensorpin.Text = "99999999999"
+                                                     Try
+                                                         d.btn_OK.PerformClick()
+                                                     Catch ex As OverflowException
+                                                         überlauf = ex
+                                                         d.Close()
+                                                     End Try
+                                                 End Sub, "btn_ja")
                          End Sub)
+                     aufPin20 = f.lsv_Sensoren.Items.Cast(Of ListViewItem).Count(Function(z) z.SubItems(1).Text = "20")
                      ' Sorted by type text, the first row is "Soundsensor 8" on pin 20.
                      f.lsv_Sensoren.Items(0).Selected = True
                      f.SensorenEntfernenToolStripMenuItem.PerformClick()
@@ -224,6 +241,8 @@ Public Class AT2560Tests
                      f.btn_ok.PerformClick()
                  End Sub)
         Assert.True(grün)
+        Assert.Equal(1, aufPin20)
+        Assert.Null(überlauf)
         Dim erwartet As New Dictionary(Of Integer, String) From {{13, "0##1"}, {11, "0##2"}, {9, "0##3"}, {7, "0##4"}, {5, "0##32"}, {4, "0##33"}, {20, "0"}}
         For Each paar In erwartet
             Assert.Equal(paar.Value, AT2560_Sensor(paar.Key))

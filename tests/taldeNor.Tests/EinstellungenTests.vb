@@ -64,6 +64,8 @@ Public Class EinstellungenTests
         f.btn_Einstellungen.PerformClick()
         f.cbo_Programmstart.SelectedIndex = 5
         f.txt_Timeout.Text = "2.5"
+        ' A sensor delay of a minute or more keeps its minutes.
+        f.txt_Sensornachlauf.Text = "75"
         Aufruf(f, "Zeitwerte_aus_Eingaben_übernehmen")
         f.cbo_Rennauswertung_nach.SelectedIndex = 1
         f.cbo_Laufende_Zeitrennen.SelectedIndex = 1
@@ -80,7 +82,7 @@ Public Class EinstellungenTests
         f = Starten()
         Assert.Equal("eigen.ini", f.txt_einstellungsdatei.Text)
         Assert.True(f.box_Einstellungen.Visible)
-        Assert.Equal({"2.5", "9", "45"}, {f.txt_Timeout.Text, f.txt_Chaosstrafzeit.Text, f.txt_wechseldauer.Text})
+        Assert.Equal({"2.5", "75", "9", "45"}, {f.txt_Timeout.Text, f.txt_Sensornachlauf.Text, f.txt_Chaosstrafzeit.Text, f.txt_wechseldauer.Text})
         Assert.Equal({1, 1}, {f.cbo_Rennauswertung_nach.SelectedIndex, f.cbo_Laufende_Zeitrennen.SelectedIndex})
         Assert.True(f.chk_Tanken_ein_aus.Checked AndAlso f.chk_Start_an_Ampel.Checked AndAlso f.chk_Rundenzählung_neu_beginnen.Checked)
 

@@ -165,9 +165,14 @@ Partial Public Class RennenTests
                                                                    Sub(m)
                                                                        name = m.dgv_Metereingabe.Rows(1).Cells(1).Value
                                                                        m.dgv_Metereingabe.Rows(0).Cells(2).Value = "5"
-                                                                       m.dgv_Metereingabe.Rows(1).Cells(2).Value = "10"
+                                                                       m.dgv_Metereingabe.Rows(1).Cells(2).Value = "10.5"
                                                                        m.btn_OK.PerformClick()
                                                                    End Sub)
+                          ' Confirmed again unchanged on a German system, the fraction stays.
+                          Dim kultur As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                          Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                          MitAntwort(Of form_Rennende_Metereingabe)(AddressOf f.btn_Meter_eingeben.PerformClick, Sub(m) m.btn_OK.PerformClick())
+                          Threading.Thread.CurrentThread.CurrentCulture = kultur
                           lauf = Zeilen(f.lsv_Laufende)
                           Aufruf(f, "tmr_Sprachausgabe_Verzögerung_Tick", Nothing, EventArgs.Empty)
                           f.btn_Weiter.PerformClick()
@@ -176,9 +181,10 @@ Partial Public Class RennenTests
         f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
         Lauf_fahren(Lauf_starten())
         Assert.Equal("Fahrer 2", name)
-        ' Ranked by metres, laps times the 25 m lane plus the metres typed: 2 laps + 5 m before 1 lap + 10 m.
+        ' Ranked by metres, laps times the 25 m lane plus the metres typed: 2 laps + 5 m before 1 lap + 10.5 m.
         Assert.StartsWith("1|Fahrer 1|Standardfahrzeug 1|2|55|", lauf(0))
-        Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|35|", lauf(1))
+        ' The heat list was redrawn in German, with a decimal comma.
+        Assert.StartsWith("2|Fahrer 2|Standardfahrzeug 2|1|35,5|", lauf(1))
         Assert.StartsWith("1|Fahrer 1|Fahrzeugwechsel|2|55|", ende(0))
         Assert.Contains("|Fahrer 1 erzielt den ersten Platz mit 55 Metern", File.ReadAllText(sprache))
     End Sub

@@ -274,8 +274,11 @@ Public Class RennenTests
         Assert.StartsWith("2|Fahrer 1|Standardfahrzeug 1|0|", lauf(1))
     End Sub
 
-    ''' <summary>Lane 1 drives two laps through both sectors; the heat result opens the lap details in sector view.</summary>
-    Private Function Sektorlauf_in_der_Detailansicht() As form_Auswertung_Detailansicht
+    ''' <summary>
+    ''' Lane 1 drives two laps through both sectors; the heat result opens the lap details, a dialog, in
+    ''' sector view, where knopf is pressed on the last lap's "Sek 3" row. Returns the timestamps before.
+    ''' </summary>
+    Private Function Sektorlauf_in_der_Detailansicht(knopf As Func(Of form_Auswertung_Detailansicht, Button)) As List(Of TimeSpan)
         f1.SektorenToolStripMenuItem2.PerformClick()
         Taste_Sensorart(18) = Keys.Q
         Taste_Sensorart(19) = Keys.W
@@ -287,31 +290,36 @@ Public Class RennenTests
             Threading.Thread.Sleep(110)
             Tasten(r, t)
         Next
-        Aufruf(r, "tmr_Nachlaufzeit_Tick", Nothing, EventArgs.Empty)
-        Dim d As form_Auswertung_Detailansicht = Formulare.form_Auswertung_Detailansicht
-        Assert.True(d.Visible)
-        d.btn_zwischenzeiten.PerformClick()
-        ' The rows of the last lap with sectors: "1", "Sek 1", "Sek 2", "Sek 3".
-        Dim liste As ListView = d.lsv_Runden(0)
-        Dim sek3 As Integer = liste.Items.Cast(Of ListViewItem).ToList().FindLastIndex(Function(z) z.Text = "Sek 3")
-        Assert.Equal("1", liste.Items(sek3 - 3).Text)
-        liste.Items(sek3).Selected = True
-        Return d
+        Dim vorher As List(Of TimeSpan) = Nothing
+        Dim erste As String = Nothing
+        MitAntwort(Of form_Auswertung_Detailansicht)(Sub() Aufruf(r, "tmr_Nachlaufzeit_Tick", Nothing, EventArgs.Empty),
+                                                     Sub(d)
+                                                         Try
+                                                             d.btn_zwischenzeiten.PerformClick()
+                                                             ' The rows of the last lap with sectors: "1", "Sek 1", "Sek 2", "Sek 3".
+                                                             Dim liste As ListView = d.lsv_Runden(0)
+                                                             Dim sek3 As Integer = liste.Items.Cast(Of ListViewItem).ToList().FindLastIndex(Function(z) z.Text = "Sek 3")
+                                                             erste = liste.Items(sek3 - 3).Text
+                                                             liste.Items(sek3).Selected = True
+                                                             vorher = New List(Of TimeSpan)(Rennergebnis(1, 1).Timestamp)
+                                                             knopf(d).PerformClick()
+                                                         Finally
+                                                             d.Close()
+                                                         End Try
+                                                     End Sub)
+        Assert.Equal("1", erste)
+        Return vorher
     End Function
 
     <Fact>
     Public Sub Runde_löschen_auf_der_Zeile_Sek_3_löscht_deren_Runde()
-        Dim d As form_Auswertung_Detailansicht = Sektorlauf_in_der_Detailansicht()
-        Dim vorher As New List(Of TimeSpan)(Rennergebnis(1, 1).Timestamp)
-        d.btn_löschen1.PerformClick()
+        Dim vorher As List(Of TimeSpan) = Sektorlauf_in_der_Detailansicht(Function(d) d.btn_löschen1)
         Assert.Equal({vorher(0), vorher(2)}, Rennergebnis(1, 1).Timestamp)
     End Sub
 
     <Fact>
     Public Sub Runde_zufügen_auf_der_Zeile_Sek_3_teilt_deren_Runde()
-        Dim d As form_Auswertung_Detailansicht = Sektorlauf_in_der_Detailansicht()
-        Dim vorher As New List(Of TimeSpan)(Rennergebnis(1, 1).Timestamp)
-        d.btn_zufügen1.PerformClick()
+        Dim vorher As List(Of TimeSpan) = Sektorlauf_in_der_Detailansicht(Function(d) d.btn_zufügen1)
         Assert.Equal(4, Rennergebnis(1, 1).Timestamp.Count)
         ' Three laps on the 25 m lane.
         Assert.Equal(75.0, Rennergebnis(1, 1).meter)
