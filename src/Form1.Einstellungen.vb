@@ -344,7 +344,7 @@ L0:
                     If msgAusgabe("Soll die Rennauswertung '" & dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Item(id).ToString & "' gelöscht werden?", "YesNoQuest", "Rennergebnis löschen") = "Yes" Then
                         pfad_und_datei = dlg_Dateien_löschen.verzeichnis & "\" & dlg_Dateien_löschen.lst_Dateinamen.SelectedItems.Item(id).ToString
                         ' Files go to the recycle bin, and only error dialogs are shown during
-                        ' deletion (FileIO.FileSystem directly, as in Form1.14.vb).
+                        ' deletion (FileIO.FileSystem directly, as in Form1.Auswertung.vb).
                         FileIO.FileSystem.DeleteFile(Trim(pfad_und_datei), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                     End If
                 Next
