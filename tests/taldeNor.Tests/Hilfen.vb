@@ -107,6 +107,7 @@ Module Hilfen
                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                       If f.Visible AndAlso f.GetType().Name = "DialogForm" Then
                                           uhr2.Stop()
+                                          Dialog_lesen_lassen()
                                           Dim alle = f.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).ToList()
                                           If datei IsNot Nothing Then alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
                                           alle.OfType(Of Button)().First(Function(b) b.Text.Contains(knopf)).PerformClick()
@@ -119,6 +120,14 @@ Module Hilfen
         Finally
             uhr2.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Gives Mono's file dialog a second to list its folder: its worker thread hangs the program when
+    ''' the dialog is closed while it still reads.
+    ''' </summary>
+    Public Sub Dialog_lesen_lassen()
+        Warten(Function() False, 1)
     End Sub
 
     Public Function NeuerOrdner() As String

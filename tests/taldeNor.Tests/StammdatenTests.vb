@@ -106,6 +106,7 @@ Public Class StammdatenTests
 
     ''' <summary>Types pfad into Mono's file dialog d and presses its Open button.</summary>
     Private Shared Sub Datei_öffnen(d As Form, pfad As String)
+        Dialog_lesen_lassen()
         Dim alle As New List(Of Control)
         Dim sammeln As Action(Of Control) = Sub(c)
                                                 alle.Add(c)
