@@ -104,21 +104,6 @@ Public Class StammdatenTests
                                 End Sub)
     End Sub
 
-    ''' <summary>Types pfad into Mono's file dialog d and presses its Open button.</summary>
-    Private Shared Sub Datei_öffnen(d As Form, pfad As String)
-        Dialog_lesen_lassen()
-        Dim alle As New List(Of Control)
-        Dim sammeln As Action(Of Control) = Sub(c)
-                                                alle.Add(c)
-                                                For Each k As Control In c.Controls
-                                                    sammeln(k)
-                                                Next
-                                            End Sub
-        sammeln(d)
-        alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
-        alle.OfType(Of Button)().First(Function(b) b.Text.Contains("Open")).PerformClick()
-    End Sub
-
     ''' <summary>Runs aktion, answers its message boxes with knopf and returns the last text shown.</summary>
     Private Shared Function Meldung(aktion As Action, Optional knopf As String = "btn_ok") As String
         Formulare.form_msgAusgabe.Hinweistext = ""
@@ -362,7 +347,7 @@ Public Class StammdatenTests
                     b.Save(bild)
                 End Using
                 Wählen(grund, 0)
-                MitSystemdialog(AddressOf F.FahrerbildZuordnenToolStripMenuItem1.PerformClick, Sub(d) Datei_öffnen(d, bild))
+                Datei_öffnen(AddressOf F.FahrerbildZuordnenToolStripMenuItem1.PerformClick, bild)
                 Assert.Equal("eva.jpg", grund.Items(0).SubItems(2).Text)
                 Assert.True(File.Exists(Datei("Fahrer", "Fahrerbilder", "eva.jpg")))
                 Wählen(grund, 0)
