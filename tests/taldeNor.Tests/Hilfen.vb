@@ -107,7 +107,9 @@ Module Hilfen
                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                       If f.Visible AndAlso f.GetType().Name = "DialogForm" Then
                                           uhr2.Stop()
-                                          Dialog_lesen_lassen()
+                                          ' Mono's file dialog lists its folder on a worker thread; a file name typed and
+                                          ' opened before that ends hangs the program, so it gets a second first.
+                                          If datei IsNot Nothing Then Warten(Function() False, 1)
                                           Dim alle = f.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).ToList()
                                           If datei IsNot Nothing Then alle.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = datei
                                           alle.OfType(Of Button)().First(Function(b) b.Text.Contains(knopf)).PerformClick()
@@ -120,14 +122,6 @@ Module Hilfen
         Finally
             uhr2.Dispose()
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' Gives Mono's file dialog a second to list its folder: its worker thread hangs the program when
-    ''' the dialog is closed while it still reads.
-    ''' </summary>
-    Public Sub Dialog_lesen_lassen()
-        Warten(Function() False, 1)
     End Sub
 
     Public Function NeuerOrdner() As String
