@@ -141,7 +141,8 @@ Public Class dlg_Dateien_IO
 
             ' Option Compare Text makes this comparison case-insensitive, so "Liste.LST" does not
             ' become "Liste.LST.lst".
-            If Extension <> Extension_Eingabe Then
+            ' A wildcard extension such as ".*" is not appended.
+            If Extension <> Extension_Eingabe And Extension <> ".*" Then
                 Filename = Filename & Extension
             End If
 
@@ -183,9 +184,9 @@ Public Class dlg_Dateien_IO
 
     '=======================IsValidFileName
     Public Function IsValidFileName(ByVal name As String) As Boolean
-        ' Contains invalid characters?
+        ' Contains invalid characters? Windows' separators and wildcards count under Mono too.
         If name Is Nothing Then Return False
-        Dim badChars As Char() = System.IO.Path.GetInvalidFileNameChars
+        Dim badChars As Char() = System.IO.Path.GetInvalidFileNameChars.Union("\/:*?""<>|").ToArray
         Dim ungültiges_Zeichen As Char
         For Each ungültiges_Zeichen In badChars
             If InStr(name, ungültiges_Zeichen) > 0 Then

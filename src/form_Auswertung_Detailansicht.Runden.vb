@@ -42,8 +42,9 @@ Partial Public Class form_Auswertung_Detailansicht
                     If Startscripte.Rennergebnis(Laufnummer, Spur).Sektorzeit1(i) <> Startscripte.Nullzeit And
                             i = Startscripte.Rennergebnis(Laufnummer, Spur).Timestamp.Count - 1 Or
                                 i < Startscripte.Rennergebnis(Laufnummer, Spur).Timestamp.Count - 1 Then
-                        ' Sector 1 runs from the lap's own timestamp to the first sector marker.
-                        sektorzeit = Startscripte.Rennergebnis(Laufnummer, Spur).Sektorzeit1(i) - Startscripte.Rennergebnis(Laufnummer, Spur).Timestamp(i)
+                        ' Sector 1 runs from the lap's own timestamp to the first sector marker. A lap
+                        ' before the last gets the row even without a marker, then with a zero time.
+                        If Startscripte.Rennergebnis(Laufnummer, Spur).Sektorzeit1(i) <> Startscripte.Nullzeit Then sektorzeit = Startscripte.Rennergebnis(Laufnummer, Spur).Sektorzeit1(i) - Startscripte.Rennergebnis(Laufnummer, Spur).Timestamp(i)
                         lsv_Runden(index - 1).Items.Add("Sek 1")
                         ' Records the last sector row added, which decides whether the closing row
                         ' is "Sek 3" or "Sek 2".
@@ -78,6 +79,8 @@ Partial Public Class form_Auswertung_Detailansicht
                             sektorzeit = Startscripte.Rennergebnis(Laufnummer, Spur).Sektorzeit2(i) - Startscripte.Rennergebnis(Laufnummer, Spur).Sektorzeit1(i)
                             strecke = Startscripte.Rennergebnis(Laufnummer, Spur).Spur.Sektorlänge(2)
                         End If
+                        ' Without a sector 2 marker, the row shows a zero time like sector 1.
+                        If Startscripte.Rennergebnis(Laufnummer, Spur).Sektorzeit2(i) = Startscripte.Nullzeit Then sektorzeit = Startscripte.Nullzeit
                         lsv_Runden(index - 1).Items.Add("Sek 2")
                         timestampbase = 2
 

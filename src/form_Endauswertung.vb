@@ -443,6 +443,8 @@ fehler:
         FileClose(1)
         msgAusgabe("Es ist ein Fehler beim Laden der Rennergebnisse aufgetreten.", "OKError", "Fehler #0041")
         btn_schließen_Click(Nothing, Nothing)
+        ' Load then neither fills nor speaks the previous results.
+        funktion_Form = "abbruch"
     End Sub
 
     Private Sub btn_Ergebnis_speichern_Click(sender As Object, e As EventArgs) Handles btn_Ergebnis_speichern.Click

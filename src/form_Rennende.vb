@@ -308,9 +308,9 @@ Public Class form_Rennende
 
         rennstatus = "laufende"
         ampel_aus()
-        If Messhardware = 2 Then
+        If Messhardware = 2 And Form1.SerialPort_cu.IsOpen = True Then
             Dim sendbefehl As String = ""
-            ' Key lock is released only with Messhardware 2, before the form closes.
+            ' Key lock is released only with Messhardware 2 and an open port, before the form closes.
             CU_Befehl_berechnen("19", "7", "0", "1", sendbefehl) 'Tastensperre aufheben
             Form1.SerialPort_cu.WriteLine(sendbefehl)
             Thread.Sleep(50)
@@ -324,7 +324,7 @@ Public Class form_Rennende
 
         rennstatus = "details"
         ampel_aus()
-        If Messhardware = 2 Then
+        If Messhardware = 2 And Form1.SerialPort_cu.IsOpen = True Then
             Dim sendbefehl As String = ""
             CU_Befehl_berechnen("19", "7", "0", "1", sendbefehl) 'Tastensperre aufheben
             Form1.SerialPort_cu.WriteLine(sendbefehl)

@@ -365,7 +365,8 @@ L0:
             Dim s_pos As Integer = InStrRev(gef_sounddatei, Path.DirectorySeparatorChar, , CompareMethod.Text)
             Dim sounddatei2 As String = gef_sounddatei.Substring(s_pos, gef_sounddatei.Length - s_pos)
             If istImVerzeichnis = 0 Then
-                My.Computer.FileSystem.CopyFile(gef_sounddatei, ein_strSoundPfad & "\" & ein_strSoundKurzPfad & "\" & sounddatei2)
+                ' A file of the same name in the profile is replaced by the added one.
+                My.Computer.FileSystem.CopyFile(gef_sounddatei, ein_strSoundPfad & "\" & ein_strSoundKurzPfad & "\" & sounddatei2, True)
                 Sounddateien_in_Liste_einstellen()
             Else
                 msgAusgabe("Datei aus dem eigenen Verzeichnis kann nicht hinzugefügt werden!", "OKHint", "Hinweis zum Hinzufügen von Sounddateien")
@@ -482,6 +483,11 @@ L0:
         If dlg_Namenseingabe.ShowDialog() = DialogResult.OK Then
             Dim profilname As String = dlg_Namenseingabe.DateiName
             Dim verzeichnis As String = ein_strSoundPfad & "\" & dlg_Namenseingabe.DateiName
+            ' An existing profile keeps its mapping file.
+            If My.Computer.FileSystem.DirectoryExists(verzeichnis) Then
+                msgAusgabe("Ein Soundschema mit diesem Namen besteht bereits.", "OKHint", "Anlegen wird abgebrochen")
+                Exit Sub
+            End If
             My.Computer.FileSystem.CreateDirectory(verzeichnis)
             ' The new profile starts with a mapping file that holds only its three header lines,
             ' written in the system ANSI encoding.

@@ -21,6 +21,15 @@ Partial Public Class RennenTests
                            End Sub
         Datei_öffnen(AddressOf f1.ErgebnisladenToolStripMenuItem.PerformClick, Path.Combine(strRennergebnisPfad, "Lauf B.csv"))
         Assert.Equal({"1|Bert|Auto 3|7|0|00:01.900|1|00:13.000|2", "2|Anna|Auto 1|1|0|00:03.000|0|00:14.000|1"}, liste)
+        ' A file cut short is refused with a message; the program goes on and shows no other result.
+        File.WriteAllLines(Path.Combine(strRennergebnisPfad, "Kurz.csv"), {"LapTimer - Rennergebnisse"})
+        liste = {}
+        Datei_öffnen(AddressOf f1.ErgebnisladenToolStripMenuItem.PerformClick, Path.Combine(strRennergebnisPfad, "Kurz.csv"))
+        Assert.Equal({"Es ist ein Fehler beim Laden der Rennergebnisse aufgetreten."}, meldungen)
+        Assert.True(f1.Visible)
+        Assert.Empty(liste)
+        File.Delete(Path.Combine(strRennergebnisPfad, "Kurz.csv"))
+        meldungen.Clear()
 
         beiEndauswertung = Sub(f)
                                f.btn_addieren.PerformClick()

@@ -275,8 +275,9 @@ Public Class RennenTests
     End Sub
 
     ''' <summary>
-    ''' Lane 1 drives two laps through both sectors; the heat result opens the lap details, a dialog, in
-    ''' sector view, where knopf is pressed on the last lap's "Sek 3" row. Returns the timestamps before.
+    ''' Lane 1 drives two laps, the first past sector 2 only, the second through both sectors; the heat
+    ''' result opens the lap details, a dialog, in sector view, where knopf is pressed on the last lap's
+    ''' "Sek 3" row. Returns the timestamps before.
     ''' </summary>
     Private Function Sektorlauf_in_der_Detailansicht(knopf As Func(Of form_Auswertung_Detailansicht, Button)) As List(Of TimeSpan)
         f1.SektorenToolStripMenuItem2.PerformClick()
@@ -286,7 +287,7 @@ Public Class RennenTests
         Rennplan(False)
         f1.lsv_Renneinteilung_Namen.Items(0).Selected = True
         Dim r As form_Rennbildschirm = Lauf_starten()
-        For Each t In {Keys.D1, Keys.Q, Keys.W, Keys.D1, Keys.Q, Keys.W, Keys.D1}
+        For Each t In {Keys.D1, Keys.W, Keys.D1, Keys.Q, Keys.W, Keys.D1}
             Threading.Thread.Sleep(110)
             Tasten(r, t)
         Next
@@ -300,6 +301,8 @@ Public Class RennenTests
                                                              Dim liste As ListView = d.lsv_Runden(0)
                                                              Dim sek3 As Integer = liste.Items.Cast(Of ListViewItem).ToList().FindLastIndex(Function(z) z.Text = "Sek 3")
                                                              erste = liste.Items(sek3 - 3).Text
+                                                             ' The missed sector 1 marker gives a zero time, not a negative one.
+                                                             Assert.Equal({"Sek 1", "00:00.000"}, {liste.Items(1).Text, liste.Items(1).SubItems(1).Text})
                                                              liste.Items(sek3).Selected = True
                                                              vorher = New List(Of TimeSpan)(Rennergebnis(1, 1).Timestamp)
                                                              knopf(d).PerformClick()

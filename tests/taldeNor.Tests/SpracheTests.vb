@@ -121,10 +121,18 @@ Public Class SpracheTests
                         ' A file of the profile's own folder is refused with a message, not copied onto itself.
                         Datei_öffnen(AddressOf f.btn_sub_hinzufügen.PerformClick, Path.Combine(daten, "Sound", "Eigen", "klang.wav"))
                         Assert.Single(f.lst_Dateiliste.Items.Cast(Of String).Where(Function(d) d = "klang.wav"))
+                        ' A file of the same name from another folder replaces the profile's copy.
+                        Dim zweiter As String = Path.Combine(NeuerOrdner(), "klang.wav")
+                        File.WriteAllBytes(zweiter, {1})
+                        Datei_öffnen(AddressOf f.btn_sub_hinzufügen.PerformClick, zweiter)
+                        Assert.Equal({CByte(1)}, File.ReadAllBytes(Path.Combine(daten, "Sound", "Eigen", "klang.wav")))
                         ' An edit in "Eigen", then the profile is deleted.
                         f.lsv_Soundereignisse.Items(2).Selected = True
                         f.lst_Dateiliste.SelectedItem = "klang.wav"
                         f.btn_sub_neuzuordnen.PerformClick()
+                        ' A new profile under the name "Eigen" leaves the existing one's mapping as it is.
+                        f.btn_Profil_neu.PerformClick()
+                        Assert.Contains(";klang.wav;", File.ReadAllText(Path.Combine(daten, "Sound", "Eigen", "Soundzuordnungen.txt")))
                         f.btn_Profil_löschen.PerformClick()
                         f.btn_OK.PerformClick()
                         Formulare.Form1.Close()

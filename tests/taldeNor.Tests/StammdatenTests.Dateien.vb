@@ -13,6 +13,8 @@ Partial Public Class StammdatenTests
             Sub(F)
                 F.btn_Strecke.PerformClick()
                 Assert.Contains("existiert bereits", Meldung(Sub() MitDatei(AddressOf F.NeueStreckeToolStripMenuItem.PerformClick, "Standardstrecke")))
+                ' A name with a folder part is refused, as on Windows.
+                Assert.Contains("ungültig", Meldung(Sub() MitDatei(AddressOf F.StreckeSpeichernToolStripMenuItem.PerformClick, "..\Westbahn")))
                 F.btn_Fahrzeuge.PerformClick()
                 Assert.Contains("existiert bereits", Meldung(Sub() MitDatei(AddressOf F.NeueListeToolStripMenuItem.PerformClick, "Standarddatenbank")))
                 F.btn_Fahrer.PerformClick()
