@@ -63,9 +63,9 @@ Public Class dlg_Namenseingabe
         'prüfen, ob der Name ungültige Zeichen enthält
         If name Is Nothing Then Return False
         ' Vergleichen des Namens mit den Dateinamenzeichen
-        For Each c In System.IO.Path.GetInvalidFileNameChars
-            ' Nothing and any character from GetInvalidFileNameChars give False; an empty string
-            ' passes.
+        For Each c In System.IO.Path.GetInvalidFileNameChars.Union("\/:*?""<>|")
+            ' Nothing and any character from GetInvalidFileNameChars or Windows' separators and
+            ' wildcards (under Mono too) give False; an empty string passes.
             If InStr(name, c) > 0 Then Return False
         Next
         Return True

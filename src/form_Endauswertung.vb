@@ -234,7 +234,8 @@ Public Class form_Endauswertung
                 gleich = True
                 Fahrername = Fahrername & " | " & lsv_Rennende.Items(x).SubItems(1).Text
             End If
-            If zeit1 > zeit2 Then
+            ' A row without a lap (zero time) is not the fastest.
+            If zeit1 > zeit2 And zeit2 <> Nullzeit Then
                 gleich = False
                 Fahrername = lsv_Rennende.Items(x).SubItems(1).Text
                 aktuelle_schnellste = x

@@ -160,7 +160,8 @@ Public Class form_Rennende
                 Schnellste = Schnellste + " | " + Rennen(reihenfolge(j)).Fahrer.Name + "; R: " + CStr(Rennen(reihenfolge(j)).schnellste_Index)
             End If
 
-            If Rennen(reihenfolge(schnellste_Spur)).schnellste_Zeit > Rennen(reihenfolge(j)).schnellste_Zeit Then
+            ' A driver without a lap (zero time) is not the fastest.
+            If Rennen(reihenfolge(schnellste_Spur)).schnellste_Zeit > Rennen(reihenfolge(j)).schnellste_Zeit And Rennen(reihenfolge(j)).schnellste_Zeit <> Nullzeit Then
                 gleiche_Zeit = False
                 Schnellste = Rennen(reihenfolge(j)).Fahrer.Name
                 zähler = j

@@ -13,14 +13,18 @@ Partial Public Class RennenTests
     <Fact>
     Public Sub Ergebnisse_laden_zusammenfassen_addieren_und_löschen()
         Ergebnisdatei("Lauf A.csv", "1;Anna;Auto 1;5;0;00:02.000;0;00:12.000;1", "2;Bert;Auto 2;4;0;00:02.500;0;00:12.500;2")
-        Ergebnisdatei("Lauf B.csv", "1;Bert;Auto 3;7;0;00:01.900;1;00:13.000;2", "2;Anna;Auto 1;1;0;00:03.000;0;00:14.000;1")
+        Ergebnisdatei("Lauf B.csv", "1;Bert;Auto 3;7;0;00:01.900;1;00:13.000;2", "2;Anna;Auto 1;1;0;00:03.000;0;00:14.000;1", "3;Carl;Auto 4;0;0;00:00.000;0;00:00.000;3")
         Dim liste() As String = Nothing
+        Dim schnellste As String = Nothing
         beiEndauswertung = Sub(f)
                                liste = Zeilen(f.lsv_Rennende)
+                               schnellste = f.lbl_schnellste_Runde.Text
                                f.btn_schließen.PerformClick()
                            End Sub
         Datei_öffnen(AddressOf f1.ErgebnisladenToolStripMenuItem.PerformClick, Path.Combine(strRennergebnisPfad, "Lauf B.csv"))
-        Assert.Equal({"1|Bert|Auto 3|7|0|00:01.900|1|00:13.000|2", "2|Anna|Auto 1|1|0|00:03.000|0|00:14.000|1"}, liste)
+        Assert.Equal({"1|Bert|Auto 3|7|0|00:01.900|1|00:13.000|2", "2|Anna|Auto 1|1|0|00:03.000|0|00:14.000|1", "3|Carl|Auto 4|0|0|00:00.000|0|00:00.000|3"}, liste)
+        ' Carl drove no lap, so Bert has the fastest.
+        Assert.Equal("schnellste Runde: Bert; Zeit: 00:01.900", schnellste)
         ' A file cut short is refused with a message; the program goes on and shows no other result.
         File.WriteAllLines(Path.Combine(strRennergebnisPfad, "Kurz.csv"), {"LapTimer - Rennergebnisse"})
         liste = {}
@@ -47,7 +51,7 @@ Partial Public Class RennenTests
                          End If
                      End Sub
         f1.ErgebnisseZusammenfassenToolStripMenuItem.PerformClick()
-        Assert.Equal({"1|Bert|Fahrzeugwechsel|11|0|00:01.900|1|00:25.500|2", "2|Anna|Auto 1|6|0|00:02.000|0|00:26.000|1"}, liste)
+        Assert.Equal({"1|Bert|Fahrzeugwechsel|11|0|00:01.900|1|00:25.500|2", "2|Anna|Auto 1|6|0|00:02.000|0|00:26.000|1", "3|Carl|Auto 4|0|0|00:00.000|0|00:00.000|3"}, liste)
         ' The saved file holds the summed rows as shown.
         Assert.Equal(liste.Select(Function(z) z.Replace("|", ";")), File.ReadAllLines(Directory.GetFiles(strRennergebnisPfad, "Lauf Bcsv*.csv").Single()).Skip(3))
 

@@ -255,8 +255,10 @@ Public Class RennenTests
         f1.txt_dauer_min.Text = "0.01"
         Aufruf(f1, "Renndauer_Texteingabe_LostFocus", Nothing, EventArgs.Empty)
         Dim lauf() As String = Nothing
+        Dim schnellste As String = Nothing
         beiRennende = Sub(f)
                           lauf = Zeilen(f.lsv_Laufende)
+                          schnellste = f.lbl_schnellste.Text
                           f.btn_Weiter.PerformClick()
                       End Sub
         Rennplan(False)
@@ -272,6 +274,8 @@ Public Class RennenTests
         Aufruf(r, "tmr_Nachlaufzeit_Tick", Nothing, EventArgs.Empty)
         Assert.StartsWith("1|Fahrer 2|Standardfahrzeug 2|1|", lauf(0))
         Assert.StartsWith("2|Fahrer 1|Standardfahrzeug 1|0|", lauf(1))
+        ' Fahrer 1 drove no lap, so the only lap is the fastest.
+        Assert.StartsWith("schnellste Runde: Fahrer 2;", schnellste)
     End Sub
 
     ''' <summary>

@@ -4,6 +4,8 @@
 ''' </summary>
 Public Class SpracheTests
 
+    Shared Profilname As String = "Eigen"
+
     ''' <summary>Starts Form1 on a fresh data folder (first start, wizard finished) and runs aktion.</summary>
     Private Shared Sub MitProgramm(aktion As Action(Of String))
         Dim altePfade() As String = {strSystemPfad, strSystemDatenPfad}
@@ -11,14 +13,14 @@ Public Class SpracheTests
         strSystemDatenPfad = daten
         If strSystemPfad = "" Then strSystemPfad = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
         Programmstart = True
-        ' Answers the wizard, name entries ("Eigen") and questions (yes) from a timer.
+        ' Answers the wizard, name entries (Profilname) and questions (yes) from a timer.
         Dim uhr As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler uhr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                      If Not f.Visible Then Continue For
                                      If TypeOf f Is form_erster_Programmstart Then DirectCast(f, form_erster_Programmstart).btn_Fertig.PerformClick()
                                      If TypeOf f Is dlg_Namenseingabe Then
-                                         DirectCast(f, dlg_Namenseingabe).txt_Name.Text = "Eigen"
+                                         DirectCast(f, dlg_Namenseingabe).txt_Name.Text = Profilname
                                          DirectCast(f, dlg_Namenseingabe).btn_OK.PerformClick()
                                      End If
                                      If TypeOf f Is form_msgAusgabe Then
@@ -133,6 +135,12 @@ Public Class SpracheTests
                         ' A new profile under the name "Eigen" leaves the existing one's mapping as it is.
                         f.btn_Profil_neu.PerformClick()
                         Assert.Contains(";klang.wav;", File.ReadAllText(Path.Combine(daten, "Sound", "Eigen", "Soundzuordnungen.txt")))
+                        ' A name with a folder part is refused, as on Windows.
+                        ' Its message needs a timer of its own: the one above waits inside the OK it pressed.
+                        Profilname = "..\Fremd"
+                        MeldungenBestätigen(AddressOf f.btn_Profil_neu.PerformClick)
+                        Profilname = "Eigen"
+                        Assert.False(Directory.Exists(Path.Combine(daten, "Fremd")))
                         f.btn_Profil_löschen.PerformClick()
                         f.btn_OK.PerformClick()
                         Formulare.Form1.Close()
