@@ -172,6 +172,9 @@ Public Class RennenTests
         ' It and the evaluation saved from the panel carry the race's 2 lanes, not the last heat's 1 driver:
         ' loaded again, both lane columns share the grid's width.
         Assert.Contains("[Anzahl_Spuren]#|#2##", aus)
+        ' In this mode the results form saves and closes by itself; the answer above would save a result in it.
+        beiEndauswertung = Sub(f)
+                           End Sub
         Dateidialog_beantworten(AddressOf f1.AuswertungRennenSpeichernToolStripMenuItem.PerformClick, "Save")
         Dim zweite As String = Path.GetFileName(Directory.GetFiles(strAuswertungPfad, "Name des Rennens*.aus").Single())
         beiAnderem = Sub(f)
