@@ -214,9 +214,9 @@ Public Class form_Endauswertung
     End Sub
 
     ''' <summary>
-    ''' Keeps the first row with the smallest best lap from column 5 and appends the names of later
-    ''' rows with the same time, joined with " | ". A faster row found later drops the collected
-    ''' ties. Row 0 is read first, so the list needs at least one row.
+    ''' Keeps the first row with the smallest best lap from column 5, a zero time aside, and appends
+    ''' the names of later rows with the same time, joined with " | ". A faster row found later drops
+    ''' the collected ties. Row 0 is read first, so the list needs at least one row.
     ''' </summary>
     Private Sub schnellste_Runde_ermitteln()
         'Variabln deklarieren
@@ -234,7 +234,6 @@ Public Class form_Endauswertung
                 gleich = True
                 Fahrername = Fahrername & " | " & lsv_Rennende.Items(x).SubItems(1).Text
             End If
-            ' A row without a lap (zero time) is not the fastest.
             If zeit1 > zeit2 And zeit2 <> Nullzeit Then
                 gleich = False
                 Fahrername = lsv_Rennende.Items(x).SubItems(1).Text
